@@ -1,0 +1,4 @@
+Partial Public Class FrmPrincipal
+    Inherits System.Windows.Forms.Form
+
+End Class

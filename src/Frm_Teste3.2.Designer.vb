@@ -1,0 +1,5 @@
+Imports System.Windows.Forms
+Partial Class Frm_Teste3
+    Inherits System.Windows.Forms.Form
+
+End Class

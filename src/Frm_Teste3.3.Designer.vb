@@ -1,0 +1,4 @@
+Partial Class Frm_Teste3
+    Inherits System.Windows.Forms.Form
+
+End Class
