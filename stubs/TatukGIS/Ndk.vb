@@ -706,13 +706,12 @@ End Class
 Public Class TGIS_CSUnitsList
   Friend Sub New()
   End Sub
-  ' 9001 metre, 9036 kilometre, 9002 foot, 9030 nautical mile; any other code: metric, m or km.
+  ' 9001 metre, 9036 kilometre, 9002 foot; any other code: metric, m or km.
   Public Function ByEPSG(code As Integer) As TGIS_CSUnits
     Select Case code
       Case 9001 : Return New TGIS_CSUnits With {.Code = code}
       Case 9036 : Return New TGIS_CSUnits With {.Code = code, .Symbol = "km", .Factor = 1000}
       Case 9002 : Return New TGIS_CSUnits With {.Code = code, .Symbol = "ft", .Factor = 0.3048}
-      Case 9030 : Return New TGIS_CSUnits With {.Code = code, .Symbol = "nmi", .Factor = 1852}
       Case Else : Return New TGIS_CSUnits With {.Code = code, .Auto = True}
     End Select
   End Function
