@@ -416,6 +416,18 @@ Public Class TGIS_ShapeList
   End Property
 End Class
 
+Public Class TGIS_LayerAbstractList
+  Private ReadOnly _list As List(Of TGIS_LayerVector)
+  Friend Sub New(list As List(Of TGIS_LayerVector))
+    _list = list
+  End Sub
+  Default Public ReadOnly Property Items(index As Integer) As TGIS_Layer
+    Get
+      Return _list(index)
+    End Get
+  End Property
+End Class
+
 Public Class TGIS_LayerVector
   Inherits TGIS_Layer
   Friend Viewer As TGIS_ViewerWnd

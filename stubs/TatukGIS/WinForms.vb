@@ -176,18 +176,6 @@ Friend Module GisPainter
   End Sub
 End Module
 
-Public Class TGIS_LayerAbstractList
-  Private ReadOnly _list As List(Of TGIS_LayerVector)
-  Friend Sub New(list As List(Of TGIS_LayerVector))
-    _list = list
-  End Sub
-  Default Public ReadOnly Property Items(index As Integer) As TGIS_Layer
-    Get
-      Return _list(index)
-    End Get
-  End Property
-End Class
-
 ' Left mouse: Drag pans, Zoom zooms in on a click or to a dragged box (right click: out),
 ' Edit adds a vertex to the editor's shape. Select and UserDefined leave clicks to the program.
 Public Class TGIS_ViewerWnd
