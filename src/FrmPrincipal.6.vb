@@ -111,11 +111,11 @@ Partial Public Class FrmPrincipal
             ' When autoUpdate.redeLocal is not true, the check goes to the web directory with "S".
             ' Otherwise it reads the repository path and checks the local LAN with "N".
             If Not Clas_MySQL.Get_Config("autoUpdate.redeLocal", False, "", "configuracoes") Then
-                IniciaVerificacao("S", TipoUpdate.WebDirectory)
+                IniciaVerificacao("S", TipoUpdate.Internet)
             Else
                 ' strRemotePath is assigned only on this LAN branch.
                 strRemotePath = Clas_MySQL.Get_Config("autoUpdate.caminhoRepositorio", "", "", "configuracoes")
-                IniciaVerificacao("N", TipoUpdate.LocalLAN)
+                IniciaVerificacao("N", TipoUpdate.RedeLocal)
             End If
         End If
 

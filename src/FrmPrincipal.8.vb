@@ -466,7 +466,7 @@ Partial Public Class FrmPrincipal
 
     Private Sub MenuManutencao_Testes_Click(sender As Object, e As EventArgs) Handles MenuManutencao_Testes.Click
         ' The test form opens from the maintenance menu with no version check.
-        Dim frm As New frm_Teste2
+        Dim frm As New frm_Teste
         frm.Show(Me)
     End Sub
 

@@ -75,7 +75,7 @@ Partial Class Frm_Plotagem
 
         ' ibln_Visible_Layer is filled at the same index as ltglv_Camadas, so it must be at least
         ' as long.
-        For Each Layer In ltglv_Camadas
+        For Each Layer As TGIS_LayerVector In ltglv_Camadas
             Cont_Layer = Array.IndexOf(ltglv_Camadas, Layer)
 
             ibln_Visible_Layer(Cont_Layer) = Layer.Params.Visible

@@ -7,7 +7,6 @@ Imports TatukGIS.Formats
 Partial Public Class Frm_Plotagem
     Inherits System.Windows.Forms.Form
 
-    Private Property Tgvw_Plotagem As TatukGIS.NDK.WinForms.TGIS_ViewerWnd
 
     Private Sub Search_Objeto(Search_Text As String, Layer_Index As Integer, _findFirst As [Boolean], _extendedScope As [Boolean])
         Dim i As Integer = 0

@@ -150,8 +150,7 @@ Module modPrincipal
 
         Sql = Sql & " ORDER BY " & "`" & Sql_Campo_Ordenacao & "` " & Sql_TipoOrdenacao & " "
 
-        With Falcon_Sup.Clas_MySQL
-            If .Query_Consult(Sql, TDBAux, True, True) Then
+            If Falcon_Sup.Clas_MySQL.Query_Consult(Sql, TDBAux, True, True) Then
                 With TDBAux
                     ' 1 is the ADODB open state.
                     If .State = 1 Then
@@ -169,7 +168,6 @@ Module modPrincipal
                     End If
                 End With
             End If
-        End With
 
         TDBAux = Nothing
 
@@ -194,8 +192,7 @@ Module modPrincipal
         BuscarDadosEmpresa = ""
         ' astrParametro is used as a column expression. Only the first row of empresa is read.
         instrSql = "SELECT " & Trim(astrParametro) & " AS valor FROM empresa "
-        With Falcon_Sup.Clas_MySQL
-            If .Query_Consult(instrSql, tTDB3, True, True) Then
+            If Falcon_Sup.Clas_MySQL.Query_Consult(instrSql, tTDB3, True, True) Then
                 With tTDB3
                     If .RecordCount > 0 Then
                         BuscarDadosEmpresa = IIf(String.IsNullOrEmpty(.Fields("valor").Value.ToString()), "", .Fields("valor").Value.ToString())
@@ -206,7 +203,6 @@ Module modPrincipal
             Else
                 BuscarDadosEmpresa = ""
             End If
-        End With
     End Function
 
 
@@ -226,8 +222,7 @@ Module modPrincipal
 
         Try
 
-            With Falcon_Sup.Clas_MySQL
-                If .Query_Consult(strSql, tTDB1, True, True) Then
+                If Falcon_Sup.Clas_MySQL.Query_Consult(strSql, tTDB1, True, True) Then
                     With tTDB1
                         If .State = 1 Then
                             If .RecordCount > 0 Then
@@ -237,7 +232,6 @@ Module modPrincipal
                         End If
                     End With
                 End If
-            End With
 
             Return licence
 

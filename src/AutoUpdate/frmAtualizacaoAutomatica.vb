@@ -1,0 +1,10 @@
+Namespace Global.AutoUpdate
+
+    Public Class frmAtualizacaoAutomatica
+        Inherits System.Windows.Forms.Form
+
+        Public Sub ExecutarAtualizacao()
+        End Sub
+    End Class
+
+End Namespace

@@ -1,0 +1,10 @@
+Namespace Global.Falcon_Bdgd
+
+    Public Class frmCadastroUnidadeReguladoraMediaTensao
+        Inherits System.Windows.Forms.Form
+
+        Public Sub New()
+        End Sub
+    End Class
+
+End Namespace

@@ -1,0 +1,12 @@
+Namespace Global.Falcon_Cad
+
+    Public Module Mod_Forms
+
+        Public Sub Call_Form(p1 As Falcon.FrmPrincipal, p2 As Object, p3 As Falcon_Dic.Clas_Forms.Call_Forms)
+        End Sub
+
+        Public Sub Call_Form_Mov(p1 As Falcon.FrmPrincipal, p2 As Object, p3 As Falcon_Dic.Clas_Forms.Call_Forms)
+        End Sub
+    End Module
+
+End Namespace

@@ -1,0 +1,10 @@
+Namespace Global.Falcon_Ger
+
+    Public Class Frm_Gerencial_Un_Transformador
+        Inherits System.Windows.Forms.Form
+
+        Public Sub New(p1 As String)
+        End Sub
+    End Class
+
+End Namespace

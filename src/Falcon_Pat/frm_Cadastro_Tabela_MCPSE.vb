@@ -1,0 +1,10 @@
+Namespace Global.Falcon_Pat
+
+    Public Class frm_Cadastro_Tabela_MCPSE
+        Inherits System.Windows.Forms.Form
+
+        Public Sub New(p1 As String)
+        End Sub
+    End Class
+
+End Namespace

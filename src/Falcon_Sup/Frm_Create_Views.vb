@@ -1,0 +1,10 @@
+Namespace Global.Falcon_Sup
+
+    Public Class Frm_Create_Views
+        Inherits System.Windows.Forms.Form
+
+        Public Sub New()
+        End Sub
+    End Class
+
+End Namespace

@@ -1,0 +1,10 @@
+Namespace Global.Falcon_Sys
+
+    Public Class Frm_BD_Restore
+        Inherits System.Windows.Forms.Form
+
+        Public Sub New()
+        End Sub
+    End Class
+
+End Namespace

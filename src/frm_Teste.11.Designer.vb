@@ -1,0 +1,7 @@
+Partial Class frm_Teste
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+    End Sub
+
+End Class
