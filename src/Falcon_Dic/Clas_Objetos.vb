@@ -2,12 +2,12 @@ Namespace Global.Falcon_Dic
 
     Public Module Clas_Objetos
 
-        Public Const CO_Table_Distribuidora As String = "co_table_distribuidora"
+        Public Const CO_Table_Distribuidora As String = "`distribuidora`"
 
         Public Sub Set_Layer_Index_Table_Name(p1 As String)
         End Sub
 
-        Public Const CO_Table_Segmento_Condutor As String = "co_table_segmento_condutor"
+        Public Const CO_Table_Segmento_Condutor As String = "`segmento_condutor`"
 
         Public Function Get_Total_Length(p1 As Long, p2 As Integer, p3 As Integer, p4 As Double) As Double
             Return Nothing
@@ -21,11 +21,11 @@ Namespace Global.Falcon_Dic
             Return Nothing
         End Function
 
-        Public Const CO_Table_Ponto_Notavel As String = "co_table_ponto_notavel"
+        Public Const CO_Table_Ponto_Notavel As String = "`ponto_notavel`"
 
-        Public Const CO_Table_Un_Consumidor As String = "co_table_un_consumidor"
+        Public Const CO_Table_Un_Consumidor As String = "`un_consumidor`"
 
-        Public Const CO_Table_Ponto_Iluminacao As String = "co_table_ponto_iluminacao"
+        Public Const CO_Table_Ponto_Iluminacao As String = "`ponto_iluminacao`"
 
         Public Function Get_NoX_NoY_Table_Name(p1 As String, p2 As String) As String()
             Return Nothing
@@ -35,28 +35,28 @@ Namespace Global.Falcon_Dic
 
         Public Captura_NoY As Double
 
-        Public Const CO_Method_Call_Search_Ponto_Cartesiano As String = "co_method_call_search_ponto_cartesiano"
+        Public Const CO_Method_Call_Search_Ponto_Cartesiano As String = "Search_Ponto_Cartesiano"
 
         Public Sub Initialize_TatukGis_ViewerWnd(p1 As TatukGIS.NDK.WinForms.TGIS_ViewerWnd, p2 As TatukGIS.NDK.WinForms.TGIS_ControlNorthArrow, p3 As TatukGIS.NDK.WinForms.TGIS_ControlScale)
         End Sub
 
         Public Captura_Form_Owner As System.Windows.Forms.Form
 
-        Public Const CO_Method_Capture_Form_Owner As String = "co_method_capture_form_owner"
+        Public Const CO_Method_Capture_Form_Owner As String = "Valida_Captura_Form_Owner"
 
         Public Captura_Camada As Integer
 
         Public Call_Method As String
 
-        Public Const CO_Method_Call_Search_Notable_Point As String = "co_method_call_search_notable_point"
+        Public Const CO_Method_Call_Search_Notable_Point As String = "Search_Notable_Point"
 
-        Public Const CO_Column_Id_Subestacao As String = "co_column_id_subestacao"
+        Public Const CO_Column_Id_Subestacao As String = "`id_subestacao`"
 
-        Public Const CO_Column_Id_Alimentador As String = "co_column_id_alimentador"
+        Public Const CO_Column_Id_Alimentador As String = "`id_alimentador`"
 
-        Public Const CO_Column_Id_Un_Seccionador As String = "co_column_id_un_seccionador"
+        Public Const CO_Column_Id_Un_Seccionador As String = "`id_un_seccionador`"
 
-        Public Const CO_Column_Id_Un_Transformador As String = "co_column_id_un_transformador"
+        Public Const CO_Column_Id_Un_Transformador As String = "`id_un_transformador`"
 
         Public Layer As New List(Of Falcon_Dic.Clas_Layer)
 
@@ -66,85 +66,85 @@ Namespace Global.Falcon_Dic
 
         Public Geo_Line As Object
 
-        Public Const CO_Table_Poligonal As String = "co_table_poligonal"
+        Public Const CO_Table_Poligonal As String = "`poligonal`"
 
-        Public Const CO_Table_Poligonal_Coo As String = "co_table_poligonal_coo"
+        Public Const CO_Table_Poligonal_Coo As String = "`poligonal_coo`"
 
-        Public Const CO_View_Eq_Medidor As String = "co_view_eq_medidor"
+        Public Const CO_View_Eq_Medidor As String = "`vw_eq_medidor`"
 
-        Public Const CO_Table_Colaborador As String = "co_table_colaborador"
+        Public Const CO_Table_Colaborador As String = "`colaborador`"
 
-        Public Const CO_Table_Subestacao As String = "co_table_subestacao"
+        Public Const CO_Table_Subestacao As String = "`subestacao`"
 
-        Public Const CO_Table_Ponto_Notavel_Estais As String = "co_table_ponto_notavel_estais"
+        Public Const CO_Table_Ponto_Notavel_Estais As String = "`ponto_notavel_estais`"
 
-        Public Const CO_View_Un_Regulador As String = "co_view_un_regulador"
+        Public Const CO_View_Un_Regulador As String = "`vw_un_regulador`"
 
-        Public Const CO_View_Un_Compensador_Reativo As String = "co_view_un_compensador_reativo"
+        Public Const CO_View_Un_Compensador_Reativo As String = "`vw_un_compensador_reativo`"
 
-        Public Const CO_View_Un_Transformador As String = "co_view_un_transformador"
+        Public Const CO_View_Un_Transformador As String = "`vw_un_transformador`"
 
-        Public Const CO_View_Un_Consumidor As String = "co_view_un_consumidor"
+        Public Const CO_View_Un_Consumidor As String = "`vw_un_consumidor`"
 
-        Public Const CO_View_Ponto_Iluminacao As String = "co_view_ponto_iluminacao"
+        Public Const CO_View_Ponto_Iluminacao As String = "`vw_ponto_iluminacao`"
 
-        Public Const CO_View_Conjunto_Medicao As String = "co_view_conjunto_medicao"
+        Public Const CO_View_Conjunto_Medicao As String = "`vw_conjunto_medicao`"
 
-        Public Const CO_Table_Eq_Medidor As String = "co_table_eq_medidor"
+        Public Const CO_Table_Eq_Medidor As String = "`eq_medidor`"
 
-        Public Const CO_Table_Ramal_Ligacao As String = "co_table_ramal_ligacao"
+        Public Const CO_Table_Ramal_Ligacao As String = "`ramal_ligacao`"
 
-        Public Const CO_Table_Conjunto_Medicao As String = "co_table_conjunto_medicao"
+        Public Const CO_Table_Conjunto_Medicao As String = "`conjunto_medicao`"
 
-        Public Const CO_Table_Clientes_Pendentes As String = "co_table_clientes_pendentes"
+        Public Const CO_Table_Clientes_Pendentes As String = "`clientes_pendentes`"
 
-        Public Const CO_Table_Un_Transformador As String = "co_table_un_transformador"
+        Public Const CO_Table_Un_Transformador As String = "`un_transformador`"
 
-        Public Const CO_Table_Eq_Transformador As String = "co_table_eq_transformador"
+        Public Const CO_Table_Eq_Transformador As String = "`eq_transformador`"
 
-        Public Const CO_Table_Un_Seccionador As String = "co_table_un_seccionador"
+        Public Const CO_Table_Un_Seccionador As String = "`un_seccionador`"
 
-        Public Const CO_Table_Eq_Seccionador As String = "co_table_eq_seccionador"
+        Public Const CO_Table_Eq_Seccionador As String = "`eq_seccionador`"
 
-        Public Const CO_View_Segmento_Media_Tensao As String = "co_view_segmento_media_tensao"
+        Public Const CO_View_Segmento_Media_Tensao As String = "`vw_segmento_media_tensao`"
 
-        Public Const CO_View_Segmento_Baixa_Tensao As String = "co_view_segmento_baixa_tensao"
+        Public Const CO_View_Segmento_Baixa_Tensao As String = "`vw_segmento_baixa_tensao`"
 
-        Public Const CO_Column_Id_Ramal_Ligacao As String = "co_column_id_ramal_ligacao"
+        Public Const CO_Column_Id_Ramal_Ligacao As String = "`id_ramal_ligacao`"
 
-        Public Const CO_View_Un_Seccionador As String = "co_view_un_seccionador"
+        Public Const CO_View_Un_Seccionador As String = "`vw_un_seccionador`"
 
-        Public Const CO_Method_Exclude_Form_List As String = "co_method_exclude_form_list"
+        Public Const CO_Method_Exclude_Form_List As String = "Elimina_Form_Lista"
 
-        Public Const CO_Method_Add_Form_List As String = "co_method_add_form_list"
+        Public Const CO_Method_Add_Form_List As String = "Adiciona_Form_Lista"
 
-        Public Const CO_Method_Call_Form_Owner_Capture_NoX_NoY As String = "co_method_call_form_owner_capture_nox_noy"
+        Public Const CO_Method_Call_Form_Owner_Capture_NoX_NoY As String = "Capture_NoX_NoY"
 
         Public Captura_Id_Notable_Point As Long
 
-        Public Const CO_Table_Alimentador As String = "co_table_alimentador"
+        Public Const CO_Table_Alimentador As String = "`alimentador`"
 
-        Public Const CO_Table_Area_Atuacao As String = "co_table_area_atuacao"
+        Public Const CO_Table_Area_Atuacao As String = "`area_atuacao`"
 
-        Public Const CO_Table_Barramento As String = "co_table_barramento"
+        Public Const CO_Table_Barramento As String = "`barramento`"
 
-        Public Const CO_Table_Conjunto_Eletrico As String = "co_table_conjunto_eletrico"
+        Public Const CO_Table_Conjunto_Eletrico As String = "`conjunto_eletrico`"
 
-        Public Const CO_Table_Eq_Compensador_Reativo As String = "co_table_eq_compensador_reativo"
+        Public Const CO_Table_Eq_Compensador_Reativo As String = "`eq_compensador_reativo`"
 
-        Public Const CO_Table_Eq_Regulador As String = "co_table_eq_regulador"
+        Public Const CO_Table_Eq_Regulador As String = "`eq_regulador`"
 
-        Public Const CO_Table_Segmento_Baixa_Tensao As String = "co_table_segmento_baixa_tensao"
+        Public Const CO_Table_Segmento_Baixa_Tensao As String = "`segmento_baixa_tensao`"
 
-        Public Const CO_Table_Segmento_Media_Tensao As String = "co_table_segmento_media_tensao"
+        Public Const CO_Table_Segmento_Media_Tensao As String = "`segmento_media_tensao`"
 
-        Public Const CO_Table_Un_Compensador_Reativo As String = "co_table_un_compensador_reativo"
+        Public Const CO_Table_Un_Compensador_Reativo As String = "`un_compensador_reativo`"
 
-        Public Const CO_Table_Un_Regulador As String = "co_table_un_regulador"
+        Public Const CO_Table_Un_Regulador As String = "`un_regulador`"
 
-        Public Const CO_View_Ramal_Ligacao As String = "co_view_ramal_ligacao"
+        Public Const CO_View_Ramal_Ligacao As String = "`vw_ramal_ligacao`"
 
-        Public Const CO_Form_List_Prefix As String = "co_form_list_prefix"
+        Public Const CO_Form_List_Prefix As String = "Frm_Lista_"
 
         Public Enum Layer_Index
             Layer_Ponto_Notavel

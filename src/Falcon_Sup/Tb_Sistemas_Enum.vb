@@ -1,7 +1,7 @@
 Namespace Global.Falcon_Sup
 
     Public Enum Tb_Sistemas_Enum
-        Falcon
+        Falcon = 1
     End Enum
 
 End Namespace
