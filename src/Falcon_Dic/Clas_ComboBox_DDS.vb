@@ -1,5 +1,9 @@
 Namespace Global.Falcon_Dic
 
+    ''' <summary>
+    ''' Item das listas (ComboBox): código e texto do registro; os filtros salvos levam também a
+    ''' fórmula legível (Filter_User) e a condição SQL (Filter_System).
+    ''' </summary>
     Public Class Clas_ComboBox_DDS
 
         Public Id As Double
@@ -8,13 +12,21 @@ Namespace Global.Falcon_Dic
 
         Public Modo As Boolean
 
-        Public Filter_System As String
+        Public Filter_System As String = String.Empty
 
-        Public Filter_User As String
+        Public Filter_User As String = String.Empty
 
-        Public Sub New(p1 As Object, p2 As Object)
-
+        Public Sub New(ByVal Id As Double, ByVal Text As String)
+            Me.Id = Id
+            Me.Text = Text
         End Sub
+
+        ''' <summary>
+        ''' Texto mostrado pela lista.
+        ''' </summary>
+        Public Overrides Function ToString() As String
+            Return Me.Text
+        End Function
     End Class
 
 End Namespace

@@ -4,7 +4,23 @@ Namespace Global.Falcon_Dic
 
         Public Const CO_Table_Distribuidora As String = "`distribuidora`"
 
-        Public Sub Set_Layer_Index_Table_Name(p1 As String)
+        ''' <summary>
+        ''' Define a camada de captura (Captura_Camada) pela tabela do objeto procurado; uma tabela
+        ''' sem camada própria usa o conjunto de todas as camadas.
+        ''' </summary>
+        Public Sub Set_Layer_Index_Table_Name(ByVal Table_Name As String)
+            Select Case Table_Name.Replace("`", "").Trim.ToLower
+                Case "ponto_notavel" : Captura_Camada = Layer_Index.Layer_Ponto_Notavel
+                Case "segmento_media_tensao" : Captura_Camada = Layer_Index.Layer_Segmento_Media_Tensao
+                Case "segmento_baixa_tensao" : Captura_Camada = Layer_Index.Layer_Segmento_Baixa_Tensao
+                Case "un_seccionador" : Captura_Camada = Layer_Index.Layer_Un_Seccionador
+                Case "un_compensador_reativo" : Captura_Camada = Layer_Index.Layer_Un_Compensador
+                Case "un_regulador" : Captura_Camada = Layer_Index.Layer_Un_Regulador
+                Case "un_transformador" : Captura_Camada = Layer_Index.Layer_Un_Transformador
+                Case "un_consumidor" : Captura_Camada = Layer_Index.Layer_Un_Consumidor
+                Case "ponto_iluminacao" : Captura_Camada = Layer_Index.Layer_Ponto_Iluminacao
+                Case Else : Captura_Camada = Layer_Index.Layer_Conjunto
+            End Select
         End Sub
 
         Public Const CO_Table_Segmento_Condutor As String = "`segmento_condutor`"
@@ -27,7 +43,32 @@ Namespace Global.Falcon_Dic
 
         Public Const CO_Table_Ponto_Iluminacao As String = "`ponto_iluminacao`"
 
-        Public Function Get_NoX_NoY_Table_Name(p1 As String, p2 As String) As String()
+        ''' <summary>
+        ''' Nomes das colunas X e Y (índices 0 e 1) da tabela, ou da sua visão `vw_tabela` quando
+        ''' existe: "D" prefere as coordenadas de desenho (d_nox, d_noy), "R" as reais (r_nox, r_noy);
+        ''' na falta delas, o primeiro par existente entre f_, r_, d_ e s_. Nothing sem coordenadas.
+        ''' </summary>
+        Public Function Get_NoX_NoY_Table_Name(ByVal Table_Name As String, ByVal Type_Coordinate As String) As String()
+            Dim lrst_Colunas As New ADODB.Recordset
+            Dim lstr_Colunas As New List(Of String)
+            Dim lstr_Table As String = Table_Name.Replace("`", "").Trim
+
+            If Clas_MySQL.Query_Consult_Param("SELECT `COLUMN_NAME` FROM `information_schema`.`COLUMNS` WHERE `TABLE_SCHEMA` = DATABASE() AND `TABLE_NAME` = ?",
+                                              lrst_Colunas, False, "vw_" & lstr_Table) AndAlso lrst_Colunas.RecordCount = 0 Then
+                lrst_Colunas.Close()
+                Clas_MySQL.Query_Consult_Param("SELECT `COLUMN_NAME` FROM `information_schema`.`COLUMNS` WHERE `TABLE_SCHEMA` = DATABASE() AND `TABLE_NAME` = ?",
+                                               lrst_Colunas, False, lstr_Table)
+            End If
+            Do While lrst_Colunas.State = ADODB.ObjectStateEnum.adStateOpen AndAlso Not lrst_Colunas.EOF
+                lstr_Colunas.Add(lrst_Colunas.Fields("COLUMN_NAME").Value.ToString.ToLower)
+                lrst_Colunas.MoveNext()
+            Loop
+
+            For Each lstr_Prefixo As String In {IIf(Type_Coordinate.ToUpper = "D", "d", "r"), "f", "r", "d", "s"}
+                If lstr_Colunas.Contains(lstr_Prefixo & "_nox") AndAlso lstr_Colunas.Contains(lstr_Prefixo & "_noy") Then
+                    Return {lstr_Prefixo & "_nox", lstr_Prefixo & "_noy"}
+                End If
+            Next
             Return Nothing
         End Function
 

@@ -2,16 +2,62 @@ Namespace Global.Falcon_Dic
 
     Public Module Mod_Query
 
-        Public Sub Load_Cnf_User_Filter(p1 As String, p2 As System.Windows.Forms.ComboBox)
+#Region "Filtros do usuário (cnf_user_filter)"
+
+        ''' <summary>
+        ''' Carrega na lista os filtros salvos pelo usuário para a tabela (ou visão) informada.
+        ''' </summary>
+        Public Sub Load_Cnf_User_Filter(ByVal Table_Name As String, ByVal Cbx_Filter As System.Windows.Forms.ComboBox)
+            Dim lrst_Filtro As New ADODB.Recordset
+
+            Cbx_Filter.Items.Clear()
+            If Clas_MySQL.Query_Consult_Param("SELECT `id`, `nome`, `filtro_usuario`, `filtro_sistema` FROM `cnf_user_filter` WHERE `id_usuario` = ? AND `tabela` = ? ORDER BY `nome`",
+                                              lrst_Filtro, True, Clas_Main.Usuario.Id, Table_Name.Replace("`", "").Trim) Then
+                Do While Not lrst_Filtro.EOF
+                    Cbx_Filter.Items.Add(New Clas_ComboBox_DDS(lrst_Filtro.Fields("id").Value, lrst_Filtro.Fields("nome").Value) With {
+                                         .Filter_User = lrst_Filtro.Fields("filtro_usuario").Value.ToString,
+                                         .Filter_System = lrst_Filtro.Fields("filtro_sistema").Value.ToString})
+                    lrst_Filtro.MoveNext()
+                Loop
+                lrst_Filtro.Close()
+            End If
         End Sub
 
-        Public Function Save_Cnf_User_Filter(p1 As Long, p2 As String, p3 As String, p4 As String, p5 As String) As Boolean
-            Return Nothing
+        ''' <summary>
+        ''' Grava o filtro do usuário: Id = 0 inclui (ou substitui o de mesmo nome na tabela), senão altera.
+        ''' </summary>
+        Public Function Save_Cnf_User_Filter(ByVal Id As Long, ByVal Name As String, ByVal Table_Name As String, ByVal Filter_User As String, ByVal Filter_System As String) As Boolean
+            Try
+                If Id = 0 Then
+                    Clas_MySQL.Execute_Param("INSERT INTO `cnf_user_filter` (`id_usuario`, `tabela`, `nome`, `filtro_usuario`, `filtro_sistema`) VALUES (?, ?, ?, ?, ?) " &
+                                             "ON DUPLICATE KEY UPDATE `filtro_usuario` = VALUES(`filtro_usuario`), `filtro_sistema` = VALUES(`filtro_sistema`)",
+                                             Clas_Main.Usuario.Id, Table_Name.Replace("`", "").Trim, Name.Trim, Filter_User.Trim, Filter_System.Trim)
+                Else
+                    Clas_MySQL.Execute_Param("UPDATE `cnf_user_filter` SET `nome` = ?, `filtro_usuario` = ?, `filtro_sistema` = ? WHERE `id` = ? AND `id_usuario` = ?",
+                                             Name.Trim, Filter_User.Trim, Filter_System.Trim, Id, Clas_Main.Usuario.Id)
+                End If
+                Return True
+            Catch ex As Exception
+                Clas_MySQL.Log_Error("Save_Cnf_User_Filter", ex)
+                MessageBox.Show("Não foi possível salvar o filtro: " & ex.Message, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End Try
         End Function
 
-        Public Function Delete_Cnf_User_Filter(p1 As Long) As Boolean
-            Return Nothing
+        ''' <summary>
+        ''' Exclui o filtro do usuário.
+        ''' </summary>
+        Public Function Delete_Cnf_User_Filter(ByVal Id As Long) As Boolean
+            Try
+                Return Clas_MySQL.Execute_Param("DELETE FROM `cnf_user_filter` WHERE `id` = ? AND `id_usuario` = ?", Id, Clas_Main.Usuario.Id) > 0
+            Catch ex As Exception
+                Clas_MySQL.Log_Error("Delete_Cnf_User_Filter", ex)
+                MessageBox.Show("Não foi possível excluir o filtro: " & ex.Message, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End Try
         End Function
+
+#End Region
 
         Public Sub Load_Cnf_User_Dsh()
         End Sub
