@@ -24,9 +24,10 @@ INSERT INTO `usuarios` (`id`, `login`, `nome`, `administrador`, `perfil_menu`, `
 DROP TABLE IF EXISTS `perfil_menu`;
 CREATE TABLE `perfil_menu` (
   `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
-  `descricao` VARCHAR(120) NOT NULL
+  `descricao` VARCHAR(120) NOT NULL,
+  `regra` INT NULL
 );
-INSERT INTO `perfil_menu` (`id`, `descricao`) VALUES (1, 'Consulta');
+INSERT INTO `perfil_menu` (`id`, `descricao`, `regra`) VALUES (1, 'Consulta', 1);
 
 DROP TABLE IF EXISTS `permissao_menu_det`;
 CREATE TABLE `permissao_menu_det` (
@@ -37,6 +38,17 @@ CREATE TABLE `permissao_menu_det` (
   `habilitado` TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (`id_sistema`, `id_permissao`, `id_detalhe`)
 );
+-- Perfil 1 (Consulta, usuário perfilado) no sistema Falcon (id_sistema 1): itens escondidos e desabilitados.
+INSERT INTO `permissao_menu_det` (`id_sistema`, `id_permissao`, `id_detalhe`, `name`, `habilitado`) VALUES
+  (1, 1, 1, 'MenuBdgd', 0),
+  (1, 1, 2, 'MenuGerencial', 0),
+  (1, 1, 3, 'MenuCadastros_ContasUsuario', 0),
+  (1, 1, 4, 'MenuCadastros_PermissoesMenus', 0),
+  (1, 1, 5, 'MenuCadastros_PermissoesEspecial', 0),
+  (1, 1, 6, 'MenuFerramentas_Sql_Commander', 0),
+  (1, 1, 7, 'MenuFerramentas_BancoDeDados', 0),
+  (1, 1, 8, 'MenuFerramentas_FazerBackupBancoDados', 0),
+  (1, 1, 9, 'MenuMapa', 1);
 
 DROP TABLE IF EXISTS `regionais`;
 CREATE TABLE `regionais` (

@@ -147,11 +147,10 @@ Partial Public Class FrmPrincipal
 
     ''' <summary>
     ''' These fields are Private, but FrmPrincipal is a partial class, so every part of the class
-    ''' shares them. They hold Nothing until some member assigns them, so code that reads them has
-    ''' to allow for Nothing.
+    ''' shares them.
     ''' </summary>
-    Private idtb_Tabela As DataTable
-    Private idts_Dados As DataSet
+    Private idtb_Tabela As New DataTable
+    Private idts_Dados As New DataSet
     ''' <summary>
     ''' A DataRow always belongs to one DataTable. Reading the fields of a row that has been deleted
     ''' throws DeletedRowInaccessibleException. A row that has been removed from its table reports

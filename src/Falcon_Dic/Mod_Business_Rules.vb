@@ -20,9 +20,24 @@ Namespace Global.Falcon_Dic
 
         Public Get_Criterion_Plot_Conjunct_Meterage_Situation_Installed_Construction As String
 
-        Public Get_Rule_Acess_Profile As Integer
+        ''' <summary>
+        ''' Regra de acesso do perfil de menu do usuário logado (coluna `regra` de `perfil_menu` no
+        ''' schema de domínio); sem perfil cadastrado, mantém a regra dada no login.
+        ''' </summary>
+        Public ReadOnly Property Get_Rule_Acess_Profile As Integer
+            Get
+                Dim lrst_Perfil As New ADODB.Recordset
+                If Clas_Main.Usuario.Menu_Profile > 0 AndAlso
+                   Clas_MySQL.Query_Consult_Param("SELECT `regra` FROM `" & Clas_Main.Integracao.BD_Dominio.Replace("`", "") & "`.`perfil_menu` WHERE `id` = ?", lrst_Perfil, True, Clas_Main.Usuario.Menu_Profile) AndAlso
+                   lrst_Perfil.RecordCount > 0 AndAlso Not IsDBNull(lrst_Perfil.Fields("regra").Value) Then
+                    Return CInt(lrst_Perfil.Fields("regra").Value)
+                End If
+                Return Clas_Main.Usuario.Rule
+            End Get
+        End Property
 
-        Public Message_Mov_Acess_Profile_Denied As String
+        ' Mensagem dos atalhos cujo item de menu o perfil do usuário não permite
+        Public Const Message_Mov_Acess_Profile_Denied As String = "Acesso negado: o seu perfil de acesso não permite esta operação."
 
         Public Function Valida_Material_Laudo(p1 As Long, p2 As Double) As Boolean
             Return Nothing

@@ -71,6 +71,12 @@ Namespace Global.Falcon_Sup
         ''' Encerra as operações da sessão antes de a conexão ser fechada.
         ''' </summary>
         Public Sub Finish_Operations()
+            ' Registra o fim da sessão do usuário como o seu último acesso
+            Try
+                Execute_Param("UPDATE `" & Clas_Main.Integracao.BD_Dominio.Replace("`", "") & "`.`usuarios` SET `ultimo_acesso` = NOW() WHERE `id` = ?", Clas_Main.Usuario.Id)
+            Catch ex As Exception
+                Log_Error("Finish_Operations", ex)
+            End Try
         End Sub
 
 #End Region
@@ -163,10 +169,32 @@ Namespace Global.Falcon_Sup
         End Sub
 
         ''' <summary>
-        ''' Aplica o script de atualização do banco de dados que estiver ao lado do executável.
+        ''' Aplica no schema o script de atualização do banco de dados que estiver ao lado do
+        ''' executável (File_Name), uma única vez: o hash do script aplicado fica na chave
+        ''' db_update.hash das configurações do schema. Retorna True quando aplicou o script.
         ''' </summary>
-        Public Function Update_Version_Database(p1 As String, p2 As String) As Boolean
-            Return Nothing
+        Public Function Update_Version_Database(ByVal File_Name As String, ByVal Schema As String) As Boolean
+            Dim lstr_Arquivo As String = IO.Path.Combine(Application.StartupPath, File_Name)
+            If Not IO.File.Exists(lstr_Arquivo) Then Return False
+
+            Dim lstr_Script As String = IO.File.ReadAllText(lstr_Arquivo)
+            If lstr_Script.Trim.Length = 0 Then Return False
+            Dim lstr_Hash As String
+            Using Sha As Security.Cryptography.SHA1 = Security.Cryptography.SHA1.Create()
+                lstr_Hash = BitConverter.ToString(Sha.ComputeHash(Text.Encoding.UTF8.GetBytes(lstr_Script))).Replace("-", "")
+            End Using
+            If CStr(Get_Config("db_update.hash", "", Schema, "configuracoes")) = lstr_Hash Then Return False
+
+            Try
+                Set_Default_Schema(Schema)
+                lcnn_Conexao.Execute(lstr_Script)
+                Set_Config("db_update.hash", lstr_Hash, Schema, "configuracoes")
+                Return True
+            Catch ex As Exception
+                Log_Error(File_Name, ex)
+                MessageBox.Show("Erro ao aplicar a atualização do banco de dados (" & File_Name & "): " & ex.Message, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End Try
         End Function
 
 #End Region
