@@ -1,9 +1,14 @@
 Namespace Global.Falcon_Cad
 
+    ''' <summary>
+    ''' Cadastro de Ponto de Iluminação: o cadastro genérico sobre a tabela Clas_Objetos.CO_Table_Ponto_Iluminacao. O mapa o abre
+    ''' com o critério do registro clicado ("id = n").
+    ''' </summary>
     Public Class Frm_Cadastro_Ponto_Iluminacao
-        Inherits System.Windows.Forms.Form
+        Inherits Frm_Cadastro
 
-        Public Sub New(p1 As Falcon_Dic.Clas_Forms.Call_Forms)
+        Public Sub New(ByVal Call_Form As Falcon_Dic.Clas_Forms.Call_Forms)
+            MyBase.New(Clas_Objetos.CO_Table_Ponto_Iluminacao, "Ponto de Iluminação", Call_Form)
         End Sub
     End Class
 

@@ -1,8 +1,20 @@
 Namespace Global.Falcon_Vei
 
+    ''' <summary>
+    ''' Cadastros do menu Veículos: o item clicado abre o cadastro da sua tabela (o nome do item sem
+    ''' "MenuVeiculos_", em minúsculas).
+    ''' </summary>
     Public Module Mod_Forms
 
-        Public Sub Call_Form(p1 As Falcon.FrmPrincipal, p2 As Object, p3 As Object, p4 As Object, p5 As String, p6 As String)
+        Public Sub Call_Form(ByVal Owner As Form, ByVal Sender As Object, ByVal Id As Double, ByVal Criterion_Owner As String,
+                             ByVal Method_Exclude_Form_List As String, ByVal Method_Add_Form_List As String)
+            Dim lcfm_Call_Form As Falcon_Dic.Clas_Forms.Call_Forms = Nothing
+
+            lcfm_Call_Form.Id = Id
+            lcfm_Call_Form.Criterion_Owner = Criterion_Owner
+            lcfm_Call_Form.Method_Exclude_Form_List = Method_Exclude_Form_List
+            lcfm_Call_Form.Method_Add_Form_List = Method_Add_Form_List
+            Call Falcon_Cad.Mod_Forms.Open_Form(Owner, Sender, lcfm_Call_Form, "menuveiculos_")
         End Sub
     End Module
 
