@@ -256,7 +256,7 @@ Public Class Frm_Filtro
     End Sub
     Private Sub Lvw_Table_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Lvw_Table.Click
         With sender
-            Me.Sts_Information_Tssl_Description.Text = .SelectedItems(0).SubItems(.Index).Text
+            Me.Sts_Information_Tssl_Description.Text = .SelectedItems(0).SubItems(Me.Lvw_Table_Chr_Column_Comment.Index).Text
         End With
     End Sub
     Private Sub Lvw_Table_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles Lvw_Table.DoubleClick
@@ -271,7 +271,7 @@ Public Class Frm_Filtro
             Me.iint_scale = CType(IIf(IsNumeric(.SubItems(Me.Lvw_Table_Chr_Numeric_Scale.Index).Text), .SubItems(Me.Lvw_Table_Chr_Numeric_Scale.Index).Text, -1), Integer)
             Me.Sts_Information_Tssl_Description.Text = .SubItems(Me.Lvw_Table_Chr_Column_Comment.Index).Text
             Me.Rule_Field_Value()
-            .Enabled = False
+            sender.Enabled = False
         End With
     End Sub
     ''' <summary>

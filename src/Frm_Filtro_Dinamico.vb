@@ -96,7 +96,8 @@ Public Class Frm_Filtro_Dinamico
         With New Frm_Filtro("Execute_Filter")
             .Table_Name = IIf(istr_view_name.Trim.Length = 0, istr_table_name, istr_view_name)
             .Table_Comment = istr_table_comment
-            If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            ' Frm_Filtro closes without setting DialogResult, so the saved filters are reloaded on any close.
+            If .ShowDialog(Me) <> Windows.Forms.DialogResult.None Then
                 Mod_Query.Load_Cnf_User_Filter(IIf(String.IsNullOrEmpty(istr_view_name), istr_table_name, istr_view_name), Me.Cbx_Filter)
             End If
         End With
@@ -129,7 +130,7 @@ Public Class Frm_Filtro_Dinamico
         ' Three tables use "D" and every other table uses "R". Indexes 0 and 1 of the returned
         ' array name the X and Y columns of the row.
         Select Case istr_table_name
-            Case Clas_Objetos.CO_Table_Ponto_Notavel, Clas_Objetos.CO_Table_Un_Consumidor, Clas_Objetos.CO_Table_Ponto_Iluminacao
+            Case Clas_Objetos.CO_Table_Ponto_Notavel.Replace("`", ""), Clas_Objetos.CO_Table_Un_Consumidor.Replace("`", ""), Clas_Objetos.CO_Table_Ponto_Iluminacao.Replace("`", "")
                 X_Y_Name = "D"
             Case Else
                 X_Y_Name = "R"

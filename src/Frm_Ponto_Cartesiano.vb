@@ -31,6 +31,8 @@ Public Class Frm_Ponto_Cartesiano
         '// Captura ícone do fomuário chamador
         If Me.Owner IsNot Nothing Then
             Me.Icon = Owner.Icon
+            '// Recebe as coordenadas marcadas no mapa (alfinete): Capture_NoX_NoY
+            Clas_Objetos.Captura_Form_Owner = Me
         End If
 
     End Sub
@@ -38,6 +40,7 @@ Public Class Frm_Ponto_Cartesiano
     '// Fechamento do Formulário
     Private Sub Frm_Ponto_Cartesiano_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
 
+        If Clas_Objetos.Captura_Form_Owner Is Me Then Clas_Objetos.Captura_Form_Owner = Nothing
         '// Direciona o foco para o Owner
         If Me.Owner IsNot Nothing Then
             Me.Owner.BringToFront()
@@ -112,9 +115,9 @@ Public Class Frm_Ponto_Cartesiano
             '// Define o Método de callback do Owner
             Clas_Objetos.Call_Method = Clas_Objetos.CO_Method_Call_Search_Ponto_Cartesiano
             '// Passa as coodenadas X e Y capturadas
-            Clas_Objetos.Captura_NoX = Double.Parse(Txt_NoX.Text)
-            ' Double.Parse uses the current culture and throws if the text is not a number.
-            Clas_Objetos.Captura_NoY = Double.Parse(Txt_NoY.Text)
+            Clas_Objetos.Captura_NoX = Double.Parse(IIf(IsNumeric(Txt_NoX.Text), Txt_NoX.Text, "0"))
+            ' Double.Parse uses the current culture; text that is not a number (or empty) counts as 0.
+            Clas_Objetos.Captura_NoY = Double.Parse(IIf(IsNumeric(Txt_NoY.Text), Txt_NoY.Text, "0"))
             '// Efetua o processamento no formulário chamador
             CallByName(Me.Owner, Clas_Objetos.CO_Method_Call_Search_Ponto_Cartesiano, CallType.Method)
         End If
