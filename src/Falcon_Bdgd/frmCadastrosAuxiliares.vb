@@ -1,9 +1,19 @@
 Namespace Global.Falcon_Bdgd
 
+    ''' <summary>
+    ''' Cadastro das tabelas auxiliares do BDGD: o cadastro genérico (Falcon_Cad.Frm_Cadastro) sobre
+    ''' a tabela recebida, com o título recebido.
+    ''' </summary>
     Public Class frmCadastrosAuxiliares
-        Inherits System.Windows.Forms.Form
+        Inherits Falcon_Cad.Frm_Cadastro
 
-        Public Sub New(p1 As String, p2 As String)
+        '''<summary>
+        ''' Construtor da Classe
+        ''' <param name="Titulo"> Título da janela</param>
+        ''' <param name="Tabela"> Tabela auxiliar editada</param>
+        '''</summary>
+        Public Sub New(ByVal Titulo As String, ByVal Tabela As String)
+            MyBase.New(Tabela, Titulo)
         End Sub
     End Class
 
