@@ -66,7 +66,7 @@ Namespace Global.AutoUpdate
                     If bolUsaProxy Then
                         strProxyHost = CStr(Clas_MySQL.Get_Config("proxy.host", "", "", "configuracoes"))
                         strProxyUsuario = CStr(Clas_MySQL.Get_Config("proxy.usuario", "", "", "configuracoes"))
-                        strProxySenha = CStr(Clas_MySQL.Get_Config("proxy.senha", "", "", "configuracoes"))
+                        strProxySenha = Clas_Main.Crypt(CStr(Clas_MySQL.Get_Config("proxy.senha", "", "", "configuracoes")))
                     End If
                 Else
                     strOrigemAtualizacao = IIf(strRemotePath Is Nothing, "", strRemotePath)
