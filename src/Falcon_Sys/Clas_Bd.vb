@@ -76,6 +76,30 @@ Namespace Global.Falcon_Sys
         End Sub
 
         ''' <summary>
+        ''' Preenche a lista com os registros da consulta (primeira coluna: código; segunda: texto).
+        ''' </summary>
+        Public Sub Bd_Fill_Combo(ByVal Cbx As ComboBox, ByVal Sql As String, ByVal ParamArray Valores() As Object)
+            Cbx.Items.Clear()
+            For Each Linha As DataRow In Bd_Get_Table(Sql, Valores).Rows
+                Cbx.Items.Add(New Clas_ComboBox_DDS(CDbl(Linha(0)), Linha(1).ToString))
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' Seleciona na lista o item do código dado (nenhum quando não existe).
+        ''' </summary>
+        Public Sub Bd_Select_Combo(ByVal Cbx As ComboBox, ByVal Id As Double)
+            Cbx.SelectedItem = Cbx.Items.Cast(Of Clas_ComboBox_DDS).FirstOrDefault(Function(Item) Item.Id = Id)
+        End Sub
+
+        ''' <summary>
+        ''' Código do item selecionado na lista (-1 sem seleção).
+        ''' </summary>
+        Public Function Bd_Combo_Id(ByVal Cbx As ComboBox) As Double
+            Return If(Cbx.SelectedItem Is Nothing, -1.0, CType(Cbx.SelectedItem, Clas_ComboBox_DDS).Id)
+        End Function
+
+        ''' <summary>
         ''' Nome de tabela ou coluna entre crases.
         ''' </summary>
         Public Function Bd_Name(ByVal Nome As String) As String
@@ -144,21 +168,26 @@ Namespace Global.Falcon_Sys
         ''' </summary>
         Public Function Bd_Run_Script(ByVal Arquivo As String) As Integer
             Dim lint_Comandos As Integer = 0
+            Dim lint_Linha As Integer = 0
             Dim lstb_Comando As New Text.StringBuilder
 
-            For Each Linha As String In IO.File.ReadLines(Arquivo)
-                If lstb_Comando.Length = 0 AndAlso (Linha.Trim.Length = 0 OrElse Linha.TrimStart.StartsWith("--")) Then Continue For
-                lstb_Comando.AppendLine(Linha)
-                If Linha.TrimEnd.EndsWith(";") Then
-                    Clas_MySQL.Execute_Param(lstb_Comando.ToString)
-                    lstb_Comando.Clear()
-                    lint_Comandos += 1
-                End If
-            Next
-            If lstb_Comando.ToString.Trim.Length > 0 Then
-                Clas_MySQL.Execute_Param(lstb_Comando.ToString)
-                lint_Comandos += 1
-            End If
+            Try
+                For Each Linha As String In IO.File.ReadLines(Arquivo).Concat({";"})
+                    lint_Linha += 1
+                    If lstb_Comando.Length = 0 AndAlso (Linha.Trim.Length = 0 OrElse Linha.TrimStart.StartsWith("--") OrElse Linha.Trim = ";") Then Continue For
+                    lstb_Comando.AppendLine(Linha)
+                    If Linha.TrimEnd.EndsWith(";") Then
+                        Clas_MySQL.Execute_Param(lstb_Comando.ToString)
+                        lstb_Comando.Clear()
+                        lint_Comandos += 1
+                    End If
+                Next
+            Catch ex As Exception
+                Throw New Exception("Linha " & lint_Linha & ": " & ex.Message, ex)
+            Finally
+                ' O backup desliga a verificação das chaves estrangeiras enquanto recria as tabelas
+                Clas_MySQL.Execute_Param("SET FOREIGN_KEY_CHECKS = 1")
+            End Try
 
             Return lint_Comandos
         End Function
