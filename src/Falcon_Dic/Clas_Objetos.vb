@@ -25,16 +25,41 @@ Namespace Global.Falcon_Dic
 
         Public Const CO_Table_Segmento_Condutor As String = "`segmento_condutor`"
 
-        Public Function Get_Total_Length(p1 As Long, p2 As Integer, p3 As Integer, p4 As Double) As Double
-            Return Nothing
+        ''' <summary>
+        ''' Comprimento total de condutor do trecho (m): o comprimento vezes o número de fios; sem
+        ''' Qt_Fios, as fases mais o neutro quando o condutor Id_Segmento_Condutor tem fator de neutro.
+        ''' </summary>
+        Public Function Get_Total_Length(ByVal Id_Segmento_Condutor As Long, ByVal Qt_Fios As Integer, ByVal Qt_Fases As Integer, ByVal Vl_Comprimento As Double) As Double
+            If Qt_Fios <= 0 Then
+                Qt_Fios = Qt_Fases + IIf(Get_Factor_Conductor(Id_Segmento_Condutor, "vl_fator_conversao_neutro") > 0, 1, 0)
+            End If
+            Return Math.Round(Vl_Comprimento * Qt_Fios, 2)
         End Function
 
-        Public Function Get_Kilo_Conductor_Phase(p1 As Long, p2 As Integer, p3 As Double, p4 As Double) As Double
-            Return Nothing
+        ''' <summary>
+        ''' Peso (kg) dos fios fase: comprimento x fases x fator (kg/m); fator 0 usa o do condutor.
+        ''' </summary>
+        Public Function Get_Kilo_Conductor_Phase(ByVal Id_Segmento_Condutor As Long, ByVal Qt_Fases As Integer, ByVal Vl_Fator_Fase As Double, ByVal Vl_Comprimento As Double) As Double
+            If Vl_Fator_Fase = 0 Then Vl_Fator_Fase = Get_Factor_Conductor(Id_Segmento_Condutor, "vl_fator_conversao_fase")
+            Return Math.Round(Vl_Comprimento * Qt_Fases * Vl_Fator_Fase, 3)
         End Function
 
-        Public Function Get_Kilo_Conductor_Neutral(p1 As Long, p2 As Double, p3 As Double) As Double
-            Return Nothing
+        ''' <summary>
+        ''' Peso (kg) do fio neutro: comprimento x fator (kg/m); fator 0 usa o do condutor.
+        ''' </summary>
+        Public Function Get_Kilo_Conductor_Neutral(ByVal Id_Segmento_Condutor As Long, ByVal Vl_Fator_Neutro As Double, ByVal Vl_Comprimento As Double) As Double
+            If Vl_Fator_Neutro = 0 Then Vl_Fator_Neutro = Get_Factor_Conductor(Id_Segmento_Condutor, "vl_fator_conversao_neutro")
+            Return Math.Round(Vl_Comprimento * Vl_Fator_Neutro, 3)
+        End Function
+
+        ''' <summary>Fator de conversão (kg/m) do condutor: coluna Column de segmento_condutor; 0 sem condutor.</summary>
+        Private Function Get_Factor_Conductor(ByVal Id_Segmento_Condutor As Long, ByVal Column As String) As Double
+            Dim lrst_Condutor As New ADODB.Recordset
+            If Id_Segmento_Condutor > 0 AndAlso Clas_MySQL.Query_Consult_Param("SELECT `" & Column & "` FROM " & CO_Table_Segmento_Condutor & " WHERE `id` = ?", lrst_Condutor, False, Id_Segmento_Condutor) _
+               AndAlso lrst_Condutor.RecordCount > 0 AndAlso Not IsDBNull(lrst_Condutor.Fields(0).Value) Then
+                Return CDbl(lrst_Condutor.Fields(0).Value)
+            End If
+            Return 0
         End Function
 
         Public Const CO_Table_Ponto_Notavel As String = "`ponto_notavel`"

@@ -39,17 +39,62 @@ Namespace Global.Falcon_Dic
         ' Mensagem dos atalhos cujo item de menu o perfil do usuário não permite
         Public Const Message_Mov_Acess_Profile_Denied As String = "Acesso negado: o seu perfil de acesso não permite esta operação."
 
-        Public Function Valida_Material_Laudo(p1 As Long, p2 As Double) As Boolean
-            Return Nothing
+#Region "Laudo técnico"
+
+        ''' <summary>
+        ''' Verdadeiro quando o material (código do almoxarifado) consta do laudo do almoxarifado.
+        ''' </summary>
+        Public Function Valida_Material_Laudo(ByVal Id_Laudo_Almox As Long, ByVal Id_Material_Almox As Double) As Boolean
+            Dim lrst_Material As New ADODB.Recordset
+            Return Clas_MySQL.Query_Consult_Param("SELECT 1 FROM `laudo_almox_material` WHERE `id_laudo_almox` = ? AND `id_material_almox` = ?",
+                                                  lrst_Material, True, Id_Laudo_Almox, Id_Material_Almox) AndAlso lrst_Material.RecordCount > 0
         End Function
 
-        Public Function Valida_Qtde_Material_Laudo(p1 As Long, p2 As Double, p3 As Double) As Boolean
-            Return Nothing
+        ''' <summary>
+        ''' Verdadeiro quando a quantidade do material no laudo do almoxarifado é igual à informada
+        ''' (ao centímetro / grama: duas casas).
+        ''' </summary>
+        Public Function Valida_Qtde_Material_Laudo(ByVal Id_Laudo_Almox As Long, ByVal Id_Material_Almox As Double, ByVal Quantidade As Double) As Boolean
+            Dim lrst_Material As New ADODB.Recordset
+            If Clas_MySQL.Query_Consult_Param("SELECT SUM(`quantidade`) FROM `laudo_almox_material` WHERE `id_laudo_almox` = ? AND `id_material_almox` = ?",
+                                              lrst_Material, True, Id_Laudo_Almox, Id_Material_Almox) AndAlso Not IsDBNull(lrst_Material.Fields(0).Value) Then
+                Return Math.Round(CDbl(lrst_Material.Fields(0).Value), 2) = Math.Round(Quantidade, 2)
+            End If
+            Return False
         End Function
 
-        Public Function Insert_Laudo_Tecnico(p1 As Date, p2 As Double, p3 As Long, p4 As String, p5 As String, p6 As String, p7 As Date, p8 As Long, p9 As String, p10 As Date, p11 As Double(), p12 As String(), p13 As Double, p14 As Integer, p15 As Double, p16 As Double, p17 As Double, p18 As Double, p19 As Double, p20 As String, p21 As Boolean) As Long
-            Return Nothing
+        ''' <summary>
+        ''' Grava o laudo técnico de uma movimentação (tabela laudo) e os seus materiais (laudo_material:
+        ''' um por código maior que zero, com a descrição de mesma posição) e devolve o id do laudo.
+        ''' Tipo_Laudo: 1 instalado, 2 removido.
+        ''' </summary>
+        Public Function Insert_Laudo_Tecnico(ByVal Dt_Laudo As Date, ByVal Id_Colaborador As Double, ByVal Id_Laudo_Almox As Long, ByVal Ds_Laudo_Almox As String,
+                                             ByVal Texto As String, ByVal Validacao As String, ByVal Dt_Cadastro As Date, ByVal Id_Usuario As Long,
+                                             ByVal Ds_Usuario As String, ByVal Data_Hora_Usuario As Date, ByVal Id_Materiais As Double(), ByVal Ds_Materiais As String(),
+                                             ByVal Tipo_Laudo As Double, ByVal Qt_Fios As Integer, ByVal Quantidade As Double, ByVal Quantidade_Total As Double,
+                                             ByVal Quantidade_Extra As Double, ByVal Kg_Fase As Double, ByVal Kg_Neutro As Double, ByVal Nr_Serie As String,
+                                             ByVal Existe_Validacao As Boolean) As Long
+            Dim lrst_Id As New ADODB.Recordset
+            Dim llng_Id As Long = 0
+
+            Clas_MySQL.Execute_Param("INSERT INTO `laudo` (`descricao`, `dt_laudo`, `id_tipo_laudo`, `id_colaborador`, `id_laudo_almox`, `ds_laudo_almox`, `texto`, `validacao`, " &
+                                     "`existe_validacao`, `nr_serie`, `qt_fios`, `vl_quantidade`, `vl_quantidade_total`, `vl_quantidade_extra`, `vl_total_kg_fase`, " &
+                                     "`vl_total_kg_neutro`, `dt_cadastro`, `id_usuario`, `ds_usuario`, `data_hora_usuario`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                                     Left(If(Texto, ""), 120), Dt_Laudo, Tipo_Laudo, Id_Colaborador, Id_Laudo_Almox, Ds_Laudo_Almox, Texto, Validacao,
+                                     Existe_Validacao, Nr_Serie, Qt_Fios, Quantidade, Quantidade_Total, Quantidade_Extra, Kg_Fase,
+                                     Kg_Neutro, Dt_Cadastro, Id_Usuario, Ds_Usuario, Data_Hora_Usuario)
+            If Clas_MySQL.Query_Consult("SELECT LAST_INSERT_ID()", lrst_Id, True) Then llng_Id = CLng(lrst_Id.Fields(0).Value)
+
+            For i As Integer = 0 To Id_Materiais.Length - 1
+                If Id_Materiais(i) > 0 Then
+                    Clas_MySQL.Execute_Param("INSERT INTO `laudo_material` (`id_laudo`, `id_material_almox`, `ds_material_almox`) VALUES (?, ?, ?)",
+                                             llng_Id, Id_Materiais(i), IIf(i < Ds_Materiais.Length, Ds_Materiais(i), ""))
+                End If
+            Next
+            Return llng_Id
         End Function
+
+#End Region
     End Module
 
 End Namespace
