@@ -48,7 +48,8 @@ INSERT INTO `permissao_menu_det` (`id_sistema`, `id_permissao`, `id_detalhe`, `n
   (1, 1, 6, 'MenuFerramentas_Sql_Commander', 0),
   (1, 1, 7, 'MenuFerramentas_BancoDeDados', 0),
   (1, 1, 8, 'MenuFerramentas_FazerBackupBancoDados', 0),
-  (1, 1, 9, 'MenuMapa', 1);
+  (1, 1, 9, 'MenuMapa', 1),
+  (1, 1, 10, 'MenuCadastros_Subestacao', 0);
 
 DROP TABLE IF EXISTS `regionais`;
 CREATE TABLE `regionais` (

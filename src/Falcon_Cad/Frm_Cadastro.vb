@@ -53,6 +53,7 @@ Namespace Global.Falcon_Cad
 
             Tsp_Barra_Opcoes.Items.AddRange(New ToolStripItem() {Tsp_Barra_Opcoes_Tsb_Novo, Tsp_Barra_Opcoes_Tsb_Salvar, Tsp_Barra_Opcoes_Tsb_Excluir,
                                                                   New ToolStripSeparator, Tsp_Barra_Opcoes_Tst_Pesquisa, Tsp_Barra_Opcoes_Tsb_Pesquisar})
+            Tsp_Barra_Opcoes_Tst_Pesquisa.Size = New Size(180, 25)
             With Dgv_Registros
                 .Dock = DockStyle.Fill
                 .AllowUserToAddRows = False
@@ -226,6 +227,7 @@ Namespace Global.Falcon_Cad
             idtb_Dados.AcceptChanges()
 
             Dgv_Registros.DataSource = idtb_Dados
+            Dgv_Registros.AutoSizeColumnsMode = If(idtb_Dados.Columns.Count <= 5, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.AllCells)
             For Each ldgc_Coluna As DataGridViewColumn In Dgv_Registros.Columns
                 Dim lobj_Comentario As Object = Mod_Structure_Table.Get_Column_Comment(istr_Table, ldgc_Coluna.DataPropertyName, "")
                 If lobj_Comentario IsNot Nothing AndAlso Not IsDBNull(lobj_Comentario) AndAlso CStr(lobj_Comentario).Trim.Length > 0 Then
@@ -304,6 +306,8 @@ Namespace Global.Falcon_Cad
         Public Function Excluir() As Boolean
             Dim ldtr_Linha As DataRow = Registro_Atual
             If Not Clas_Main.Usuario.Rule_Delete OrElse ldtr_Linha Is Nothing Then Return False
+            Dgv_Registros.EndEdit()
+            Me.BindingContext(idtb_Dados).EndCurrentEdit()
 
             Try
                 If ldtr_Linha.RowState <> DataRowState.Added Then
