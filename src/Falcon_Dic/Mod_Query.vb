@@ -59,7 +59,20 @@ Namespace Global.Falcon_Dic
 
 #End Region
 
+        ''' <summary>
+        ''' Carrega em User_Table a aparência do mapa gravada pelo usuário logado (cnf_user_dsh, uma
+        ''' coluna por campo de Clas_Cnf_User_Dsh); sem linha gravada, User_Table fica com Id 0.
+        ''' </summary>
         Public Sub Load_Cnf_User_Dsh()
+            Dim ldtt_Dsh As DataTable = Load_Table_Rows("SELECT * FROM `cnf_user_dsh` WHERE `id_user` = ?", Clas_Main.Usuario.Id)
+            User_Table = New Falcon_Dic.Clas_Cnf_User_Dsh
+            If ldtt_Dsh.Rows.Count = 0 Then Exit Sub
+            For Each lfld_Campo As Reflection.FieldInfo In GetType(Falcon_Dic.Clas_Cnf_User_Dsh).GetFields()
+                If ldtt_Dsh.Columns.Contains(lfld_Campo.Name) AndAlso Not IsDBNull(ldtt_Dsh.Rows(0)(lfld_Campo.Name)) Then
+                    Dim lobj_Valor As Object = ldtt_Dsh.Rows(0)(lfld_Campo.Name)
+                    lfld_Campo.SetValue(User_Table, If(lfld_Campo.FieldType Is GetType(Object), lobj_Valor, Convert.ChangeType(lobj_Valor, lfld_Campo.FieldType)))
+                End If
+            Next
         End Sub
 
         Public Sub Save_Cnf_User_Dsh()
