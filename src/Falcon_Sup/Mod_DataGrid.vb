@@ -61,6 +61,7 @@ Namespace Global.Falcon_Sup
             Loop
             lrst_Dados.Close()
 
+            ldgv_Grid.DataSource = Nothing
             ldgv_Grid.DataSource = ldtt_Dados
             Set_Status(Status, ldtt_Dados.Rows.Count, ldtt_Dados.Rows.Count, ldtt_Dados.Rows.Count & " registro(s) encontrado(s)")
         End Sub
