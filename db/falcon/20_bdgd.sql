@@ -102,3 +102,16 @@ CREATE TABLE `tabela_dda` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY COMMENT 
 
 -- Relação entre tabelas (Manutenção > Conversão): tabela/campo de origem para tabela/campo de destino.
 CREATE TABLE `relacao_tabelas` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY COMMENT 'Id', `tabela_origem` VARCHAR(64) NOT NULL DEFAULT '' COMMENT 'Tabela de Origem', `campo_origem` VARCHAR(64) NOT NULL DEFAULT '' COMMENT 'Campo de Origem', `tabela_destino` VARCHAR(64) NOT NULL DEFAULT '' COMMENT 'Tabela de Destino', `campo_destino` VARCHAR(64) NOT NULL DEFAULT '' COMMENT 'Campo de Destino');
+
+-- Saldo de equipamentos (Relatórios > Saldos): a situação de cada equipamento (tabelas de 10_cadastros.sql).
+ALTER TABLE `eq_transformador` ADD `id_situacao_eq_transformador` INT NULL COMMENT 'Situação';
+ALTER TABLE `eq_seccionador` ADD `id_situacao_eq_seccionador` INT NULL COMMENT 'Situação';
+ALTER TABLE `eq_regulador` ADD `id_situacao_eq_regulador` INT NULL COMMENT 'Situação';
+ALTER TABLE `eq_compensador_reativo` ADD `id_situacao_eq_compensador_reativo` INT NULL COMMENT 'Situação';
+ALTER TABLE `eq_medidor` ADD `id_situacao_eq_medidor` INT NULL COMMENT 'Situação';
+INSERT INTO `situacao_eq_transformador` (`descricao`) VALUES ('Em estoque'), ('Instalado'), ('Em manutenção');
+INSERT INTO `situacao_eq_seccionador` (`descricao`) VALUES ('Em estoque'), ('Instalado'), ('Em manutenção');
+INSERT INTO `situacao_eq_regulador` (`descricao`) VALUES ('Em estoque'), ('Instalado'), ('Em manutenção');
+INSERT INTO `situacao_eq_compensador_reativo` (`descricao`) VALUES ('Em estoque'), ('Instalado'), ('Em manutenção');
+INSERT INTO `situacao_eq_medidor` (`descricao`) VALUES ('Em estoque'), ('Instalado'), ('Em manutenção');
+INSERT INTO `eq_transformador` (`descricao`, `id_situacao_eq_transformador`) VALUES ('Transformador 45 kVA', 1), ('Transformador 75 kVA', 2), ('Transformador 112,5 kVA', 2);
