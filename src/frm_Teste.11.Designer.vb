@@ -185,13 +185,12 @@ Partial Class frm_Teste
         Me.btn_DePara_Estrutura_Altura = Botao("btn_DePara_Estrutura_Altura", "Estrutura Altura")
         Me.btn_DePara_Estrutura_Esforco = Botao("btn_DePara_Estrutura_Esforco", "Estrutura Esforço")
         Me.btn_DePara_Tipo_Ponto_Notavel = Botao("btn_DePara_Tipo_Ponto_Notavel", "Tipo Ponto Notável")
-        Me.gbx_Importacao_Direta = Grupo("gbx_Importacao_Direta", "Importação Direta", Me.btn_Converte_Interrupcao_Assimetrica, Me.btn_Converte_Fabricante, Me.btn_Converte_Seccionador, Me.btn_Converte_Condutores, Me.btn_Converte_Ponto_Notavel, Me.btn_Converte_Logradouros)
-        Me.gbx_Outros = Grupo("gbx_Outros", "Outros", Me.btn_DePara_Tipo_Fase_Conexao, Me.btn_DePara_Proprietario, Me.btn_DePara_Tipo_Corrente, Me.btn_DePara_Tipo_Unidade, Me.btn_DePara_Tipo_Classe_Tensao)
-        Me.gbx_Seccionador = Grupo("gbx_Seccionador", "Seccionador", Me.btn_DePara_Tipo_Seccionador, Me.btn_DePara_Tipo_Eq_Seccionador, Me.btn_DePara_Tipo_Local_Eq_Seccionador, Me.btn_DePara_Tipo_Meio_Isolante, Me.btn_DePara_Tipo_Capacidade_Elo_Fusivel)
-        Me.gbx_Condutor = Grupo("gbx_Condutor", "Condutor", Me.btn_DePara_Condutor_Geometria, Me.btn_DePara_Condutor_Bitola, Me.btn_DePara_Condutor_Formacao, Me.btn_DePara_Condutor_Material, Me.btn_DePara_Condutor_Isolacao)
-        Me.gbx_Ponto_Notavel = Grupo("gbx_Ponto_Notavel", "Ponto Notável", Me.btn_DePara_Estrutura_Tipo, Me.btn_DePara_Estrutura_Material, Me.btn_DePara_Estrutura_Altura, Me.btn_DePara_Estrutura_Esforco, Me.btn_DePara_Tipo_Ponto_Notavel)
-        Me.gbx_Relacao_Tabelas = Grupo("gbx_Relacao_Tabelas", "Relação de Tabelas (De-Para)", Me.gbx_Outros, Me.gbx_Seccionador, Me.gbx_Condutor, Me.gbx_Ponto_Notavel)
-        CType(Me.gbx_Relacao_Tabelas.Controls(0), FlowLayoutPanel).FlowDirection = FlowDirection.LeftToRight
+        Me.gbx_Importacao_Direta = Grupo("gbx_Importacao_Direta", "Importação Direta", FlowDirection.TopDown, Me.btn_Converte_Interrupcao_Assimetrica, Me.btn_Converte_Fabricante, Me.btn_Converte_Seccionador, Me.btn_Converte_Condutores, Me.btn_Converte_Ponto_Notavel, Me.btn_Converte_Logradouros)
+        Me.gbx_Outros = Grupo("gbx_Outros", "Outros", FlowDirection.TopDown, Me.btn_DePara_Tipo_Fase_Conexao, Me.btn_DePara_Proprietario, Me.btn_DePara_Tipo_Corrente, Me.btn_DePara_Tipo_Unidade, Me.btn_DePara_Tipo_Classe_Tensao)
+        Me.gbx_Seccionador = Grupo("gbx_Seccionador", "Seccionador", FlowDirection.TopDown, Me.btn_DePara_Tipo_Seccionador, Me.btn_DePara_Tipo_Eq_Seccionador, Me.btn_DePara_Tipo_Local_Eq_Seccionador, Me.btn_DePara_Tipo_Meio_Isolante, Me.btn_DePara_Tipo_Capacidade_Elo_Fusivel)
+        Me.gbx_Condutor = Grupo("gbx_Condutor", "Condutor", FlowDirection.TopDown, Me.btn_DePara_Condutor_Geometria, Me.btn_DePara_Condutor_Bitola, Me.btn_DePara_Condutor_Formacao, Me.btn_DePara_Condutor_Material, Me.btn_DePara_Condutor_Isolacao)
+        Me.gbx_Ponto_Notavel = Grupo("gbx_Ponto_Notavel", "Ponto Notável", FlowDirection.TopDown, Me.btn_DePara_Estrutura_Tipo, Me.btn_DePara_Estrutura_Material, Me.btn_DePara_Estrutura_Altura, Me.btn_DePara_Estrutura_Esforco, Me.btn_DePara_Tipo_Ponto_Notavel)
+        Me.gbx_Relacao_Tabelas = Grupo("gbx_Relacao_Tabelas", "Relação de Tabelas (De-Para)", FlowDirection.LeftToRight, Me.gbx_Outros, Me.gbx_Seccionador, Me.gbx_Condutor, Me.gbx_Ponto_Notavel)
 
         '
         ' Painel principal: os controles em fluxo, uma quebra ao fim de cada grupo de linhas
@@ -249,12 +248,13 @@ Partial Class frm_Teste
         Return New ToolStripSeparator With {.Name = Nome}
     End Function
 
-    ''' <summary>Caixa de grupo com os controles um abaixo do outro, do tamanho do conteúdo.</summary>
-    Private Function Grupo(ByVal Nome As String, ByVal Texto As String, ByVal ParamArray Controles() As Control) As GroupBox
-        Dim lflp_Grupo As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .AutoSize = True}
-        Dim lgbx_Grupo As New GroupBox With {.Name = Nome, .Text = Texto, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
+    ''' <summary>Caixa de grupo com os controles em fila (um abaixo do outro ou lado a lado), do tamanho do conteúdo.</summary>
+    Private Function Grupo(ByVal Nome As String, ByVal Texto As String, ByVal Direcao As FlowDirection, ByVal ParamArray Controles() As Control) As GroupBox
+        Dim lflp_Grupo As New FlowLayoutPanel With {.Location = New Point(6, 18), .FlowDirection = Direcao, .WrapContents = False, .AutoSize = True}
+        Dim lgbx_Grupo As New GroupBox With {.Name = Nome, .Text = Texto}
         lflp_Grupo.Controls.AddRange(Controles)
         lgbx_Grupo.Controls.Add(lflp_Grupo)
+        lgbx_Grupo.Size = lflp_Grupo.PreferredSize + New Size(12, 24)
         Return lgbx_Grupo
     End Function
 

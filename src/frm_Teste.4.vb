@@ -25,7 +25,7 @@ Partial Public Class frm_Teste
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim str_xml = System.IO.File.ReadAllText(
-            "D:\NSS\WELDAVIK\Falcon.Net\Falcon\bin\Debug" +
+            My.Application.Info.DirectoryPath +
             "\Svg\Aço Circular.svg")
         Dim aux = str_xml
         aux = Replace(Replace(str_xml, "width=""600""", "width=""100"""), "height=""600""",

@@ -44,8 +44,8 @@ Partial Public Class frm_Teste
                                 Qt_Fases = IIf(IsDBNull(Tb.Fields("qt_fases").Value), 0, Tb.Fields("qt_fases").Value)
                                 Vl_Comprimento = IIf(IsDBNull(Tb.Fields("vl_comprimento").Value), 0, Tb.Fields("vl_comprimento").Value)
 
-                                Vl_Fator_Kg_Fase = Get_Value_Field_Table("`vl_fator_conversao_fase`", CO_Table_Segmento_Condutor, "`id` = " & Celula, 0, Integracao.BD_Falcon, False, False)
-                                Vl_Fator_Kg_Neutro = Get_Value_Field_Table("`vl_fator_conversao_neutro`", CO_Table_Segmento_Condutor, "`id` = " & Celula, 0, Integracao.BD_Falcon, False, False)
+                                Vl_Fator_Kg_Fase = Get_Value_Field_Table("`vl_fator_conversao_fase`", CO_Table_Segmento_Condutor, "`id` = " & Id_Segmento_Condutor, 0, Integracao.BD_Falcon, False, False)
+                                Vl_Fator_Kg_Neutro = Get_Value_Field_Table("`vl_fator_conversao_neutro`", CO_Table_Segmento_Condutor, "`id` = " & Id_Segmento_Condutor, 0, Integracao.BD_Falcon, False, False)
 
                                 Vl_Total_Comprimento = Get_Total_Length(Id_Segmento_Condutor, Qt_Fios, Qt_Fases, Vl_Comprimento)
 

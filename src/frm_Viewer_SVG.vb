@@ -55,7 +55,7 @@ Public Class frm_Viewer_SVG
         WebBrowser1.Name = "WebBrowser1"
         WebBrowser1.Size = New Size(500, 500)
         WebBrowser1.ScrollBarsEnabled = False
-        WebBrowser1.Url = New Uri(String.Format("D:\SELTEZA\DDS\Falcon.Net\Falcon\bin\Debug\Svg\poste.svg"))
+        WebBrowser1.Url = New Uri(IO.Path.Combine(My.Application.Info.DirectoryPath, "Svg", "poste.svg"))
 
         WebBrowser1.Visible = False
         ' 

@@ -27,13 +27,14 @@ Namespace Global.Falcon_Sup
 
         ''' <summary>
         ''' Mostra, numa janela sobre Owner, as linhas de auditoria do registro Id da tabela Table
-        ''' (schema de auditoria da regional, &lt;schema&gt;_audit), com o critério extra Criterion.
+        ''' (schema de auditoria da regional, &lt;schema&gt;_audit, criado por Frm_Create_Tables_Audit), com
+        ''' o critério extra Criterion, na ordem em que foram gravadas.
         ''' </summary>
         Public Sub Visualize_Audit(ByVal Owner As Form, ByVal Table As String, ByVal Id As Integer, ByVal Criterion As String)
             Dim Rst As New ADODB.Recordset
             Dim Dados As New DataTable
             Dim Sql As String = "SELECT * FROM `" & (Clas_Main.Integracao.BD_Falcon & "_audit").Replace("`", "") & "`.`" & Table.Replace("`", "") & "` WHERE `id` = ?" &
-                IIf(String.IsNullOrEmpty(Criterion), "", " AND " & Criterion)
+                IIf(String.IsNullOrEmpty(Criterion), "", " AND " & Criterion) & " ORDER BY `audit_id`"
 
             If Not Clas_MySQL.Query_Consult_Param(Sql, Rst, False, Id) OrElse Rst.RecordCount = 0 Then
                 MessageBox.Show("Não há auditoria para este registro.", Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Information)
