@@ -1,10 +1,44 @@
 Namespace Global.Falcon_Ger
 
+    ''' <summary>
+    ''' Físico da rede: quantidade de subestações, alimentadores, segmentos, ramais, postes e unidades
+    ''' e a extensão das redes de média e baixa tensão e dos ramais (km, da soma dos comprimentos em
+    ''' metros), lidas das tabelas da rede ao abrir e a cada Atualizar.
+    ''' </summary>
     Public Class Frm_Gerencial_Fisico
-        Inherits System.Windows.Forms.Form
+        Inherits Falcon_Sys.Frm_Base_Tabela
 
-        Public Sub New(p1 As String)
+        ' Itens: título, a extensão (km) quando o item a tem, e a tabela
+        Private Shared ReadOnly istr_Itens(,) As String = {
+            {"Subestações", "NULL", "subestacao"},
+            {"Alimentadores", "NULL", "alimentador"},
+            {"Segmentos de Média Tensão", "ROUND(COALESCE(SUM(`vl_comprimento`), 0) / 1000, 3)", "segmento_media_tensao"},
+            {"Segmentos de Baixa Tensão", "ROUND(COALESCE(SUM(`vl_comprimento`), 0) / 1000, 3)", "segmento_baixa_tensao"},
+            {"Ramais de Ligação", "ROUND(COALESCE(SUM(`vl_comprimento`), 0) / 1000, 3)", "ramal_ligacao"},
+            {"Postes (Pontos Notáveis)", "NULL", "ponto_notavel"},
+            {"Unidades Transformadoras", "NULL", "un_transformador"},
+            {"Unidades Seccionadoras", "NULL", "un_seccionador"},
+            {"Unidades Reguladoras", "NULL", "un_regulador"},
+            {"Unidades Compensadoras de Reativo", "NULL", "un_compensador_reativo"},
+            {"Unidades Consumidoras", "NULL", "un_consumidor"},
+            {"Pontos de Iluminação", "NULL", "ponto_iluminacao"}}
+
+        '''<summary>
+        ''' Construtor da Classe
+        ''' <param name="Method_Exclude_Form_List"> Método do dono que retira a janela da lista de janelas abertas</param>
+        '''</summary>
+        Public Sub New(ByVal Method_Exclude_Form_List As String)
+            MyBase.New("Gerencial - Físico da Rede", Method_Exclude_Form_List, Get_Sql())
         End Sub
+
+        Private Shared Function Get_Sql() As String
+            Dim lstr_Partes As New List(Of String)
+            For i As Integer = 0 To istr_Itens.GetUpperBound(0)
+                lstr_Partes.Add("SELECT '" & istr_Itens(i, 0) & "' AS `Item`, COUNT(*) AS `Quantidade`, " & istr_Itens(i, 1) & " AS `Extensão (km)` FROM `" & istr_Itens(i, 2) & "`")
+            Next
+            Return String.Join(" UNION ALL ", lstr_Partes)
+        End Function
+
     End Class
 
 End Namespace
