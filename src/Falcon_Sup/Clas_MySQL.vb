@@ -36,7 +36,7 @@ Namespace Global.Falcon_Sup
             Dim Str_Conexao As String
 
             Str_Conexao = "Server=" & Host_Name & ";Port=" & Port_Number & ";User ID=" & CStr(User_Name) & ";Password=" & CStr(PassWord) & ";" &
-                          "Character Set=utf8mb4;Allow User Variables=True;Allow Zero DateTime=True;Convert Zero DateTime=True;Connection Timeout=10;Pooling=False"
+                          "Character Set=utf8mb4;Allow User Variables=True;Convert Zero DateTime=True;Connection Timeout=10;Pooling=False"
             If Not String.IsNullOrEmpty(Schema_Name) Then
                 Str_Conexao &= ";Database=" & Schema_Name
             End If
