@@ -24,8 +24,8 @@ Namespace Global.Falcon_Cad
         Friend WithEvents Tsp_Barra_Opcoes_Tsb_Novo As New ToolStripButton("Novo")
         Friend WithEvents Tsp_Barra_Opcoes_Tsb_Salvar As New ToolStripButton("Salvar")
         Friend WithEvents Tsp_Barra_Opcoes_Tsb_Excluir As New ToolStripButton("Excluir")
-        Friend WithEvents Tsp_Barra_Opcoes_Tst_Pesquisa As New ToolStripTextBox
         Friend WithEvents Tsp_Barra_Opcoes_Tsb_Pesquisar As New ToolStripButton("Pesquisar")
+        Friend WithEvents Txt_Pesquisa As New TextBox
         Friend WithEvents Dgv_Registros As New DataGridView
 
 #End Region
@@ -52,8 +52,8 @@ Namespace Global.Falcon_Cad
             Me.KeyPreview = True
 
             Tsp_Barra_Opcoes.Items.AddRange(New ToolStripItem() {Tsp_Barra_Opcoes_Tsb_Novo, Tsp_Barra_Opcoes_Tsb_Salvar, Tsp_Barra_Opcoes_Tsb_Excluir,
-                                                                  New ToolStripSeparator, Tsp_Barra_Opcoes_Tst_Pesquisa, Tsp_Barra_Opcoes_Tsb_Pesquisar})
-            Tsp_Barra_Opcoes_Tst_Pesquisa.Size = New Size(180, 25)
+                                                                  New ToolStripSeparator, Tsp_Barra_Opcoes_Tsb_Pesquisar})
+            Txt_Pesquisa.Dock = DockStyle.Top
             With Dgv_Registros
                 .Dock = DockStyle.Fill
                 .AllowUserToAddRows = False
@@ -62,6 +62,7 @@ Namespace Global.Falcon_Cad
                 .MultiSelect = False
             End With
             Me.Controls.Add(Dgv_Registros)
+            Me.Controls.Add(Txt_Pesquisa)
             Me.Controls.Add(Tsp_Barra_Opcoes)
         End Sub
 
@@ -114,7 +115,7 @@ Namespace Global.Falcon_Cad
             Tsp_Barra_Opcoes_Tsb_Novo.Enabled = Clas_Main.Usuario.Rule_New
             Tsp_Barra_Opcoes_Tsb_Salvar.Enabled = Clas_Main.Usuario.Rule_Save
             Tsp_Barra_Opcoes_Tsb_Excluir.Enabled = Clas_Main.Usuario.Rule_Delete
-            Tsp_Barra_Opcoes_Tst_Pesquisa.Enabled = Clas_Main.Usuario.Rule_Search
+            Txt_Pesquisa.Enabled = Clas_Main.Usuario.Rule_Search
             Tsp_Barra_Opcoes_Tsb_Pesquisar.Enabled = Clas_Main.Usuario.Rule_Search
             Dgv_Registros.ReadOnly = Not Clas_Main.Usuario.Rule_Save
 
@@ -151,10 +152,10 @@ Namespace Global.Falcon_Cad
         End Sub
 
         Private Sub Tsp_Barra_Opcoes_Tsb_Pesquisar_Click(sender As Object, e As EventArgs) Handles Tsp_Barra_Opcoes_Tsb_Pesquisar.Click
-            Call Carregar(Tsp_Barra_Opcoes_Tst_Pesquisa.Text)
+            Call Carregar(Txt_Pesquisa.Text)
         End Sub
 
-        Private Sub Tsp_Barra_Opcoes_Tst_Pesquisa_KeyDown(sender As Object, e As KeyEventArgs) Handles Tsp_Barra_Opcoes_Tst_Pesquisa.KeyDown
+        Private Sub Txt_Pesquisa_KeyDown(sender As Object, e As KeyEventArgs) Handles Txt_Pesquisa.KeyDown
             If e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
                 Tsp_Barra_Opcoes_Tsb_Pesquisar.PerformClick()
@@ -227,13 +228,13 @@ Namespace Global.Falcon_Cad
             idtb_Dados.AcceptChanges()
 
             Dgv_Registros.DataSource = idtb_Dados
-            Dgv_Registros.AutoSizeColumnsMode = If(idtb_Dados.Columns.Count <= 5, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.AllCells)
             For Each ldgc_Coluna As DataGridViewColumn In Dgv_Registros.Columns
                 Dim lobj_Comentario As Object = Mod_Structure_Table.Get_Column_Comment(istr_Table, ldgc_Coluna.DataPropertyName, "")
                 If lobj_Comentario IsNot Nothing AndAlso Not IsDBNull(lobj_Comentario) AndAlso CStr(lobj_Comentario).Trim.Length > 0 Then
                     ldgc_Coluna.HeaderText = CStr(lobj_Comentario)
                 End If
                 If ldgc_Coluna.DataPropertyName = istr_Key AndAlso ibln_Key_Auto Then ldgc_Coluna.ReadOnly = True
+                ldgc_Coluna.Width = If(ldgc_Coluna.ValueType Is GetType(String), 250, 100)
             Next
             Return True
         End Function
