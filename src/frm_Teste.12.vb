@@ -11,7 +11,7 @@ Partial Public Class frm_Teste
     Private Sub Btn_Dt_Nothing_Click(sender As Object, e As EventArgs) Handles Btn_Dt_Nothing.Click
         Dim Dt_Nothing As Date = Nothing
 
-        MessageBox.Show("Data = " & Dt_Nothing & vbCrLf &
+        MessageBox.Show("Data = " & Format(Dt_Nothing, "dd/MM/yyyy HH:mm:ss") & vbCrLf &
                         "Data = Date.MinValue: " & (Dt_Nothing = Date.MinValue) & vbCrLf &
                         "MySQL = " & Clas_Main.Set_Date_MySql(Dt_Nothing, True), Clas_Main.Default_MessageBox_System)
     End Sub
