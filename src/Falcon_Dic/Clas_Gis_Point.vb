@@ -1,5 +1,10 @@
 Namespace Global.Falcon_Dic
 
+    ''' <summary>
+    ''' Um objeto da rede lido do banco para o mapa: um ponto (point, símbolo, ângulos e texto) ou uma
+    ''' linha (point_1 a point_2, estilo), com a cor, o id, a tabela de origem e as chaves elétricas
+    ''' (subestação, alimentador, chave e transformador) que vão para os campos da camada.
+    ''' </summary>
     Public Class Clas_Gis_Point
 
         Public index As Integer

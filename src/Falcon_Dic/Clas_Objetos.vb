@@ -103,8 +103,57 @@ Namespace Global.Falcon_Dic
 
         Public Const CO_Method_Call_Search_Ponto_Cartesiano As String = "Search_Ponto_Cartesiano"
 
-        Public Sub Initialize_TatukGis_ViewerWnd(p1 As TatukGIS.NDK.WinForms.TGIS_ViewerWnd, p2 As TatukGIS.NDK.WinForms.TGIS_ControlNorthArrow, p3 As TatukGIS.NDK.WinForms.TGIS_ControlScale)
+        ''' <summary>
+        ''' Aplica ao mapa, à rosa dos ventos e à escala a aparência do usuário (Mod_Query.User_Table,
+        ''' tabela cnf_user_dsh). Cada parte só é alterada quando a sua cor de fundo está preenchida.
+        ''' </summary>
+        Public Sub Initialize_TatukGis_ViewerWnd(ByVal Viewer As TatukGIS.NDK.WinForms.TGIS_ViewerWnd, ByVal Rose As TatukGIS.NDK.WinForms.TGIS_ControlNorthArrow, ByVal Scale As TatukGIS.NDK.WinForms.TGIS_ControlScale)
+            With Mod_Query.User_Table
+                If Viewer IsNot Nothing AndAlso Not String.IsNullOrEmpty(.Vd_backcolor) Then
+                    Viewer.BackColor = Get_Color(.Vd_backcolor)
+                    Viewer.Font = Mod_Head.Get_Font(.Vd_font_name, 9, 0, 0, 0, 0)
+                    Viewer.SelectionColor = Get_Color(.Vd_selectioncolor)
+                    Viewer.SelectionOutlineOnly = Flag(.Vd_selectionoutlineonly)
+                    Viewer.SelectionTransparency = .Vd_seleciontransparency
+                    Viewer.SelectionWidth = .Vd_selectionwidth
+                    Viewer.InvalidateWholeMap()
+                End If
+                If Rose IsNot Nothing AndAlso Not String.IsNullOrEmpty(.Na_backcolor) Then
+                    Rose.BackColor = Get_Color(.Na_backcolor)
+                    Rose.Color1 = Get_Color(.Na_rose_backcolor)
+                    Rose.Color2 = Get_Color(.Na_rose_bordercolor)
+                    Rose.Font = Mod_Head.Get_Font(.Na_font_name, .Na_font_size, -Flag(.Na_font_bold), -Flag(.Na_font_italic), -Flag(.Na_font_underline), -Flag(.Na_font_strikeout))
+                    Rose.ForeColor = Get_Color(.Na_forecolor)
+                    Rose.Style = CType(.Na_style, TatukGIS.NDK.TGIS_ControlNorthArrowStyle)
+                    Rose.Transparent = Flag(.Na_transparent)
+                    Rose.Invalidate()
+                End If
+                If Scale IsNot Nothing AndAlso Not String.IsNullOrEmpty(.Sc_backcolor) Then
+                    Scale.BackColor = Get_Color(.Sc_backcolor)
+                    Scale.DividerColor1 = Get_Color(.Sc_dividercolor1)
+                    Scale.DividerColor2 = Get_Color(.Sc_dividercolor2)
+                    Scale.Font = Mod_Head.Get_Font(.Sc_font_name, .Sc_font_size, -Flag(.Sc_font_bold), -Flag(.Sc_font_italic), -Flag(.Sc_font_underline), -Flag(.Sc_font_strikeout))
+                    Scale.ForeColor = Get_Color(.Sc_forecolor)
+                    Scale.Transparent = Flag(.Sc_transparent)
+                    Scale.Invalidate()
+                End If
+            End With
         End Sub
+
+        ''' <summary>
+        ''' Cor gravada por Color.Name: o nome de uma cor conhecida ("White") ou o ARGB em hexadecimal ("ff0000ff").
+        ''' </summary>
+        Public Function Get_Color(ByVal Name As String) As System.Drawing.Color
+            Dim lint_Argb As Integer
+            If String.IsNullOrEmpty(Name) Then Return System.Drawing.Color.Empty
+            If Integer.TryParse(Name, Globalization.NumberStyles.HexNumber, Nothing, lint_Argb) Then Return System.Drawing.Color.FromArgb(lint_Argb)
+            Return System.Drawing.Color.FromName(Name)
+        End Function
+
+        ' Marca gravada como 1/0 (ou booleano); vazia é False.
+        Private Function Flag(ByVal Value As Object) As Boolean
+            Return Value IsNot Nothing AndAlso Not IsDBNull(Value) AndAlso CBool(Value)
+        End Function
 
         Public Captura_Form_Owner As System.Windows.Forms.Form
 
@@ -116,21 +165,23 @@ Namespace Global.Falcon_Dic
 
         Public Const CO_Method_Call_Search_Notable_Point As String = "Search_Notable_Point"
 
-        Public Const CO_Column_Id_Subestacao As String = "`id_subestacao`"
+        ' Sem crases: é também o nome do campo da camada do mapa e do campo lido no recordset.
+        Public Const CO_Column_Id_Subestacao As String = "id_subestacao"
 
-        Public Const CO_Column_Id_Alimentador As String = "`id_alimentador`"
+        Public Const CO_Column_Id_Alimentador As String = "id_alimentador"
 
-        Public Const CO_Column_Id_Un_Seccionador As String = "`id_un_seccionador`"
+        Public Const CO_Column_Id_Un_Seccionador As String = "id_un_seccionador"
 
-        Public Const CO_Column_Id_Un_Transformador As String = "`id_un_transformador`"
+        Public Const CO_Column_Id_Un_Transformador As String = "id_un_transformador"
 
         Public Layer As New List(Of Falcon_Dic.Clas_Layer)
 
-        Public Geo_Polygon As Object
+        ' Geometria de uma camada (coluna geometria de cnf_layer).
+        Public Const Geo_Polygon As String = "polygon"
 
-        Public Geo_Point As Object
+        Public Const Geo_Point As String = "point"
 
-        Public Geo_Line As Object
+        Public Const Geo_Line As String = "line"
 
         Public Const CO_Table_Poligonal As String = "`poligonal`"
 
@@ -176,7 +227,7 @@ Namespace Global.Falcon_Dic
 
         Public Const CO_View_Segmento_Baixa_Tensao As String = "`vw_segmento_baixa_tensao`"
 
-        Public Const CO_Column_Id_Ramal_Ligacao As String = "`id_ramal_ligacao`"
+        Public Const CO_Column_Id_Ramal_Ligacao As String = "id_ramal_ligacao"
 
         Public Const CO_View_Un_Seccionador As String = "`vw_un_seccionador`"
 
@@ -212,22 +263,23 @@ Namespace Global.Falcon_Dic
 
         Public Const CO_Form_List_Prefix As String = "Frm_Lista_"
 
+        ' Posição de cada camada no mapa: a ordem em que Frm_Plotagem.Create_Layers as adiciona (V.Add).
         Public Enum Layer_Index
-            Layer_Ponto_Notavel
-            Layer_FlyTap
-            Layer_Segmento_Baixa_Tensao
-            Layer_Segmento_Media_Tensao
-            Layer_Ponto_Iluminacao
-            Layer_Conjunto_Medicao
-            Layer_Un_Compensador
-            Layer_Un_Consumidor
-            Layer_Ramal_Ligacao
-            Layer_Un_Regulador
-            Layer_Un_Seccionador
-            Layer_Un_Transformador
-            Layer_Ponto_Notavel_Estais
             Layer_Conjunto
             Layer_Subestacao
+            Layer_Ponto_Notavel
+            Layer_FlyTap
+            Layer_Ponto_Iluminacao
+            Layer_Segmento_Media_Tensao
+            Layer_Un_Seccionador
+            Layer_Un_Regulador
+            Layer_Un_Compensador
+            Layer_Un_Transformador
+            Layer_Segmento_Baixa_Tensao
+            Layer_Un_Consumidor
+            Layer_Ramal_Ligacao
+            Layer_Conjunto_Medicao
+            Layer_Ponto_Notavel_Estais
         End Enum
     End Module
 

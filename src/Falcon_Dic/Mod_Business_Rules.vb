@@ -2,23 +2,91 @@ Namespace Global.Falcon_Dic
 
     Public Module Mod_Business_Rules
 
-        Public Get_Criterion_Plot_Notabble_Point_Situation_Installed_Construction As String
+#Region "Critérios do mapa"
 
-        Public Get_Crietrion_Plot_Active_Generic As String
+        ' Códigos das situações (tabelas situacao_*): 1 instalado (ou ligado), 2 em construção (ou desligado).
+        Private Const Situacao_Instalado As Integer = 1
+        Private Const Situacao_Construcao As Integer = 2
 
-        Public Get_Criterion_Plot_Unity_Diconnector_Turn_On As String
+        ''' <summary>
+        ''' Condição SQL (sem WHERE) que filtra o que o mapa desenha de uma tabela: a chave
+        ''' criterio.&lt;tabela&gt; das configurações (Clas_Config.Criterions_Group_Unity, editada em
+        ''' Mapa › Configurações › Critérios) ou, sem ela, a condição padrão. Só nomeia colunas da
+        ''' própria tabela, que o ponto notável juntado às consultas não tem.
+        ''' </summary>
+        Private Function Get_Criterion_Plot(ByVal Table As String, ByVal Default_Criterion As String) As String
+            Dim lstr_Criterio As String = Nothing
+            If Clas_Config.Criterions_Group_Unity.TryGetValue(Table, lstr_Criterio) AndAlso lstr_Criterio.Trim.Length > 0 Then Return lstr_Criterio
+            Return Default_Criterion
+        End Function
 
-        Public Get_Criterion_Plot_Unity_Transformer_Turn_OnOff As String
+        ' Situação de Table instalada ou em construção.
+        Private Function Installed_Construction(ByVal Table As String) As String
+            Return Get_Criterion_Plot(Table, "`id_situacao_" & Table & "` IN (" & Situacao_Instalado & ", " & Situacao_Construcao & ")")
+        End Function
 
-        Public Get_Criterion_Plot_Un_Consumer_Situation_Position_Turn_On As String
+        ' Situação de Table instalada (ou, nas unidades, ligada).
+        Private Function Installed(ByVal Table As String) As String
+            Return Get_Criterion_Plot(Table, "`id_situacao_" & Table & "` = " & Situacao_Instalado)
+        End Function
 
-        Public Get_Criterion_Plot_Lighting_Point_Situation_Installed_Construction As String
+        Public ReadOnly Property Get_Criterion_Plot_Notabble_Point_Situation_Installed_Construction As String
+            Get
+                Return Installed_Construction("ponto_notavel")
+            End Get
+        End Property
 
-        Public Get_Criterion_Plot_Segment_Medium_Voltage_Situation_Installed As String
+        Public ReadOnly Property Get_Crietrion_Plot_Active_Generic As String
+            Get
+                Return Get_Criterion_Plot("ponto_notavel_estais", "`ativo` = 1")
+            End Get
+        End Property
 
-        Public Get_Criterion_Plot_Segment_Lower_Voltage_Situation_Installed As String
+        Public ReadOnly Property Get_Criterion_Plot_Unity_Diconnector_Turn_On As String
+            Get
+                Return Installed("un_seccionador")
+            End Get
+        End Property
 
-        Public Get_Criterion_Plot_Conjunct_Meterage_Situation_Installed_Construction As String
+        ' Transformadores ligados ou desligados (não os retirados).
+        Public ReadOnly Property Get_Criterion_Plot_Unity_Transformer_Turn_OnOff As String
+            Get
+                Return Installed_Construction("un_transformador")
+            End Get
+        End Property
+
+        ' Unidade consumidora ativa e na posição ligada.
+        Public ReadOnly Property Get_Criterion_Plot_Un_Consumer_Situation_Position_Turn_On As String
+            Get
+                Return Get_Criterion_Plot("un_consumidor", "`id_situacao_un_consumidor` = " & Situacao_Instalado & " AND `id_posicao_un_consumidor` = " & Situacao_Instalado)
+            End Get
+        End Property
+
+        Public ReadOnly Property Get_Criterion_Plot_Lighting_Point_Situation_Installed_Construction As String
+            Get
+                Return Installed_Construction("ponto_iluminacao")
+            End Get
+        End Property
+
+        Public ReadOnly Property Get_Criterion_Plot_Segment_Medium_Voltage_Situation_Installed As String
+            Get
+                Return Installed("segmento_media_tensao")
+            End Get
+        End Property
+
+        Public ReadOnly Property Get_Criterion_Plot_Segment_Lower_Voltage_Situation_Installed As String
+            Get
+                Return Installed("segmento_baixa_tensao")
+            End Get
+        End Property
+
+        Public ReadOnly Property Get_Criterion_Plot_Conjunct_Meterage_Situation_Installed_Construction As String
+            Get
+                Return Installed_Construction("conjunto_medicao")
+            End Get
+        End Property
+
+#End Region
 
         ''' <summary>
         ''' Regra de acesso do perfil de menu do usuário logado (coluna `regra` de `perfil_menu` no
