@@ -1,0 +1,108 @@
+Imports System.Reflection
+Imports Falcon.My
+
+''' <summary>
+''' Manutenção › Testes (frm_Teste): o formulário, os totais dos condutores, o laudo técnico, os
+''' botões Data Nothing / OS Comercial / Teste Form De-Para e a animação.
+''' </summary>
+Public Class TestesTests
+    Implements IDisposable
+
+    Public Sub New()
+        Conectar()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fechar_Formularios()
+        Clas_MySQL.Execute_Param("UPDATE `laudo_almox_material` SET `quantidade` = 51 WHERE `id_laudo_almox` = 1 AND `id_material_almox` = 2001")
+    End Sub
+
+    ''' <summary>Entra como administrador e abre Manutenção › Testes.</summary>
+    Private Shared Function Abrir_Testes() As frm_Teste
+        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
+        Frm.Show()
+        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
+        Frm.Txt_Usuario.Text = "admin"
+        Frm.Txt_Senha.Text = Clas_Main.Password_Admin
+        Frm.Btn_Entrar.PerformClick()
+        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
+        MyProject.Forms.FrmPrincipal.MenuManutencao_Testes.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of frm_Teste).Last
+    End Function
+
+    <Fact>
+    Public Sub Abre_Com_Todos_Os_Controles_Declarados()
+        Dim Frm As frm_Teste = Abrir_Testes()
+        Dim Vazios = GetType(frm_Teste).GetProperties(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly) _
+            .Where(Function(p) GetType(ComponentModel.Component).IsAssignableFrom(p.PropertyType) AndAlso p.GetValue(Frm) Is Nothing).Select(Function(p) p.Name).ToList
+        Assert.Empty(Vazios)
+        Assert.True(Frm.Visible AndAlso Frm.Btn_Gerar_Laudo.Visible AndAlso Frm.btn_DePara_Tipo_Ponto_Notavel.Visible)
+        Frm.Btn_Menu_Itens.PerformClick()
+        Assert.Contains("Msp_Principal_Tsmi_Ferramentas_Banco_Dados_Restaurar", Frm.Txt_Teste_Asc.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Recalculo_Grava_Os_Totais_Dos_Ramais_Pelos_Condutores()
+        Clas_MySQL.Execute_Param("UPDATE `ramal_ligacao` SET `vl_total_comprimento` = NULL, `vl_total_kg_fase` = NULL, `vl_total_kg_neutro` = NULL")
+        Dim Frm As frm_Teste = Abrir_Testes()
+        Frm.Btn_Ajusta_Total_Comprimento_Ramal_Ligacao.PerformClick()
+        Assert.Contains("OK", Mensagens)
+        ' 25,5 m x 2 fios; 25,5 x 1 fase x 0,0292 kg/m; sem qt_fios: 2 fases + neutro, 18 x 0,0583
+        Assert.Equal(51.0, CDbl(Valor("SELECT `vl_total_comprimento` FROM `ramal_ligacao` WHERE `sigla` = 'RL-0001'")))
+        Assert.Equal(0.745, CDbl(Valor("SELECT `vl_total_kg_fase` FROM `ramal_ligacao` WHERE `sigla` = 'RL-0001'")))
+        Assert.Equal(54.0, CDbl(Valor("SELECT `vl_total_comprimento` FROM `ramal_ligacao` WHERE `sigla` = 'RL-0003'")))
+        Assert.Equal(1.049, CDbl(Valor("SELECT `vl_total_kg_neutro` FROM `ramal_ligacao` WHERE `sigla` = 'RL-0003'")))
+        Assert.Equal(0L, Convert.ToInt64(Valor("SELECT COUNT(*) FROM `ramal_ligacao` WHERE `ctrl_upd` = 1")))
+    End Sub
+
+    <Fact>
+    Public Sub Gerar_Laudo_Insere_O_Laudo_De_Cada_Movimentacao()
+        Preparar_Laudo(51)
+        Abrir_Testes().Btn_Gerar_Laudo.PerformClick()
+        Dim Id_Medidor As Object = Valor("SELECT `id_laudo` FROM `eq_medidor_dmv` WHERE `sg_eq_medidor` = 'ELO-2113/0045871'")
+        Assert.Equal("ELO-2113/0045871", CStr(Valor("SELECT `nr_serie` FROM `laudo` WHERE `id` = ?", Id_Medidor)))
+        Assert.Contains("número de série 21130045871", CStr(Valor("SELECT `texto` FROM `laudo` WHERE `id` = ?", Id_Medidor)))
+        Assert.Equal(3001, CInt(Valor("SELECT `id_material_almox` FROM `laudo_material` WHERE `id_laudo` = ?", Id_Medidor)))
+        Dim Id_Ramal As Object = Valor("SELECT `id_laudo` FROM `ramal_ligacao_dmv` WHERE `sg_ramal_ligacao` = 'RL-0001'")
+        Assert.Equal(2, CInt(Valor("SELECT `id_tipo_laudo` FROM `laudo` WHERE `id` = ?", Id_Ramal)))
+        Assert.Null(Valor("SELECT `validacao` FROM `ramal_ligacao_dmv` WHERE `sg_ramal_ligacao` = 'RL-0001'"))
+        Assert.Null(Valor("SELECT `id_laudo` FROM `ramal_ligacao_dmv` WHERE `sg_ramal_ligacao` = 'RL-0002'"))
+    End Sub
+
+    <Fact>
+    Public Sub Laudo_Com_Quantidade_Diferente_Do_Almoxarifado_Grava_A_Validacao()
+        Preparar_Laudo(40)
+        Abrir_Testes().Btn_Gerar_Laudo.PerformClick()
+        Assert.Contains("Quantidade do material", CStr(Valor("SELECT `validacao` FROM `ramal_ligacao_dmv` WHERE `sg_ramal_ligacao` = 'RL-0001'")))
+        Assert.True(CBool(Valor("SELECT `existe_validacao` FROM `laudo` WHERE `id` = (SELECT `id_laudo` FROM `ramal_ligacao_dmv` WHERE `sg_ramal_ligacao` = 'RL-0001')")))
+    End Sub
+
+    ''' <summary>Movimentações sem laudo, ramal RL-0001 com 51 m de condutor e o almoxarifado com a Quantidade dada.</summary>
+    Private Shared Sub Preparar_Laudo(ByVal Quantidade As Double)
+        Clas_MySQL.Execute_Param("DELETE FROM `laudo_material` WHERE `id_laudo` IN (SELECT `id` FROM `laudo` WHERE `id_laudo_almox` = 1)")
+        Clas_MySQL.Execute_Param("DELETE FROM `laudo` WHERE `id_laudo_almox` = 1")
+        Clas_MySQL.Execute_Param("UPDATE `eq_medidor_dmv` SET `id_laudo` = NULL, `validacao` = NULL")
+        Clas_MySQL.Execute_Param("UPDATE `ramal_ligacao_dmv` SET `id_laudo` = NULL, `validacao` = NULL")
+        Clas_MySQL.Execute_Param("UPDATE `ramal_ligacao` SET `vl_total_comprimento` = 51 WHERE `sigla` = 'RL-0001'")
+        Clas_MySQL.Execute_Param("UPDATE `laudo_almox_material` SET `quantidade` = ? WHERE `id_laudo_almox` = 1 AND `id_material_almox` = 2001", Quantidade)
+    End Sub
+
+    <Fact>
+    Public Sub Data_Nothing_Os_Comercial_E_De_Para_Fazem_O_Que_Os_Nomes_Dizem()
+        Dim Frm As frm_Teste = Abrir_Testes()
+        Frm.Btn_Dt_Nothing.PerformClick()
+        Assert.Contains(Mensagens, Function(m) m.Contains("Data = 01/01/0001 00:00:00") AndAlso m.Contains("MinValue: True") AndAlso m.Contains("MySQL = 0001-01-01 00:00:00"))
+        Frm.Btn_Frm_Os_Comercial.PerformClick()
+        Assert.Equal("os_comercial", Frm.OwnedForms.OfType(Of Falcon_Cad.Frm_Cadastro).Single.Tabela)
+        Frm.Btn_Teste_Form_De_Para.PerformClick()
+        Assert.Single(Frm.OwnedForms.OfType(Of Falcon_Sys.Frm_DePara_Un_Transformador))
+    End Sub
+
+    <Fact>
+    Public Sub Animacao_Abre()
+        Abrir_Testes().Button4.PerformClick()
+        Assert.True(Application.OpenForms.OfType(Of frm_Animacao).Single.Visible)
+    End Sub
+
+End Class
