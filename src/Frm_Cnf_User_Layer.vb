@@ -84,6 +84,14 @@ Public Class Frm_Cnf_User_Layer
             End If
         End With
     End Sub
+    ''' <summary>
+    ''' Marcar ou desmarcar a camada selecionada não muda a seleção: o estado novo vai ao dono aqui.
+    ''' </summary>
+    Private Sub Clb_Layers_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles Clb_Layers.ItemCheck
+        If Me.Owner IsNot Nothing AndAlso istr_method_owner.Trim.Length > 0 AndAlso Clb_Layers.SelectedIndex = e.Index Then
+            CallByName(Me.Owner, istr_method_owner, CallType.Method, Clb_Layers.Items(e.Index).ToString, e.NewValue = CheckState.Checked)
+        End If
+    End Sub
 #Region "MovForm"
     Private Sub Lbl_Title_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Lbl_Title.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then

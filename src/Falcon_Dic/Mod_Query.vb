@@ -75,10 +75,46 @@ Namespace Global.Falcon_Dic
             Next
         End Sub
 
+        ''' <summary>
+        ''' Grava User_Table como a aparência do mapa do usuário logado (uma linha por usuário em
+        ''' cnf_user_dsh, incluída ou substituída) e guarda em User_Table.Id o id da linha.
+        ''' </summary>
         Public Sub Save_Cnf_User_Dsh()
+            Dim lstr_Colunas As New List(Of String)
+            Dim lobj_Valores As New List(Of Object) From {Clas_Main.Usuario.Id}
+
+            For Each lfld_Campo As Reflection.FieldInfo In GetType(Falcon_Dic.Clas_Cnf_User_Dsh).GetFields()
+                If lfld_Campo.Name <> "Id" Then
+                    lstr_Colunas.Add("`" & lfld_Campo.Name.ToLower & "`")
+                    lobj_Valores.Add(lfld_Campo.GetValue(User_Table))
+                End If
+            Next
+            Try
+                Clas_MySQL.Execute_Param("INSERT INTO `cnf_user_dsh` (`id_user`, " & String.Join(", ", lstr_Colunas) & ") VALUES (?" & String.Concat(Enumerable.Repeat(", ?", lstr_Colunas.Count)) & ") " &
+                                         "ON DUPLICATE KEY UPDATE " & String.Join(", ", lstr_Colunas.Select(Function(c) c & " = VALUES(" & c & ")")), lobj_Valores.ToArray)
+                User_Table.Id = CInt(Load_Table_Rows("SELECT `id` FROM `cnf_user_dsh` WHERE `id_user` = ?", Clas_Main.Usuario.Id).Rows(0)("id"))
+                MessageBox.Show("Configurações do mapa gravadas.", Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                Clas_MySQL.Log_Error("Save_Cnf_User_Dsh", ex)
+                MessageBox.Show("Não foi possível gravar as configurações do mapa: " & ex.Message, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         End Sub
 
+        ''' <summary>
+        ''' Põe em User_Table (mantendo o Id) a aparência padrão do mapa: fundo preto, seleção azul,
+        ''' rosa dos ventos Rose2 e escala em preto e branco.
+        ''' </summary>
         Public Sub Default_Cnf_User_Dsh()
+            With User_Table
+                .Vd_backcolor = "Black" : .Vd_font_name = "Courier New" : .Vd_selectioncolor = "Blue"
+                .Vd_selectionoutlineonly = 0 : .Vd_seleciontransparency = 30 : .Vd_selectionwidth = 110
+                .Na_backcolor = "Black" : .Na_rose_backcolor = "Gainsboro" : .Na_rose_bordercolor = "White" : .Na_forecolor = "White"
+                .Na_font_name = "Segoe UI" : .Na_font_size = 9 : .Na_font_bold = 1 : .Na_font_italic = 0 : .Na_font_underline = 0 : .Na_font_strikeout = 0
+                .Na_style = TatukGIS.NDK.TGIS_ControlNorthArrowStyle.Rose2 : .Na_transparent = 0
+                .Sc_backcolor = "Black" : .Sc_dividercolor1 = "White" : .Sc_dividercolor2 = "Black" : .Sc_forecolor = "Window"
+                .Sc_font_name = "Segoe UI" : .Sc_font_size = 9 : .Sc_font_bold = 1 : .Sc_font_italic = 0 : .Sc_font_underline = 0 : .Sc_font_strikeout = 0
+                .Sc_transparent = 0
+            End With
         End Sub
 
         Public User_Table As New Falcon_Dic.Clas_Cnf_User_Dsh
