@@ -155,6 +155,9 @@ Namespace Global.Falcon_Sys
                     Return IIf(Valor, "1", "0")
                 Case TypeOf Valor Is Date
                     Return "'" & Clas_Main.Set_Date_MySql(Valor, True) & "'"
+                Case Valor.GetType.Name = "MySqlDateTime"
+                    ' Datas lidas com Allow Zero DateTime (a data zero não é uma DateTime válida)
+                    Return If(Valor.IsValidDateTime, "'" & Clas_Main.Set_Date_MySql(Valor.GetDateTime, True) & "'", "'0000-00-00 00:00:00'")
                 Case TypeOf Valor Is TimeSpan, TypeOf Valor Is String, TypeOf Valor Is Char, TypeOf Valor Is Guid
                     Return "'" & Valor.ToString.Replace("\", "\\").Replace("'", "\'").Replace(vbCr, "\r").Replace(vbLf, "\n").Replace(ChrW(0), "\0") & "'"
                 Case Else

@@ -54,8 +54,9 @@ Namespace Global.Falcon_Sys
                 .AllowUserToDeleteRows = Not Somente_Leitura
                 .SelectionMode = IIf(Somente_Leitura, DataGridViewSelectionMode.FullRowSelect, DataGridViewSelectionMode.RowHeaderSelect)
                 .MultiSelect = False
-                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells
             End With
+            ' As colunas tomam a largura dos valores a cada nova leitura e podem depois ser ajustadas
+            AddHandler Grade.DataBindingComplete, Sub() Grade.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
             Me.Controls.Add(Grade)
         End Sub
 

@@ -11,7 +11,7 @@ Namespace Global.Falcon_Sys
         ''' <para name="Method_Exclude_Form_List"> Nome da Method Para Excluír o Formulário</param>
         '''</sumary>
         Public Sub New(ByVal Method_Exclude_Form_List As String)
-            MyBase.New("De Para - Un. Transformador", Method_Exclude_Form_List, "SELECT `id`, `codigo_antigo`, `codigo_novo` FROM `depara_un_transformador` ORDER BY `codigo_antigo`", "depara_un_transformador", "id")
+            MyBase.New("De Para - Un. Transformador", Method_Exclude_Form_List, "SELECT `id`, `codigo_antigo`, `codigo_novo` FROM `depara_un_transformador` ORDER BY `codigo_antigo`", "depara_un_transformador", "id", True)
         End Sub
 
     End Class

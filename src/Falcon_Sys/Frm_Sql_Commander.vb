@@ -38,6 +38,7 @@ Namespace Global.Falcon_Sys
                         Set_Status(Clas_MySQL.Execute_Param(lstr_Sql) & " registro(s) afetado(s).")
                 End Select
             Catch ex As Exception
+                Clas_MySQL.Log_Error(lstr_Sql, ex)
                 Set_Status("Erro: " & ex.Message, True)
             End Try
         End Sub
