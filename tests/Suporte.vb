@@ -106,6 +106,10 @@ Public Module Suporte
     ''' Inicia o programa (o executável do build) num processo à parte, como o README o inicia.
     ''' </summary>
     Public Function Iniciar_Programa(ByVal Argumentos As String) As Process
+        ' O Mono guarda o registro em arquivo: o outro processo só lê o que foi gravado em disco
+        Using Chave = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\CalvaBex\Falcon.NET")
+            Chave.Flush()
+        End Using
         Dim Info As New ProcessStartInfo("mono", """" & GetType(FrmLogin).Assembly.Location & """ " & Argumentos) With {.UseShellExecute = False}
         Info.EnvironmentVariables("LANG") = "pt_BR.UTF-8"
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
