@@ -172,44 +172,44 @@ INSERT IGNORE INTO `configuracoes` (`chave`, `valor`) VALUES
 -- P-007 (retirado), o estai inativo e a UC desligada não aparecem no mapa.
 INSERT INTO `poligonal` (`id`, `descricao`, `id_tipo_grupo_pol`) VALUES (1, 'Conjunto Centro', 2);
 INSERT INTO `poligonal_coo` (`id_poligonal`, `nox`, `noy`) VALUES
-  (1, 595950, 8272950), (1, 596450, 8272950), (1, 596450, 8273250), (1, 595950, 8273250), (1, 595950, 8272950);
+  (1, 595985, 8272985), (1, 596215, 8272985), (1, 596215, 8273115), (1, 595985, 8273115), (1, 595985, 8272985);
 
 INSERT INTO `ponto_notavel` (`id`, `sigla`, `texto`, `id_tipo_ponto_notavel`, `id_situacao_ponto_notavel`, `id_regiao`, `r_nox`, `r_noy`, `d_nox`, `d_noy`, `arquivo_simbologia`) VALUES
   (1, 'P-001', 'P-001', 1, 1, 1, 596000, 8273000, 596000, 8273000, 'poste.svg'),
-  (2, 'P-002', 'P-002', 1, 1, 1, 596100, 8273000, 596100, 8273000, 'poste.svg'),
-  (3, 'P-003', 'P-003', 1, 1, 1, 596200, 8273000, 596200, 8273000, 'poste.svg'),
-  (4, 'P-004', 'P-004', 1, 1, 1, 596200, 8273100, 596200, 8273100, 'poste.svg'),
-  (5, 'P-005', 'P-005', 1, 1, 2, 596300, 8273100, 596300, 8273100, 'poste.svg'),
-  (6, 'P-006', 'P-006', 1, 2, 2, 596300, 8273200, 596300, 8273200, 'poste.svg'),
-  (7, 'P-007', 'P-007', 1, 3, 2, 596400, 8273200, 596400, 8273200, 'poste.svg'),
-  (8, 'FT-001', 'FT-001', 11, 1, 1, 596100, 8273080, 596100, 8273080, 'flytap.svg');
+  (2, 'P-002', 'P-002', 1, 1, 1, 596050, 8273000, 596050, 8273000, 'poste.svg'),
+  (3, 'P-003', 'P-003', 1, 1, 1, 596100, 8273000, 596100, 8273000, 'poste.svg'),
+  (4, 'P-004', 'P-004', 1, 1, 1, 596100, 8273050, 596100, 8273050, 'poste.svg'),
+  (5, 'P-005', 'P-005', 1, 1, 2, 596150, 8273050, 596150, 8273050, 'poste.svg'),
+  (6, 'P-006', 'P-006', 1, 2, 2, 596150, 8273100, 596150, 8273100, 'poste.svg'),
+  (7, 'P-007', 'P-007', 1, 3, 2, 596200, 8273100, 596200, 8273100, 'poste.svg'),
+  (8, 'FT-001', 'FT-001', 11, 1, 1, 596050, 8273040, 596050, 8273040, 'flytap.svg');
 
 INSERT INTO `ponto_notavel_estais` (`id_ponto_notavel`, `texto`, `r_nox`, `r_noy`, `d_nox`, `d_noy`, `arquivo_simbologia`, `ativo`) VALUES
-  (3, 'E-001', 596215, 8272985, 596215, 8272985, 'estai.svg', 1),
-  (4, 'E-002', 596185, 8273115, 596185, 8273115, 'estai.svg', 0);
+  (3, 'E-001', 596107.5, 8272992.5, 596107.5, 8272992.5, 'estai.svg', 1),
+  (4, 'E-002', 596092.5, 8273057.5, 596092.5, 8273057.5, 'estai.svg', 0);
 
 INSERT INTO `subestacao` (`id`, `sigla`, `descricao`, `id_ponto_notavel`, `arquivo_simbologia`, `ativo`) VALUES (1, 'SE-CEN', 'Subestação Centro', 1, 'subestacao.svg', 1);
 INSERT INTO `alimentador` (`id`, `descricao`) VALUES (1, 'AL-01 Centro');
-INSERT INTO `ramal_ligacao` (`id`, `sigla`, `descricao`, `s_nox`, `s_noy`, `f_nox`, `f_noy`) VALUES (1, 'RL-001', 'Ramal da UC 1.12.3456', 596300, 8273100, 596330, 8273130);
+INSERT INTO `ramal_ligacao` (`id`, `sigla`, `descricao`, `s_nox`, `s_noy`, `f_nox`, `f_noy`) VALUES (1, 'RL-001', 'Ramal da UC 1.12.3456', 596150, 8273050, 596165, 8273065);
 
 INSERT INTO `un_seccionador` (`id`, `instalacao`, `texto`, `id_ponto_notavel`, `id_situacao_un_seccionador`, `id_tipo_posicao_normal_operacao`, `d_nox`, `d_noy`, `arquivo_simbologia`) VALUES
-  (1, 'CH-001', 'CH-001', 2, 1, 1, 596100, 8273012, 'chave.svg');
+  (1, 'CH-001', 'CH-001', 2, 1, 1, 596050, 8273006, 'chave.svg');
 INSERT INTO `un_transformador` (`id`, `instalacao`, `texto`, `id_ponto_notavel`, `id_situacao_un_transformador`, `d_nox`, `d_noy`, `arquivo_simbologia`) VALUES
-  (1, 'TR-001', 'TR-001 75 kVA', 4, 1, 596212, 8273112, 'transformador.svg');
+  (1, 'TR-001', 'TR-001 75 kVA', 4, 1, 596106, 8273056, 'transformador.svg');
 
 INSERT INTO `segmento_media_tensao` (`id`, `texto`, `id_ponto_notavel_1`, `id_ponto_notavel_2`, `s_nox`, `s_noy`, `f_nox`, `f_noy`, `id_subestacao`, `id_alimentador`, `id_un_seccionador`) VALUES
-  (1, 'MT-001', 1, 2, 596000, 8273000, 596100, 8273000, 1, 1, NULL),
-  (2, 'MT-002', 2, 3, 596100, 8273000, 596200, 8273000, 1, 1, 1),
-  (3, 'MT-003', 3, 4, 596200, 8273000, 596200, 8273100, 1, 1, 1),
-  (4, 'MT-004', 2, 8, 596100, 8273000, 596100, 8273080, 1, 1, 1);
+  (1, 'MT-001', 1, 2, 596000, 8273000, 596050, 8273000, 1, 1, NULL),
+  (2, 'MT-002', 2, 3, 596050, 8273000, 596100, 8273000, 1, 1, 1),
+  (3, 'MT-003', 3, 4, 596100, 8273000, 596100, 8273050, 1, 1, 1),
+  (4, 'MT-004', 2, 8, 596050, 8273000, 596050, 8273040, 1, 1, 1);
 INSERT INTO `segmento_baixa_tensao` (`id`, `texto`, `id_ponto_notavel_1`, `id_ponto_notavel_2`, `s_nox`, `s_noy`, `f_nox`, `f_noy`, `id_subestacao`, `id_alimentador`, `id_un_seccionador`, `id_un_transformador`) VALUES
-  (1, 'BT-001', 4, 5, 596200, 8273100, 596300, 8273100, 1, 1, 1, 1),
-  (2, 'BT-002', 5, 6, 596300, 8273100, 596300, 8273200, 1, 1, 1, 1);
+  (1, 'BT-001', 4, 5, 596100, 8273050, 596150, 8273050, 1, 1, 1, 1),
+  (2, 'BT-002', 5, 6, 596150, 8273050, 596150, 8273100, 1, 1, 1, 1);
 
 INSERT INTO `un_consumidor` (`id`, `zona`, `livro`, `conta`, `texto`, `id_ponto_notavel`, `id_ramal_ligacao`, `id_tipo_vip`, `id_situacao_un_consumidor`, `id_posicao_un_consumidor`, `d_nox`, `d_noy`, `arquivo_simbologia`) VALUES
-  (1, '1', '12', '3456', 'UC 1.12.3456', 5, 1, 1, 1, 1, 596330, 8273130, 'consumidor.svg'),
-  (2, '1', '12', '3457', 'UC 1.12.3457', 6, NULL, 2, 1, 2, 596330, 8273215, 'consumidor.svg');
+  (1, '1', '12', '3456', 'UC 1.12.3456', 5, 1, 1, 1, 1, 596165, 8273065, 'consumidor.svg'),
+  (2, '1', '12', '3457', 'UC 1.12.3457', 6, NULL, 2, 1, 2, 596165, 8273107.5, 'consumidor.svg');
 INSERT INTO `ponto_iluminacao` (`id`, `texto`, `id_ponto_notavel`, `id_situacao_ponto_iluminacao`, `d_nox`, `d_noy`, `arquivo_simbologia`) VALUES
-  (1, 'IP-001', 5, 1, 596290, 8273090, 'iluminacao.svg');
+  (1, 'IP-001', 5, 1, 596145, 8273045, 'iluminacao.svg');
 INSERT INTO `conjunto_medicao` (`id`, `descricao`, `nr_serie`, `id_ponto_notavel`, `d_nox`, `d_noy`, `arquivo_simbologia`) VALUES
-  (1, 'Medição da UC 1.12.3456', 'MED-0001', 5, 596300, 8273100, 'medidor.svg');
+  (1, 'Medição da UC 1.12.3456', 'MED-0001', 5, 596150, 8273050, 'medidor.svg');
