@@ -217,3 +217,16 @@ ALTER TABLE `segmento_baixa_tensao`
   ADD COLUMN IF NOT EXISTS `vl_total_kg_fase` DOUBLE NULL,
   ADD COLUMN IF NOT EXISTS `vl_total_kg_neutro` DOUBLE NULL,
   ADD COLUMN IF NOT EXISTS `ctrl_upd` TINYINT(1) NOT NULL DEFAULT 0;
+-- Condutor e comprimento dos segmentos da rede; o ajuste dos totais de média tensão trata id >= 9700
+UPDATE `segmento_media_tensao` SET `id_segmento_condutor` = 103, `qt_fios` = 3, `qt_fases` = 3, `vl_comprimento` = 100 WHERE `id` IN (1, 2, 3);
+UPDATE `segmento_media_tensao` SET `id_segmento_condutor` = 103, `qt_fios` = 3, `qt_fases` = 3, `vl_comprimento` = 80 WHERE `id` = 4;
+INSERT INTO `segmento_media_tensao` (`id`, `texto`, `id_ponto_notavel_1`, `s_nox`, `s_noy`, `f_nox`, `f_noy`, `id_segmento_condutor`, `qt_fios`, `qt_fases`, `vl_comprimento`) VALUES
+  (9700, 'MT-9700', 4, 596200, 8273100, 596120, 8273100, 103, 3, 3, 80);
+UPDATE `segmento_baixa_tensao` SET `id_segmento_condutor` = 104, `qt_fios` = 4, `qt_fases` = 3, `vl_comprimento` = 100 WHERE `id` = 1;
+UPDATE `segmento_baixa_tensao` SET `id_segmento_condutor` = 104, `qt_fios` = NULL, `qt_fases` = 3, `vl_comprimento` = 100 WHERE `id` = 2;
+
+-- Ramal de ligação de cada unidade consumidora (acerto dos ramais compartilhados)
+CREATE TABLE `un_consumidor_dlo` (
+  `id` INT NOT NULL PRIMARY KEY,
+  `id_ramal_ligacao` INT NULL
+);
