@@ -54,6 +54,14 @@ Namespace Global.AutoUpdate
         ''' pTipo: TipoUpdate.Internet (diretório web autoUpdate.diretorioWeb) ou RedeLocal (strRemotePath).
         ''' </summary>
         Public Sub IniciaVerificacao(ByVal pUsaProxy As String, ByVal pTipo As Integer)
+            ' Uma verificação anterior ainda em andamento é descartada
+            If threadAutoUpdate IsNot Nothing AndAlso threadAutoUpdate.IsAlive Then
+                Try
+                    threadAutoUpdate.Abort()
+                Catch ex As Exception
+                End Try
+            End If
+
             strAtualizacaoDisponivel = ""
             strMensagemErro = ""
             intTipoAtualizacao = pTipo

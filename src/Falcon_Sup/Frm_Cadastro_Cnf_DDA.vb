@@ -14,7 +14,7 @@ Namespace Global.Falcon_Sup
 
         Friend WithEvents Cbx_Tabela As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
         Friend WithEvents Btn_Salvar As New Button With {.Text = "Salvar"}
-        Friend Dgv_Campos As New DataGridView
+        Friend WithEvents Dgv_Campos As New DataGridView
 
         '''<sumary>
         ''' Construtor da Classe
@@ -60,12 +60,16 @@ Namespace Global.Falcon_Sup
                 ldtb_Campos.Columns("tipo").DefaultValue = "VARCHAR"
                 ldtb_Campos.Columns("tamanho").DefaultValue = 100
                 Dgv_Campos.DataSource = ldtb_Campos
-                Dgv_Campos.Columns("id").Visible = False
-                Dgv_Campos.Columns("id_tabela_dda").Visible = False
                 Set_Status("Tabela " & Tabela_Fisica(Cbx_Tabela.Text) & ": " & ldtb_Campos.Rows.Count & " campo(s). Tipos: " & String.Join(", ", Tipos) & ".")
             Catch ex As Exception
                 Set_Status(ex.Message, True)
             End Try
+        End Sub
+
+        Private Sub Dgv_Campos_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles Dgv_Campos.DataBindingComplete
+            For Each lstr_Coluna As String In {"id", "id_tabela_dda"}
+                If Dgv_Campos.Columns.Contains(lstr_Coluna) Then Dgv_Campos.Columns(lstr_Coluna).Visible = False
+            Next
         End Sub
 
         Private Sub Btn_Salvar_Click(sender As Object, e As EventArgs) Handles Btn_Salvar.Click
@@ -74,8 +78,13 @@ Namespace Global.Falcon_Sup
             Me.BindingContext(Dgv_Campos.DataSource).EndCurrentEdit()
 
             Dim ldtb_Campos As DataTable = Dgv_Campos.DataSource
-            For Each Linha As DataRow In ldtb_Campos.Rows
+            For Each Linha As DataRow In ldtb_Campos.Rows.Cast(Of DataRow).ToList
                 If Linha.RowState = DataRowState.Deleted Then Continue For
+                ' Linha em branco (a linha nova da grade) não é gravada
+                If Linha.RowState = DataRowState.Added AndAlso Linha("campo").ToString.Trim.Length = 0 Then
+                    Linha.Delete()
+                    Continue For
+                End If
                 If Not System.Text.RegularExpressions.Regex.IsMatch(Linha("campo").ToString, "^[A-Za-z][A-Za-z0-9_]*$") OrElse Linha("campo").ToString.ToLower = "id" Then
                     Set_Status("Nome de campo inválido: '" & Linha("campo").ToString & "' (letras, números e _; diferente de id).", True)
                     Exit Sub

@@ -79,8 +79,8 @@ Namespace Global.Falcon_Sup
             Dim llst_Colunas As List(Of String) = (From Linha As DataRow In ldtb_Colunas.Rows Select CStr(Linha("coluna"))).ToList
 
             If ldtb_Auditoria.Rows.Count = 0 Then
-                Clas_MySQL.Execute_Param("CREATE TABLE " & lstr_Destino & " (`audit_id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY, `audit_operacao` CHAR(1) NOT NULL, " &
-                                         "`audit_data_hora` DATETIME NOT NULL, `audit_usuario` VARCHAR(100) NULL) SELECT * FROM " & lstr_Origem & " LIMIT 0")
+                Clas_MySQL.Execute_Param("CREATE TABLE " & lstr_Destino & " (`audit_id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY, `audit_operacao` CHAR(1) NULL, " &
+                                         "`audit_data_hora` DATETIME NULL, `audit_usuario` VARCHAR(100) NULL) SELECT * FROM " & lstr_Origem & " LIMIT 0")
             Else
                 ' Colunas incluídas na tabela depois da criação da auditoria
                 For Each Linha As DataRow In ldtb_Colunas.Rows

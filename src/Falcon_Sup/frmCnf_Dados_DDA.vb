@@ -10,7 +10,10 @@ Namespace Global.Falcon_Sup
 
         Friend WithEvents Cbx_Tabela As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
         Friend WithEvents Btn_Salvar As New Button With {.Text = "Salvar"}
-        Friend Dgv_Dados As New DataGridView
+        Friend WithEvents Dgv_Dados As New DataGridView
+
+        ' Campos configurados da tabela escolhida e os seus títulos
+        Private idtb_Titulos As New DataTable
 
         '''<sumary>
         ''' Construtor da Classe
@@ -50,16 +53,24 @@ Namespace Global.Falcon_Sup
                     Exit Sub
                 End If
 
+                idtb_Titulos = Falcon_Sys.Bd_Get_Table("SELECT `campo`, `descricao` FROM `cnf_dda` WHERE `id_tabela_dda` = ?", Falcon_Sys.Bd_Combo_Id(Cbx_Tabela))
                 Dgv_Dados.DataSource = Falcon_Sys.Bd_Get_Table("SELECT * FROM " & Falcon_Sys.Bd_Name(lstr_Tabela) & " ORDER BY `id`")
-                Dgv_Dados.Columns("id").ReadOnly = True
-                For Each Linha As DataRow In Falcon_Sys.Bd_Get_Table("SELECT `campo`, `descricao` FROM `cnf_dda` WHERE `id_tabela_dda` = ?", Falcon_Sys.Bd_Combo_Id(Cbx_Tabela)).Rows
-                    If Dgv_Dados.Columns.Contains(CStr(Linha("campo"))) AndAlso CStr(Linha("descricao")).Length > 0 Then Dgv_Dados.Columns(CStr(Linha("campo"))).HeaderText = Linha("descricao")
-                Next
                 Btn_Salvar.Enabled = True
                 Set_Status(CType(Dgv_Dados.DataSource, DataTable).Rows.Count & " registro(s).")
             Catch ex As Exception
                 Set_Status(ex.Message, True)
             End Try
+        End Sub
+
+        ''' <summary>
+        ''' Títulos dos campos configurados (a grade recria as colunas a cada ligação aos dados).
+        ''' </summary>
+        Private Sub Dgv_Dados_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles Dgv_Dados.DataBindingComplete
+            If Not Dgv_Dados.Columns.Contains("id") Then Exit Sub
+            Dgv_Dados.Columns("id").ReadOnly = True
+            For Each Linha As DataRow In idtb_Titulos.Rows
+                If Dgv_Dados.Columns.Contains(CStr(Linha("campo"))) AndAlso CStr(Linha("descricao")).Length > 0 Then Dgv_Dados.Columns(CStr(Linha("campo"))).HeaderText = Linha("descricao")
+            Next
         End Sub
 
         Private Sub Btn_Salvar_Click(sender As Object, e As EventArgs) Handles Btn_Salvar.Click
