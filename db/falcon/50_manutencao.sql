@@ -10,3 +10,6 @@ CREATE TABLE `cnf_dda` (
   `descricao` VARCHAR(150) NOT NULL DEFAULT '',
   UNIQUE KEY (`id_tabela_dda`, `campo`)
 );
+
+-- Repositório de atualizações na web (modUpdate.IniciaVerificacao): URL da pasta com update.dat
+INSERT INTO `configuracoes` (`chave`, `valor`) VALUES ('autoUpdate.diretorioWeb', '');
