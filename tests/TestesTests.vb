@@ -43,18 +43,28 @@ Public Class TestesTests
     End Sub
 
     <Fact>
-    Public Sub Recalculo_Grava_Os_Totais_Dos_Ramais_Pelos_Condutores()
-        Clas_MySQL.Execute_Param("UPDATE `ramal_ligacao` SET `vl_total_comprimento` = NULL, `vl_total_kg_fase` = NULL, `vl_total_kg_neutro` = NULL")
+    Public Sub Recalculo_Grava_Os_Totais_Pelos_Condutores()
+        For Each Tabela As String In {"ramal_ligacao", "segmento_baixa_tensao", "segmento_media_tensao"}
+            Clas_MySQL.Execute_Param("UPDATE `" & Tabela & "` SET `vl_total_comprimento` = NULL, `vl_total_kg_fase` = NULL, `vl_total_kg_neutro` = NULL")
+        Next
         Dim Frm As frm_Teste = Abrir_Testes()
         Frm.Btn_Ajusta_Total_Comprimento_Ramal_Ligacao.PerformClick()
-        Assert.Contains("OK", Mensagens)
-        ' 25,5 m x 2 fios; 25,5 x 1 fase x 0,0292 kg/m; sem qt_fios: 2 fases + neutro, 18 x 0,0583
-        Assert.Equal(51.0, CDbl(Valor("SELECT `vl_total_comprimento` FROM `ramal_ligacao` WHERE `sigla` = 'RL-0001'")))
-        Assert.Equal(0.745, CDbl(Valor("SELECT `vl_total_kg_fase` FROM `ramal_ligacao` WHERE `sigla` = 'RL-0001'")))
-        Assert.Equal(54.0, CDbl(Valor("SELECT `vl_total_comprimento` FROM `ramal_ligacao` WHERE `sigla` = 'RL-0003'")))
-        Assert.Equal(1.049, CDbl(Valor("SELECT `vl_total_kg_neutro` FROM `ramal_ligacao` WHERE `sigla` = 'RL-0003'")))
-        Assert.Equal(0L, Convert.ToInt64(Valor("SELECT COUNT(*) FROM `ramal_ligacao` WHERE `ctrl_upd` = 1")))
+        Frm.Btn_Ajusta_Total_Comprimento_Segmento_Baixa_Tensao.PerformClick()
+        Frm.Btn_Ajusta_Total_Comprimento_Segmento_Media_Tensao.PerformClick()
+        Assert.Equal(3, Mensagens.Where(Function(m) m = "OK").Count)
+        ' 25,5 m x 2 fios e 25,5 x 1 fase x 0,0292 kg/m; sem qt_fios: 2 fases + neutro, neutro 18 x 0,0583
+        Assert.Equal({51.0, 0.745, 0.745}, Totais("ramal_ligacao", "`sigla` = 'RL-0001'"))
+        Assert.Equal({54.0, 3.071, 1.049}, Totais("ramal_ligacao", "`sigla` = 'RL-0003'"))
+        ' BT sem qt_fios: 3 fases + neutro; MT só a partir do id 9700, condutor sem neutro
+        Assert.Equal({400.0, 25.59, 5.83}, Totais("segmento_baixa_tensao", "`id` = 2"))
+        Assert.Equal({240.0, 21.912, 0.0}, Totais("segmento_media_tensao", "`id` = 9700"))
+        Assert.Null(Valor("SELECT `vl_total_comprimento` FROM `segmento_media_tensao` WHERE `id` = 1"))
+        Assert.Null(Valor("SELECT `id` FROM `segmento_baixa_tensao` WHERE `ctrl_upd` = 1"))
     End Sub
+
+    Private Shared Function Totais(ByVal Tabela As String, ByVal Criterio As String) As Double()
+        Return {"vl_total_comprimento", "vl_total_kg_fase", "vl_total_kg_neutro"}.Select(Function(c) CDbl(Valor("SELECT `" & c & "` FROM `" & Tabela & "` WHERE " & Criterio))).ToArray
+    End Function
 
     <Fact>
     Public Sub Gerar_Laudo_Insere_O_Laudo_De_Cada_Movimentacao()
