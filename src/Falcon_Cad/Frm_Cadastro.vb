@@ -49,7 +49,6 @@ Namespace Global.Falcon_Cad
             Me.Text = If(String.IsNullOrEmpty(Caption), istr_Table, Caption)
             Me.Size = New Size(760, 480)
             Me.StartPosition = FormStartPosition.CenterParent
-            Me.KeyPreview = True
 
             Tsp_Barra_Opcoes.Items.AddRange(New ToolStripItem() {Tsp_Barra_Opcoes_Tsb_Novo, Tsp_Barra_Opcoes_Tsb_Salvar, Tsp_Barra_Opcoes_Tsb_Excluir,
                                                                   New ToolStripSeparator, Tsp_Barra_Opcoes_Tsb_Pesquisar})
