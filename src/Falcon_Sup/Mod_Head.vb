@@ -12,15 +12,16 @@ Namespace Global.Falcon_Sup
 #Region "TEXTOS"
 
         ''' <summary>
-        ''' Remove os caracteres especiais do texto, deixando letras (acentuadas ou não) e números;
-        ''' com Keep_Space os espaços ficam (repetidos viram um só), sem ele também saem.
+        ''' Remove os caracteres especiais do texto (símbolos, pontuação, ª, º), deixando letras
+        ''' (acentuadas ou não) e dígitos; com Keep_Space os espaços ficam (repetidos viram um só),
+        ''' sem ele também saem.
         ''' </summary>
         Public Function Remove_Character_Special(ByVal Text As String, ByVal Keep_Space As Boolean) As String
             If Text Is Nothing Then Return ""
             If Keep_Space Then
-                Return Regex.Replace(Regex.Replace(Text, "[^\p{L}\p{N} ]", ""), " {2,}", " ").Trim
+                Return Regex.Replace(Regex.Replace(Text, "[^A-Za-z0-9À-ÖØ-öø-ÿ ]", ""), " {2,}", " ").Trim
             End If
-            Return Regex.Replace(Text, "[^\p{L}\p{N}]", "")
+            Return Regex.Replace(Text, "[^A-Za-z0-9À-ÖØ-öø-ÿ]", "")
         End Function
 
         ''' <summary>
