@@ -229,7 +229,7 @@ Partial Public Class FrmPrincipal
                     ' rows for other instances.
                     If .Rows(i).Cells("nome").Value.ToString = pForm.Name _
                     And .Rows(i).Cells("HashCode").Value.ToString = pForm.GetHashCode().ToString Then
-                        .Rows.Remove(.Rows(i))
+                        CType(.Rows(i).DataBoundItem, DataRowView).Row.Delete()
                         ' Pushing i to the new row count ends the loop after the first match, so
                         ' at most one row is removed.
                         i = .Rows.Count
