@@ -2,20 +2,23 @@ Namespace Global.Falcon_Ger
 
     ''' <summary>
     ''' Físico da rede: quantidade de subestações, alimentadores, segmentos, ramais, postes e unidades
-    ''' e a extensão das redes de média e baixa tensão e dos ramais (km, da soma dos comprimentos em
-    ''' metros), lidas das tabelas da rede ao abrir e a cada Atualizar.
+    ''' e a extensão das redes de média e baixa tensão e dos ramais (km, pelas coordenadas dos
+    ''' segmentos), lidas das tabelas da rede ao abrir e a cada Atualizar.
     ''' </summary>
     Public Class Frm_Gerencial_Fisico
         Inherits Falcon_Sys.Frm_Base_Tabela
+
+        ' Extensão em km: soma das distâncias entre o início (s_) e o fim (f_) dos segmentos, em metros
+        Private Const CO_Km As String = "ROUND(COALESCE(SUM(SQRT(POW(`f_nox` - `s_nox`, 2) + POW(`f_noy` - `s_noy`, 2))), 0) / 1000, 3)"
 
         ' Itens: título, a extensão (km) quando o item a tem, e a tabela
         Private Shared ReadOnly istr_Itens(,) As String = {
             {"Subestações", "NULL", "subestacao"},
             {"Alimentadores", "NULL", "alimentador"},
-            {"Segmentos de Média Tensão", "ROUND(COALESCE(SUM(`vl_comprimento`), 0) / 1000, 3)", "segmento_media_tensao"},
-            {"Segmentos de Baixa Tensão", "ROUND(COALESCE(SUM(`vl_comprimento`), 0) / 1000, 3)", "segmento_baixa_tensao"},
-            {"Ramais de Ligação", "ROUND(COALESCE(SUM(`vl_comprimento`), 0) / 1000, 3)", "ramal_ligacao"},
-            {"Postes (Pontos Notáveis)", "NULL", "ponto_notavel"},
+            {"Segmentos de Média Tensão", CO_Km, "segmento_media_tensao"},
+            {"Segmentos de Baixa Tensão", CO_Km, "segmento_baixa_tensao"},
+            {"Ramais de Ligação", CO_Km, "ramal_ligacao"},
+            {"Pontos Notáveis (postes)", "NULL", "ponto_notavel"},
             {"Unidades Transformadoras", "NULL", "un_transformador"},
             {"Unidades Seccionadoras", "NULL", "un_seccionador"},
             {"Unidades Reguladoras", "NULL", "un_regulador"},
