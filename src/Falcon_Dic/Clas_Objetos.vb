@@ -105,11 +105,12 @@ Namespace Global.Falcon_Dic
 
         ''' <summary>
         ''' Aplica ao mapa, à rosa dos ventos e à escala a aparência do usuário (Mod_Query.User_Table,
-        ''' tabela cnf_user_dsh). Cada parte só é alterada quando a sua cor de fundo está preenchida.
+        ''' tabela cnf_user_dsh); sem aparência gravada, a padrão (Mod_Query.Default_Cnf_User_Dsh).
         ''' </summary>
         Public Sub Initialize_TatukGis_ViewerWnd(ByVal Viewer As TatukGIS.NDK.WinForms.TGIS_ViewerWnd, ByVal Rose As TatukGIS.NDK.WinForms.TGIS_ControlNorthArrow, ByVal Scale As TatukGIS.NDK.WinForms.TGIS_ControlScale)
+            If String.IsNullOrEmpty(Mod_Query.User_Table.Vd_backcolor) Then Mod_Query.Default_Cnf_User_Dsh()
             With Mod_Query.User_Table
-                If Viewer IsNot Nothing AndAlso Not String.IsNullOrEmpty(.Vd_backcolor) Then
+                If Viewer IsNot Nothing Then
                     Viewer.BackColor = Get_Color(.Vd_backcolor)
                     Viewer.Font = Mod_Head.Get_Font(.Vd_font_name, 9, 0, 0, 0, 0)
                     Viewer.SelectionColor = Get_Color(.Vd_selectioncolor)
@@ -118,7 +119,7 @@ Namespace Global.Falcon_Dic
                     Viewer.SelectionWidth = .Vd_selectionwidth
                     Viewer.InvalidateWholeMap()
                 End If
-                If Rose IsNot Nothing AndAlso Not String.IsNullOrEmpty(.Na_backcolor) Then
+                If Rose IsNot Nothing Then
                     Rose.BackColor = Get_Color(.Na_backcolor)
                     Rose.Color1 = Get_Color(.Na_rose_backcolor)
                     Rose.Color2 = Get_Color(.Na_rose_bordercolor)
@@ -128,7 +129,7 @@ Namespace Global.Falcon_Dic
                     Rose.Transparent = Flag(.Na_transparent)
                     Rose.Invalidate()
                 End If
-                If Scale IsNot Nothing AndAlso Not String.IsNullOrEmpty(.Sc_backcolor) Then
+                If Scale IsNot Nothing Then
                     Scale.BackColor = Get_Color(.Sc_backcolor)
                     Scale.DividerColor1 = Get_Color(.Sc_dividercolor1)
                     Scale.DividerColor2 = Get_Color(.Sc_dividercolor2)

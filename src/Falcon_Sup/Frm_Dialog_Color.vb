@@ -25,7 +25,7 @@ Namespace Global.Falcon_Sup
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
             Me.MaximizeBox = False : Me.MinimizeBox = False : Me.ShowInTaskbar = False
             Me.StartPosition = FormStartPosition.CenterParent
-            Me.ClientSize = New Size(230, 200)
+            Me.ClientSize = New Size(300, 190)
             Me.AcceptButton = Btn_Ok : Me.CancelButton = Btn_Cancelar
 
             For Each lknc_Cor As KnownColor In Cores
@@ -33,7 +33,7 @@ Namespace Global.Falcon_Sup
                 AddHandler lbtn_Cor.Click, Sub(s, e) Me.Color = CType(s, Button).BackColor
                 Pnl_Paleta.Controls.Add(lbtn_Cor)
             Next
-            Dim lpnl_Botoes As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 34, .FlowDirection = FlowDirection.RightToLeft}
+            Dim lpnl_Botoes As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 34, .FlowDirection = FlowDirection.RightToLeft, .WrapContents = False}
             lpnl_Botoes.Controls.AddRange(New Control() {Btn_Cancelar, Btn_Ok, Btn_Outra, Pnl_Amostra})
             Me.Controls.Add(Pnl_Paleta)
             Me.Controls.Add(lpnl_Botoes)
