@@ -237,7 +237,10 @@ Public Class ManutencaoTests
         Clas_MySQL.Execute_Param("DROP TABLE IF EXISTS `prj`")
         Dim P As FrmPrincipal = Entrar()
         Dim Frm = Abrir(Of Falcon_Sup.Frm_Create_Alter_Prj)(P.MenuManutencao_CriaPrj)
+        Dim Situacao = Function(Tabela As String) CType(Frm.Dgv_Tabelas.DataSource, DataTable).Select("Tabela = '" & Tabela & "'")(0)("Situação")
+        Assert.Equal("Criar", Situacao("prj"))
         Frm.Btn_Executar.PerformClick()
+        Assert.Equal("OK", Situacao("prj"))
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM `information_schema`.`columns` WHERE `table_schema` = DATABASE() AND `table_name` = 'projeto' AND `column_name` = 'id_tipo_projeto'")))
 
         Dim Cadastro = Abrir(Of Falcon_Cad.Frm_Cadastro)(P.MenuProjeto_Prj)

@@ -64,8 +64,8 @@ Namespace Global.Falcon_Sup
 
             Try
                 For Each lobj_Comandos As KeyValuePair(Of String, List(Of String)) In Comandos()
-                    ldtb_Situacao.Rows.Add(lobj_Comandos.Key, IIf(lobj_Comandos.Value.Count = 0, "OK",
-                                                               IIf(lobj_Comandos.Value(0).StartsWith("CREATE"), "Criar", "Alterar: " & lobj_Comandos.Value.Count & " coluna(s)")))
+                    ldtb_Situacao.Rows.Add(lobj_Comandos.Key, If(lobj_Comandos.Value.Count = 0, "OK",
+                                                              If(lobj_Comandos.Value(0).StartsWith("CREATE"), "Criar", "Alterar: " & lobj_Comandos.Value.Count & " coluna(s)")))
                 Next
                 Dgv_Tabelas.DataSource = ldtb_Situacao
             Catch ex As Exception
