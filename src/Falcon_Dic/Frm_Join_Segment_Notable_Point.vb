@@ -13,6 +13,8 @@ Namespace Global.Falcon_Dic
         Private istr_table_name As String = String.Empty
         ' Segmentos lidos do banco: id -> {id_ponto_notavel_1, id_ponto_notavel_2, s_nox, s_noy, f_nox, f_noy}
         Private idic_segmentos As New Dictionary(Of Double, Object())
+        ' A tabela tem o comprimento do segmento (vl_comprimento): o segmento que fica soma o do excluído
+        Private ibln_comprimento As Boolean = False
 
         Friend WithEvents Lvw_Segmentos As New ListView
         Friend WithEvents Cbx_Ponto_Notavel As New ComboBox
@@ -92,9 +94,9 @@ Namespace Global.Falcon_Dic
             If Me.istr_table_name.Length = 0 Then Exit Sub
 
             For Each lcls_segmento As Clas_Gis_Point In Me.icls_id_table
-                If Clas_MySQL.Query_Consult_Param("SELECT `id_ponto_notavel_1`, `id_ponto_notavel_2`, `s_nox`, `s_noy`, `f_nox`, `f_noy` FROM `" & Me.istr_table_name & "` WHERE `id` = ?",
-                                                  lrst_Segmento, True, lcls_segmento.id) AndAlso lrst_Segmento.RecordCount > 0 Then
-                    Me.idic_segmentos(lcls_segmento.id) = Enumerable.Range(0, 6).Select(Function(i) IIf(IsDBNull(lrst_Segmento.Fields(i).Value), 0, lrst_Segmento.Fields(i).Value)).ToArray
+                If Clas_MySQL.Query_Consult_Param("SELECT * FROM `" & Me.istr_table_name & "` WHERE `id` = ?", lrst_Segmento, True, lcls_segmento.id) AndAlso lrst_Segmento.RecordCount > 0 Then
+                    Me.idic_segmentos(lcls_segmento.id) = {"id_ponto_notavel_1", "id_ponto_notavel_2", "s_nox", "s_noy", "f_nox", "f_noy"}.Select(Function(c) IIf(IsDBNull(lrst_Segmento.Fields(c).Value), 0, lrst_Segmento.Fields(c).Value)).ToArray
+                    Me.ibln_comprimento = Enumerable.Range(0, lrst_Segmento.Fields.Count).Any(Function(i) lrst_Segmento.Fields(i).Name.ToLower = "vl_comprimento")
                     Me.Lvw_Segmentos.Items.Add(New ListViewItem({lcls_segmento.id.ToString, Me.idic_segmentos(lcls_segmento.id)(0).ToString, Me.idic_segmentos(lcls_segmento.id)(1).ToString}))
                 End If
                 lrst_Segmento.Close()
@@ -108,7 +110,7 @@ Namespace Global.Falcon_Dic
 
         ''' <summary>
         ''' O segmento Id_Keep troca a ponta que está no ponto notável pela outra ponta do segmento
-        ''' Id_Remove (ponto e coordenadas), e Id_Remove é excluído.
+        ''' Id_Remove (ponto e coordenadas) e soma o comprimento dele; Id_Remove é excluído.
         ''' </summary>
         Private Function Join_Segments(ByVal Id_Keep As Double, ByVal Id_Remove As Double, ByVal Id_Ponto As Double) As Boolean
             Dim lobj_keep() As Object = Me.idic_segmentos(Id_Keep)
@@ -120,6 +122,10 @@ Namespace Global.Falcon_Dic
             Try
                 Clas_MySQL.Execute_Param("START TRANSACTION")
                 Clas_MySQL.Execute_Param("UPDATE `" & Me.istr_table_name & "` SET " & lstr_set & " WHERE `id` = ?", lobj_ponta(0), lobj_ponta(1), lobj_ponta(2), Id_Keep)
+                If Me.ibln_comprimento Then
+                    Clas_MySQL.Execute_Param("UPDATE `" & Me.istr_table_name & "` `k` JOIN `" & Me.istr_table_name & "` `r` ON `r`.`id` = ? " &
+                                             "SET `k`.`vl_comprimento` = IFNULL(`k`.`vl_comprimento`, 0) + IFNULL(`r`.`vl_comprimento`, 0) WHERE `k`.`id` = ?", Id_Remove, Id_Keep)
+                End If
                 Clas_MySQL.Execute_Param("DELETE FROM `" & Me.istr_table_name & "` WHERE `id` = ?", Id_Remove)
                 Clas_MySQL.Execute_Param("COMMIT")
                 Return True
