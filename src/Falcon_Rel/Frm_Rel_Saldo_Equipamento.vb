@@ -42,12 +42,14 @@ Namespace Global.Falcon_Rel
 
         ''' <summary>
         ''' Visualização da impressão: as páginas desenhadas em imagens (A4, em centésimos de polegada,
-        ''' as unidades da impressora), com Imprimir, que manda o documento para a impressora padrão.
+        ''' as unidades da impressora), com Imprimir, que manda o documento para a impressora padrão, e Fechar.
         ''' </summary>
         Private Sub Btn_Imprimir_Click(sender As Object, e As EventArgs) Handles Btn_Imprimir.Click
             Using lfrm_Visualizar As New Form With {.Text = "Visualizar impressão - " & Me.Text, .Size = New Size(880, 760), .StartPosition = FormStartPosition.CenterParent},
                   lflp_Paginas As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BackColor = Color.Gray},
-                  lbtn_Imprimir As New Button With {.Text = "Imprimir", .Dock = DockStyle.Top}
+                  lflp_Barra As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 32},
+                  lbtn_Imprimir As New Button With {.Text = "Imprimir"},
+                  lbtn_Fechar As New Button With {.Text = "Fechar", .DialogResult = DialogResult.Cancel}
                 For Each lbmp_Pagina As Bitmap In Gerar_Paginas()
                     lflp_Paginas.Controls.Add(New PictureBox With {.Image = lbmp_Pagina, .Size = lbmp_Pagina.Size})
                 Next
@@ -58,8 +60,10 @@ Namespace Global.Falcon_Rel
                                                         MessageBox.Show(ex.Message, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                                     End Try
                                                 End Sub
+                lflp_Barra.Controls.AddRange({lbtn_Imprimir, lbtn_Fechar})
                 lfrm_Visualizar.Controls.Add(lflp_Paginas)
-                lfrm_Visualizar.Controls.Add(lbtn_Imprimir)
+                lfrm_Visualizar.Controls.Add(lflp_Barra)
+                lfrm_Visualizar.CancelButton = lbtn_Fechar
                 lfrm_Visualizar.ShowDialog(Me)
             End Using
         End Sub
