@@ -17,8 +17,9 @@ Public Module Suporte
     ' Ação executada quando um diálogo modal do tipo indicado (nome do tipo) é aberto
     Public ReadOnly Dialogos As New Dictionary(Of String, Action(Of Form))
 
-    Private Tmr_Respostas As Timer
-    Private Thread_Respostas As Threading.Thread
+    ' Verifica as janelas abertas numa thread à parte e responde na thread de cada janela
+    Private ReadOnly Tmr_Respostas As New Threading.Timer(AddressOf Verificar_Janelas, Nothing, 200, 200)
+    Private ReadOnly Respondidas As New HashSet(Of Form)
 
     ''' <summary>
     ''' Grava os parâmetros de conexão do banco de teste, conecta e seleciona a regional.
@@ -49,31 +50,45 @@ Public Module Suporte
     End Sub
 
     ''' <summary>
-    ''' Esquece as mensagens e os diálogos registrados e passa a responder às janelas modais desta thread.
+    ''' Esquece as mensagens e os diálogos registrados.
     ''' </summary>
     Public Sub Limpar()
-        Mensagens.Clear()
-        Dialogos.Clear()
+        SyncLock Respondidas
+            Mensagens.Clear()
+            Dialogos.Clear()
+            Respondidas.Clear()
+        End SyncLock
         Resposta_Mensagem = DialogResult.OK
-        If Thread_Respostas IsNot Threading.Thread.CurrentThread Then
-            Tmr_Respostas = New Timer With {.Interval = 100}
-            AddHandler Tmr_Respostas.Tick, AddressOf Responder
-            Tmr_Respostas.Start()
-            Thread_Respostas = Threading.Thread.CurrentThread
-        End If
     End Sub
 
-    Private Sub Responder(sender As Object, e As EventArgs)
-        For Each Frm As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Frm.GetType.Name = "MessageBoxForm" Then
+    Private Sub Verificar_Janelas(ByVal Estado As Object)
+        Try
+            For Each Frm As Form In Application.OpenForms.Cast(Of Form).ToArray
+                SyncLock Respondidas
+                    If Frm.Visible AndAlso Frm.IsHandleCreated AndAlso Not Respondidas.Contains(Frm) AndAlso
+                       (Frm.GetType.Name = "MessageBoxForm" OrElse Dialogos.ContainsKey(Frm.GetType.Name)) Then
+                        Respondidas.Add(Frm)
+                        Frm.BeginInvoke(New Action(Of Form)(AddressOf Responder), Frm)
+                    End If
+                End SyncLock
+            Next
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Responder(ByVal Frm As Form)
+        If Frm.GetType.Name = "MessageBoxForm" Then
+            SyncLock Respondidas
                 Mensagens.Add(Texto_Mensagem(Frm))
-                Frm.DialogResult = Resposta_Mensagem
-            ElseIf Dialogos.ContainsKey(Frm.GetType.Name) AndAlso Frm.Visible Then
-                Dim Acao As Action(Of Form) = Dialogos(Frm.GetType.Name)
-                Dialogos.Remove(Frm.GetType.Name)
-                Acao(Frm)
-            End If
-        Next
+            End SyncLock
+            Frm.DialogResult = Resposta_Mensagem
+        Else
+            Dim Acao As Action(Of Form) = Nothing
+            SyncLock Respondidas
+                If Dialogos.TryGetValue(Frm.GetType.Name, Acao) Then Dialogos.Remove(Frm.GetType.Name)
+            End SyncLock
+            If Acao IsNot Nothing Then Acao(Frm)
+        End If
     End Sub
 
     Private Function Texto_Mensagem(ByVal Frm As Form) As String
