@@ -7,7 +7,7 @@ cd "$(dirname "$0")"
 MYSQL=${MYSQL:-mysql -uroot}
 $MYSQL < nss.sql
 for schema in $($MYSQL -N -e "SELECT banco FROM nss.regionais ORDER BY id"); do
-  $MYSQL -e "DROP DATABASE IF EXISTS \`$schema\`; CREATE DATABASE \`$schema\` CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci"
+  $MYSQL -e "DROP DATABASE IF EXISTS \`${schema}_audit\`; DROP DATABASE IF EXISTS \`$schema\`; CREATE DATABASE \`$schema\` CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci"
   cat falcon/*.sql | $MYSQL "$schema"
 done
 $MYSQL < regionais.sql
