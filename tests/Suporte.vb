@@ -66,7 +66,7 @@ Public Module Suporte
             For Each Frm As Form In Application.OpenForms.Cast(Of Form).ToArray
                 SyncLock Respondidas
                     If Frm.Visible AndAlso Frm.IsHandleCreated AndAlso Not Respondidas.Contains(Frm) AndAlso
-                       (Frm.GetType.Name = "MessageBoxForm" OrElse Dialogos.ContainsKey(Frm.GetType.Name)) Then
+                       (Frm.GetType.Name = "MessageBoxForm" OrElse Frm.GetType.Name = "Frm_Seleciona_Regional" OrElse Dialogos.ContainsKey(Frm.GetType.Name)) Then
                         Respondidas.Add(Frm)
                         Frm.BeginInvoke(New Action(Of Form)(AddressOf Responder), Frm)
                     End If
@@ -87,6 +87,8 @@ Public Module Suporte
             SyncLock Respondidas
                 If Dialogos.TryGetValue(Frm.GetType.Name, Acao) Then Dialogos.Remove(Frm.GetType.Name)
             End SyncLock
+            ' Sem ação registrada, a regional é confirmada como está (o primeiro item)
+            If Acao Is Nothing AndAlso Frm.GetType.Name = "Frm_Seleciona_Regional" Then Acao = Sub(f) f.AcceptButton.PerformClick()
             If Acao IsNot Nothing Then Acao(Frm)
         End If
     End Sub
