@@ -219,4 +219,28 @@ Public Class FerramentasMapaTests
         Assert.Equal({"Não foi informado o ponto cartesiado (X,Y)"}, Mensagens)
     End Sub
 
+    <Fact>
+    Public Sub Busca_Por_Texto_Em_Qualquer_Coluna_Ou_Exata_E_Filtro_Salvo_Excluido()
+        Clas_Main.Usuario.Id = 0
+        Dim Grade As New DataGridView, Status As New StatusStrip
+        Status.Items.AddRange({New ToolStripProgressBar, New ToolStripStatusLabel, New ToolStripStatusLabel})
+        Dim Buscar = Function(Criterio As String, Exato As Boolean)
+                         Mod_DataGrid.Load_Sub_Tables_DataGridView("ponto_notavel", {Grade}, Criterio, Nothing, False, Status, "", Exato, -1, False)
+                         Return CType(Grade.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("sigla").ToString).ToArray
+                     End Function
+
+        Assert.Equal({"FT-001"}, Buscar("ft-0", False))
+        Assert.Equal({"P-003"}, Buscar("P-003", True))
+        Assert.Equal("1 registro(s) encontrado(s)", Status.Items(2).Text)
+        Assert.Empty(Buscar("P-00", True))
+        Assert.Equal({"P-002", "P-003"}, Buscar("`id` BETWEEN 2 AND 3", False))
+
+        Assert.True(Mod_Query.Save_Cnf_User_Filter(0, "Dois", "`ponto_notavel`", "id = 2", "`id` = 2"))
+        Dim Lista As New ComboBox
+        Mod_Query.Load_Cnf_User_Filter("ponto_notavel", Lista)
+        Assert.True(Mod_Query.Delete_Cnf_User_Filter(CLng(CType(Lista.Items(0), Clas_ComboBox_DDS).Id)))
+        Mod_Query.Load_Cnf_User_Filter("ponto_notavel", Lista)
+        Assert.Equal(0, Lista.Items.Count)
+    End Sub
+
 End Class
