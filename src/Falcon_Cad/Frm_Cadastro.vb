@@ -282,10 +282,13 @@ Namespace Global.Falcon_Cad
                             End If
                         Case DataRowState.Modified
                             If istr_Key.Length = 0 Then Continue For
+                            ' Só as colunas alteradas: as que a inclusão deixou ao padrão do servidor ficam como estão
                             For Each ldtc_Coluna As DataColumn In idtb_Dados.Columns
+                                If Object.Equals(ldtr_Linha(ldtc_Coluna, DataRowVersion.Original), ldtr_Linha(ldtc_Coluna)) Then Continue For
                                 lstr_Colunas.Add("`" & ldtc_Coluna.ColumnName & "` = ?")
                                 lobj_Valores.Add(ldtr_Linha(ldtc_Coluna))
                             Next
+                            If lstr_Colunas.Count = 0 Then Continue For
                             lobj_Valores.Add(ldtr_Linha(istr_Key, DataRowVersion.Original))
                             Clas_MySQL.Execute_Param("UPDATE `" & istr_Table & "` SET " & String.Join(", ", lstr_Colunas) & " WHERE `" & istr_Key & "` = ?", lobj_Valores.ToArray)
                     End Select
