@@ -21,16 +21,6 @@ Public Class BdgdTests
         Clas_MySQL.Execute_Param("DELETE FROM `segmento_media_tensao` WHERE `texto` = 'Teste'")
     End Sub
 
-    Private Shared Function Entrar() As FrmPrincipal
-        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
-        Frm.Show()
-        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
-        Frm.Txt_Usuario.Text = "admin"
-        Frm.Txt_Senha.Text = Clas_Main.Password_Admin
-        Frm.Btn_Entrar.PerformClick()
-        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
-        Return MyProject.Forms.FrmPrincipal
-    End Function
 
     ''' <summary>Clica no item de menu e devolve a janela do tipo T que se abriu, dona a principal.</summary>
     Private Shared Function Clicar(Of T As Form)(ByVal Principal As FrmPrincipal, ByVal Item As ToolStripItem) As T

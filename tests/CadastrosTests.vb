@@ -26,16 +26,6 @@ Public Class CadastrosTests
         Clas_MySQL.Execute_Param("DELETE FROM `tipo_subestacao` WHERE `descricao` LIKE 'Teste%'")
     End Sub
 
-    Private Shared Function Entrar(ByVal Usuario As String, ByVal Senha As String) As FrmPrincipal
-        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
-        Frm.Show()
-        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
-        Frm.Txt_Usuario.Text = Usuario
-        Frm.Txt_Senha.Text = Senha
-        Frm.Btn_Entrar.PerformClick()
-        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
-        Return MyProject.Forms.FrmPrincipal
-    End Function
 
     ''' <summary>Clica no item (menu ou barra) e devolve o cadastro que se abriu, ou Nothing.</summary>
     Private Shared Function Abrir(ByVal Principal As FrmPrincipal, ByVal Item As ToolStripItem) As Falcon_Cad.Frm_Cadastro

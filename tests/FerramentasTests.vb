@@ -29,28 +29,7 @@ Public Class FerramentasTests
         Clas_MySQL.Execute_Param("DELETE FROM `nss`.`perfil_menu` WHERE `descricao` = 'Teste Ferramentas'")
     End Sub
 
-    ''' <summary>
-    ''' Entra pelo login (a regional é aceita) e devolve a janela principal.
-    ''' </summary>
-    Private Shared Function Entrar(ByVal Usuario As String, ByVal Senha As String) As FrmPrincipal
-        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
-        Frm.Show()
-        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
-        Frm.Txt_Usuario.Text = Usuario
-        Frm.Txt_Senha.Text = Senha
-        Frm.Btn_Entrar.PerformClick()
-        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
-        Return MyProject.Forms.FrmPrincipal
-    End Function
 
-    ''' <summary>
-    ''' Clica no item de menu e devolve o formulário que ele abriu.
-    ''' </summary>
-    Private Shared Function Abrir(Of T As Form)(ByVal Item As ToolStripMenuItem) As T
-        Item.PerformClick()
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T).Last
-    End Function
 
     Private Shared Sub Sair()
         Fechar_Formularios()

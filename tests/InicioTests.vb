@@ -21,16 +21,6 @@ Public Class InicioTests
         IO.File.Delete(Arquivo_Db_Update)
     End Sub
 
-    Private Shared Function Entrar(ByVal Usuario As String, ByVal Senha As String) As FrmPrincipal
-        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
-        Frm.Show()
-        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
-        Frm.Txt_Usuario.Text = Usuario
-        Frm.Txt_Senha.Text = Senha
-        Frm.Btn_Entrar.PerformClick()
-        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
-        Return MyProject.Forms.FrmPrincipal
-    End Function
 
     ''' <summary>
     ''' Inicia o programa como o README (login do admin pela linha de comando) e o encerra se a ação falhar.

@@ -36,23 +36,7 @@ Public Class ManutencaoTests
         Clas_MySQL.Set_Config(Chave, Valor, "", "configuracoes")
     End Sub
 
-    Private Shared Function Entrar() As FrmPrincipal
-        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
-        Frm.Show()
-        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
-        Frm.Txt_Usuario.Text = "admin"
-        Frm.Txt_Senha.Text = Clas_Main.Password_Admin
-        Frm.Btn_Entrar.PerformClick()
-        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
-        Return MyProject.Forms.FrmPrincipal
-    End Function
 
-    ''' <summary>Clica no item de menu e devolve o formulário do tipo que ele abriu.</summary>
-    Private Shared Function Abrir(Of T As Form)(ByVal Item As ToolStripMenuItem) As T
-        Item.PerformClick()
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T).Last
-    End Function
 
     ''' <summary>Repositório de atualizações no diretório web (servidor HTTP local) com a versão e o arquivo dados.</summary>
     Private Sub Repositorio_Web(ByVal Versao As String)

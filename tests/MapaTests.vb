@@ -25,16 +25,6 @@ Public Class MapaTests
         Clas_Config.Initialize_Criterions_Group_Unity("configuracoes")
     End Sub
 
-    Private Shared Function Entrar() As FrmPrincipal
-        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
-        Frm.Show()
-        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
-        Frm.Txt_Usuario.Text = "admin"
-        Frm.Txt_Senha.Text = Clas_Main.Password_Admin
-        Frm.Btn_Entrar.PerformClick()
-        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
-        Return MyProject.Forms.FrmPrincipal
-    End Function
 
     ''' <summary>Entra e abre Mapa › Mapa; devolve o mapa e o seu visualizador.</summary>
     Private Shared Function Abrir_Mapa(ByRef V As TGIS_ViewerWnd) As Frm_Plotagem

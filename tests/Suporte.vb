@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports Falcon.My
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -17,9 +18,10 @@ Public Module Suporte
     ' Ação executada quando um diálogo modal do tipo indicado (nome do tipo) é aberto
     Public ReadOnly Dialogos As New Dictionary(Of String, Action(Of Form))
 
-    ' Verifica as janelas abertas numa thread à parte e responde na thread de cada janela
+    ' Verifica as janelas abertas numa thread à parte e responde na thread de cada janela (de novo, se
+    ' a janela continuar aberta 5 segundos depois)
     Private ReadOnly Tmr_Respostas As New Threading.Timer(AddressOf Verificar_Janelas, Nothing, 200, 200)
-    Private ReadOnly Respondidas As New HashSet(Of Form)
+    Private ReadOnly Respondidas As New Dictionary(Of Form, Date)
 
     ''' <summary>
     ''' Grava os parâmetros de conexão do banco de teste, conecta e seleciona a regional.
@@ -65,9 +67,9 @@ Public Module Suporte
         Try
             For Each Frm As Form In Application.OpenForms.Cast(Of Form).ToArray
                 SyncLock Respondidas
-                    If Frm.Visible AndAlso Frm.IsHandleCreated AndAlso Not Respondidas.Contains(Frm) AndAlso
+                    If Frm.Visible AndAlso Frm.IsHandleCreated AndAlso (Not Respondidas.ContainsKey(Frm) OrElse Now > Respondidas(Frm).AddSeconds(5)) AndAlso
                        (Frm.GetType.Name = "MessageBoxForm" OrElse Frm.GetType.Name = "Frm_Seleciona_Regional" OrElse Dialogos.ContainsKey(Frm.GetType.Name)) Then
-                        Respondidas.Add(Frm)
+                        Respondidas(Frm) = Now
                         Frm.BeginInvoke(New Action(Of Form)(AddressOf Responder), Frm)
                     End If
                 End SyncLock
@@ -96,6 +98,33 @@ Public Module Suporte
     Private Function Texto_Mensagem(ByVal Frm As Form) As String
         Dim Campo As FieldInfo = Frm.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         Return If(Campo Is Nothing, Frm.Text, CStr(Campo.GetValue(Frm)))
+    End Function
+
+    ''' <summary>
+    ''' Entra pela janela de login (a regional confirmada como está) e devolve a janela principal carregada.
+    ''' </summary>
+    Public Function Entrar(Optional ByVal Usuario As String = "admin", Optional ByVal Senha As String = Nothing) As FrmPrincipal
+        ' Uma sessão anterior fechada pode ter fechado a conexão que o login já aberto não refaz
+        If Clas_MySQL.Adodb_Connection.State <> 1 Then
+            Clas_MySQL.Connect(Clas_MySQL.MySql_Host_Name, Clas_MySQL.MySql_Port_Number, "", Clas_MySQL.MySql_User_Name, Clas_MySQL.MySql_PassWord)
+        End If
+        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
+        Frm.Show()
+        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
+        Frm.Txt_Usuario.Text = Usuario
+        Frm.Txt_Senha.Text = If(Senha, Clas_Main.Password_Admin)
+        Frm.Btn_Entrar.PerformClick()
+        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
+        Return MyProject.Forms.FrmPrincipal
+    End Function
+
+    ''' <summary>
+    ''' Clica no item de menu e devolve o último formulário aberto do tipo T.
+    ''' </summary>
+    Public Function Abrir(Of T As Form)(ByVal Item As ToolStripItem) As T
+        Item.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T).Last
     End Function
 
     ''' <summary>

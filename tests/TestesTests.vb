@@ -19,16 +19,7 @@ Public Class TestesTests
 
     ''' <summary>Entra como administrador e abre Manutenção › Testes.</summary>
     Private Shared Function Abrir_Testes() As frm_Teste
-        Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
-        Frm.Show()
-        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
-        Frm.Txt_Usuario.Text = "admin"
-        Frm.Txt_Senha.Text = Clas_Main.Password_Admin
-        Frm.Btn_Entrar.PerformClick()
-        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
-        MyProject.Forms.FrmPrincipal.MenuManutencao_Testes.PerformClick()
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of frm_Teste).Last
+        Return Abrir(Of frm_Teste)(Entrar().MenuManutencao_Testes)
     End Function
 
     <Fact>
