@@ -7,27 +7,10 @@ Namespace Global.Falcon_Sup
     ''' (valores novos) e excluída (valores antigos). Lida por Mod_Hand.Visualize_Audit.
     ''' </summary>
     Public Class Frm_Create_Tables_Audit
-        Inherits Falcon_Sys.Frm_Base_Ferramenta
-
-        Friend Clb_Tabelas As New CheckedListBox With {.CheckOnClick = True}
-        Friend WithEvents Btn_Marcar As New Button With {.Text = "Marcar todas"}
-        Friend WithEvents Btn_Criar As New Button With {.Text = "Criar auditoria"}
+        Inherits Frm_Base_Lista_Tabelas
 
         Public Sub New()
-            MyBase.New("Cria Auditoria", 420, 460)
-            Add_Controle(Btn_Marcar, 8, 8, 110)
-            Add_Controle(Btn_Criar, 124, 8, 110)
-            Add_Controle(Clb_Tabelas, 8, 40, 404)
-            Clb_Tabelas.Height = Me.ClientSize.Height - 40 - Lbl_Status.Height - 4
-            Clb_Tabelas.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-
-            Try
-                For Each lstr_Tabela As String In Falcon_Sys.Bd_Get_Tables_Schema()
-                    Clb_Tabelas.Items.Add(lstr_Tabela)
-                Next
-            Catch ex As Exception
-                Set_Status(ex.Message, True)
-            End Try
+            MyBase.New("Cria Auditoria", "Criar auditoria")
         End Sub
 
         ''' <summary>
@@ -38,12 +21,6 @@ Namespace Global.Falcon_Sup
                 Return Clas_Main.Integracao.BD_Falcon & "_audit"
             End Get
         End Property
-
-        Private Sub Btn_Marcar_Click(sender As Object, e As EventArgs) Handles Btn_Marcar.Click
-            For i As Integer = 0 To Clb_Tabelas.Items.Count - 1
-                Clb_Tabelas.SetItemChecked(i, True)
-            Next
-        End Sub
 
         Private Sub Btn_Criar_Click(sender As Object, e As EventArgs) Handles Btn_Criar.Click
             Dim lint_Tabelas As Integer = 0

@@ -6,33 +6,10 @@ Namespace Global.Falcon_Sup
     ''' referencia uma tabela com descrição, a descrição do registro referenciado (descricao_&lt;outra&gt;).
     ''' </summary>
     Public Class Frm_Create_Views
-        Inherits Falcon_Sys.Frm_Base_Ferramenta
-
-        Friend Clb_Tabelas As New CheckedListBox With {.CheckOnClick = True}
-        Friend WithEvents Btn_Marcar As New Button With {.Text = "Marcar todas"}
-        Friend WithEvents Btn_Criar As New Button With {.Text = "Criar visões"}
+        Inherits Frm_Base_Lista_Tabelas
 
         Public Sub New()
-            MyBase.New("Cria Visões", 420, 460)
-            Add_Controle(Btn_Marcar, 8, 8, 110)
-            Add_Controle(Btn_Criar, 124, 8, 110)
-            Add_Controle(Clb_Tabelas, 8, 40, 404)
-            Clb_Tabelas.Height = Me.ClientSize.Height - 40 - Lbl_Status.Height - 4
-            Clb_Tabelas.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-
-            Try
-                For Each lstr_Tabela As String In Falcon_Sys.Bd_Get_Tables_Schema()
-                    Clb_Tabelas.Items.Add(lstr_Tabela)
-                Next
-            Catch ex As Exception
-                Set_Status(ex.Message, True)
-            End Try
-        End Sub
-
-        Private Sub Btn_Marcar_Click(sender As Object, e As EventArgs) Handles Btn_Marcar.Click
-            For i As Integer = 0 To Clb_Tabelas.Items.Count - 1
-                Clb_Tabelas.SetItemChecked(i, True)
-            Next
+            MyBase.New("Cria Visões", "Criar visões")
         End Sub
 
         Private Sub Btn_Criar_Click(sender As Object, e As EventArgs) Handles Btn_Criar.Click
