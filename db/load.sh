@@ -11,3 +11,4 @@ for schema in $($MYSQL -N -e "SELECT banco FROM nss.regionais ORDER BY id"); do
   cat falcon/*.sql | $MYSQL "$schema"
 done
 $MYSQL < regionais.sql
+$MYSQL < test.sql

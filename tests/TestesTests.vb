@@ -106,4 +106,28 @@ Public Class TestesTests
         Assert.True(Application.OpenForms.OfType(Of frm_Animacao).Single.Visible)
     End Sub
 
+    <Fact>
+    Public Sub Adiciona_Ramais_Separa_Os_Ramais_Compartilhados_E_Move_A_Faixa_Convertida()
+        Dim P As FrmPrincipal = Entrar()
+        Dim Auditoria = Abrir(Of Falcon_Sup.Frm_Create_Tables_Audit)(P.MenuManutencao_CriaAuditoria)
+        For Each Tabela As String In {"ramal_ligacao", "ramal_ligacao_dlo", "un_consumidor_dlo"}
+            Auditoria.Clb_Tabelas.SetItemChecked(Auditoria.Clb_Tabelas.Items.IndexOf(Tabela), True)
+        Next
+        Auditoria.Btn_Criar.PerformClick()
+        Abrir(Of frm_Teste)(P.MenuManutencao_Testes).Btn_Adiciona_Ramais.PerformClick()
+        ' 17801 (conexão mais antiga) fica no 17700; 17802 ganha a cópia 17701; 17803 sai do 17720 para 17702
+        Assert.Equal("17700|1|17801|0;17700|1|17802|17701;117720|2|17803|17702", Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `id_ramal_ligacao`, `id_ponto_notavel`, `id_uc`, `id_ramal_ligacao_new`) ORDER BY `id` SEPARATOR ';') FROM `de_para_ramal_uc`"))
+        Assert.Equal("17700,17701,17702", Valor("SELECT GROUP_CONCAT(`id_ramal_ligacao` ORDER BY `id`) FROM `un_consumidor_dlo` WHERE `id` IN (17801, 17802, 17803)"))
+        Assert.Equal("RL-17700,RL-17720", Valor("SELECT GROUP_CONCAT(`sigla` ORDER BY `id`) FROM `ramal_ligacao` WHERE `id` IN (17701, 17702, 17720, 117720)"))
+        Assert.Equal("ODI-17720", Valor("SELECT `odi` FROM `ramal_ligacao_pat` WHERE `id` = 17702"))
+        Assert.Equal(17702, CInt(Valor("SELECT `id_ramal_ligacao` FROM `falcon_audit`.`un_consumidor_dlo` WHERE `id` = 17803 ORDER BY `audit_id` DESC LIMIT 1")))
+    End Sub
+
+    <Fact>
+    Public Sub Insere_Ramal_Dmv_LN_Grava_A_Ligacao_Nova_Do_Ramal()
+        Abrir_Testes().Btn_Insere_Ramal_Ligacao_Dmv_LN.PerformClick()
+        Assert.Empty(Mensagens)
+        Assert.Equal("1|IN|LN|Ligação Nova|2023-06-10|500300|PAT-17804|IN", Valor("SELECT CONCAT_WS('|', `id_ramal_ligacao`, `sg_tipo_eq_movimento`, `sg_tipo_motivo_movimento`, `ds_tipo_motivo_movimento`, `dt_movimento`, `id_seq_fatd`, `ds_pat`, `sg_tipo_situacao_dmv`) FROM `ramal_ligacao_dmv_bkp` WHERE `id_un_consumidor` = 17804"))
+    End Sub
+
 End Class

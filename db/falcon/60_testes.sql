@@ -230,3 +230,35 @@ CREATE TABLE `un_consumidor_dlo` (
   `id` INT NOT NULL PRIMARY KEY,
   `id_ramal_ligacao` INT NULL
 );
+
+-- Unidades consumidoras: data de conexão e zona/livro/conta (zlc) do sistema comercial; a visão
+-- lê o ramal de un_consumidor_dlo quando a unidade tem linha lá
+ALTER TABLE `un_consumidor`
+  ADD COLUMN IF NOT EXISTS `dt_conexao` DATE NULL,
+  ADD COLUMN IF NOT EXISTS `zlc` VARCHAR(30) NULL;
+CREATE OR REPLACE VIEW `vw_un_consumidor` AS
+  SELECT `u`.`id`, `u`.`zona`, `u`.`livro`, `u`.`conta`, `u`.`texto`, `u`.`id_ponto_notavel`,
+         COALESCE(`d`.`id_ramal_ligacao`, `u`.`id_ramal_ligacao`) AS `id_ramal_ligacao`, `u`.`id_tipo_vip`,
+         `u`.`id_situacao_un_consumidor`, `u`.`id_posicao_un_consumidor`, `u`.`d_nox`, `u`.`d_noy`, `u`.`d_angulo`, `u`.`t_angulo`,
+         `u`.`arquivo_simbologia`, `u`.`dt_conexao`, `u`.`zlc`, `p`.`r_nox` AS `f_nox`, `p`.`r_noy` AS `f_noy`
+  FROM `un_consumidor` `u` LEFT JOIN `ponto_notavel` `p` ON `p`.`id` = `u`.`id_ponto_notavel`
+  LEFT JOIN `un_consumidor_dlo` `d` ON `d`.`id` = `u`.`id`;
+
+-- Adiciona Ramais: o ramal 17700 compartilhado por duas unidades no ponto notável 1 e o ramal
+-- 17720 (da faixa 17720-17784) de uma unidade; unidades inativas (fora do mapa)
+INSERT INTO `ramal_ligacao` (`id`, `sigla`, `descricao`) VALUES
+  (17700, 'RL-17700', 'Ramal compartilhado - Rua Sete, 70'), (17720, 'RL-17720', 'Ramal convertido - Rua Oito, 20');
+INSERT INTO `ramal_ligacao_dlo` (`id`, `id_ponto_notavel_1`) VALUES (17700, 1), (17720, 2);
+INSERT INTO `ramal_ligacao_pat` (`id`, `odi`) VALUES (17700, 'ODI-17700'), (17720, 'ODI-17720');
+INSERT INTO `un_consumidor` (`id`, `zona`, `livro`, `conta`, `id_ponto_notavel`, `id_ramal_ligacao`, `id_situacao_un_consumidor`, `dt_conexao`, `zlc`) VALUES
+  (17801, '1', '12', '17801', 1, 17700, 2, '2015-03-01', '1.12.17801'),
+  (17802, '1', '12', '17802', 1, 17700, 2, '2018-07-01', '1.12.17802'),
+  (17803, '1', '12', '17803', 2, 17720, 2, '2016-01-01', '1.12.17803'),
+  (17804, '1', '12', '17804', 2, 1, 2, '2023-06-10', '1.12.17804');
+INSERT INTO `un_consumidor_dlo` (`id`, `id_ramal_ligacao`) VALUES (17801, 17700), (17802, 17700), (17803, 17720), (17804, 1);
+INSERT INTO `de_para_ramal` (`id_ponto_notavel`, `id_ramal_ligacao`) VALUES (1, 17700);
+
+-- Insere Ramal DMV LN: ligação nova da unidade 17804 em junho de 2023 (condutor em test.mov_202306)
+INSERT INTO `un_consumidor_dmv` (`id_un_consumidor`, `id_tipo_unc_movimento`, `dt_movimento`, `ds_pat`, `ordem`, `id_seq_fatd`, `id_os_fatd`, `id_sub_os_fatd`,
+                                 `ds_regiao`, `dt_cadastro`, `id_usuario`, `ds_usuario`, `data_hora_usuario`) VALUES
+  (17804, 1, '2023-06-10', 'PAT-17804', '4500099', 500300, 77300, 1, 'Urbana', '2023-06-10 09:00:00', 1, 'operador', '2023-06-10 09:00:00');
