@@ -32,24 +32,12 @@ Namespace Global.Falcon_Dic
         ''' numa DataTable; vazia quando a consulta falha (o erro vai para o log).
         ''' </summary>
         Public Function Load_Table_Rows(ByVal Sql As String, ByVal ParamArray Values() As Object) As DataTable
-            Dim ldtt_Linhas As New DataTable
-            Dim lrst_Dados As New ADODB.Recordset
-
-            If Clas_MySQL.Query_Consult_Param(Sql, lrst_Dados, False, Values) Then
-                For i As Integer = 0 To lrst_Dados.Fields.Count - 1
-                    ldtt_Linhas.Columns.Add(lrst_Dados.Fields(i).Name, GetType(Object))
-                Next
-                While Not lrst_Dados.EOF
-                    Dim ldtr_Linha As DataRow = ldtt_Linhas.NewRow
-                    For i As Integer = 0 To lrst_Dados.Fields.Count - 1
-                        ldtr_Linha(i) = lrst_Dados.Fields(i).Value
-                    Next
-                    ldtt_Linhas.Rows.Add(ldtr_Linha)
-                    lrst_Dados.MoveNext()
-                End While
-                lrst_Dados.Close()
-            End If
-            Return ldtt_Linhas
+            Try
+                Return Falcon_Sys.Bd_Get_Table(Sql, Values)
+            Catch ex As Exception
+                Clas_MySQL.Log_Error(Sql, ex)
+                Return New DataTable
+            End Try
         End Function
 
         ''' <summary>

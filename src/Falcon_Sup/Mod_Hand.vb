@@ -31,23 +31,19 @@ Namespace Global.Falcon_Sup
         ''' o critério extra Criterion, na ordem em que foram gravadas.
         ''' </summary>
         Public Sub Visualize_Audit(ByVal Owner As Form, ByVal Table As String, ByVal Id As Integer, ByVal Criterion As String)
-            Dim Rst As New ADODB.Recordset
-            Dim Dados As New DataTable
+            Dim Dados As DataTable
             Dim Sql As String = "SELECT * FROM `" & (Clas_Main.Integracao.BD_Falcon & "_audit").Replace("`", "") & "`.`" & Table.Replace("`", "") & "` WHERE `id` = ?" &
                 IIf(String.IsNullOrEmpty(Criterion), "", " AND " & Criterion) & " ORDER BY `audit_id`"
 
-            If Not Clas_MySQL.Query_Consult_Param(Sql, Rst, False, Id) OrElse Rst.RecordCount = 0 Then
+            Try
+                Dados = Falcon_Sys.Bd_Get_Table(Sql, Id)
+            Catch ex As Exception
+                Dados = New DataTable
+            End Try
+            If Dados.Rows.Count = 0 Then
                 MessageBox.Show("Não há auditoria para este registro.", Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
-
-            For i As Integer = 0 To Rst.Fields.Count - 1
-                Dados.Columns.Add(Rst.Fields(i).Name)
-            Next
-            Do While Not Rst.EOF
-                Dados.Rows.Add(Enumerable.Range(0, Rst.Fields.Count).Select(Function(i) Rst.Fields(i).Value).ToArray)
-                Rst.MoveNext()
-            Loop
 
             Dim Frm As New Form With {.Text = "Auditoria - " & Table.Replace("`", "") & " (" & Id & ")", .Size = New Size(800, 400), .StartPosition = FormStartPosition.CenterParent}
             Frm.Controls.Add(New DataGridView With {.Name = "Dgv_Auditoria", .Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .DataSource = Dados})
