@@ -47,6 +47,7 @@ Public Class InicioTests
         Assert.Equal(6618, CInt(Clas_Main.Gps.Epsg))
         Assert.Equal("65", Clas_Main.Default_DDD)
         Assert.Equal("varchar", Mod_Structure_Table.Get_Data_Type("empresa", "razao_social"))
+        ' Acentos da carga (o .ci/run roda db/load.sh sem locale UTF-8)
         Assert.Equal("Sigla da Subestação", Mod_Search_Setting.Get_Column_Friend("subestacao", "sigla", ""))
         ' Lista das janelas abertas: entra ao abrir pelo menu e sai ao fechar
         P.MenuFerramentas_Configuracoes.PerformClick()
