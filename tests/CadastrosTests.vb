@@ -94,10 +94,17 @@ Public Class CadastrosTests
         Assert.Equal("Teste Alterada", Valor("SELECT `descricao` FROM `tipo_subestacao` WHERE `id` = ?", Id))
         Assert.Equal({"Registros gravados.", "Registros gravados."}, Mensagens.ToArray)
 
+        ' Excluir apaga a linha destacada; o clique no cabeçalho (no Mono) não move a linha atual
+        Frm.Tsp_Barra_Opcoes_Tsb_Novo.PerformClick()
+        Frm.Registro_Atual("descricao") = "Teste Outra"
+        Frm.Tsp_Barra_Opcoes_Tsb_Salvar.PerformClick()
+        Frm.Dgv_Registros.ClearSelection()
+        Frm.Dgv_Registros.Rows.Cast(Of DataGridViewRow).First(Function(r) Equals(r.Cells("id").Value, Id)).Selected = True
         Resposta_Mensagem = DialogResult.Yes
         Frm.Tsp_Barra_Opcoes_Tsb_Excluir.PerformClick()
         Assert.Null(Valor("SELECT `descricao` FROM `tipo_subestacao` WHERE `id` = ?", Id))
-        Assert.Equal(3, Frm.Dados.Rows.Count)
+        Assert.NotNull(Valor("SELECT `id` FROM `tipo_subestacao` WHERE `descricao` = 'Teste Outra'"))
+        Assert.Equal(4, Frm.Dados.Rows.Count)
     End Sub
 
     <Fact>

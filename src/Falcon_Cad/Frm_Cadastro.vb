@@ -90,11 +90,13 @@ Namespace Global.Falcon_Cad
             End Get
         End Property
 
-        ''' <summary>Linha selecionada na grade, ou Nothing.</summary>
+        ''' <summary>Linha selecionada (destacada) na grade - pela célula ou pelo cabeçalho da linha -, ou Nothing.</summary>
         Public ReadOnly Property Registro_Atual As DataRow
             Get
-                If Dgv_Registros.CurrentRow Is Nothing OrElse Dgv_Registros.CurrentRow.DataBoundItem Is Nothing Then Return Nothing
-                Return CType(Dgv_Registros.CurrentRow.DataBoundItem, DataRowView).Row
+                ' No Mono o clique no cabeçalho seleciona a linha sem mover a linha atual
+                Dim ldgr_Linha As DataGridViewRow = If(Dgv_Registros.SelectedRows.Count > 0, Dgv_Registros.SelectedRows(0), Dgv_Registros.CurrentRow)
+                If ldgr_Linha Is Nothing OrElse ldgr_Linha.DataBoundItem Is Nothing Then Return Nothing
+                Return CType(ldgr_Linha.DataBoundItem, DataRowView).Row
             End Get
         End Property
 
