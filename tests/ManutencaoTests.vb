@@ -147,11 +147,14 @@ Public Class ManutencaoTests
     Public Sub Pesquisa_Definida_E_Oferecida_Pelo_Filtro_Dinamico()
         Dim P As FrmPrincipal = Entrar()
         Dim Frm = Abrir(Of Falcon_Sup.Frm_Cadastro_Tabela_Pesquisa)(P.MenuManutencao_CriaPesquisaDinamico)
-        Frm.Cbx_Tabela.SelectedItem = "tipo_projeto"
+        ' A view vw_ é o que o Localizar pesquisa quando existe (Frm_Filtro_Dinamico)
+        Frm.Cbx_Tabela.SelectedItem = "vw_un_transformador"
+        Dim Definicao As New Dictionary(Of String, Integer) From {{"instalacao", 1}, {"texto", 2}, {"id_situacao_un_transformador", 3}}
         For Each Linha As DataRow In CType(Frm.Dgv_Colunas.DataSource, DataTable).Rows
-            Linha("Pesquisar") = Linha("Coluna") = "descricao"
-            Linha("Descrição") = "Nome do Tipo"
+            Linha("Pesquisar") = Definicao.ContainsKey(CStr(Linha("Coluna")))
+            If Definicao.ContainsKey(CStr(Linha("Coluna"))) Then Linha("Ordem") = Definicao(CStr(Linha("Coluna")))
         Next
+        CType(Frm.Dgv_Colunas.DataSource, DataTable).Select("Coluna = 'instalacao'")(0)("Descrição") = "Instalação do Trafo"
         Frm.Btn_Salvar.PerformClick()
 
         Dim Oferecidas As String() = Nothing
@@ -159,11 +162,11 @@ Public Class ManutencaoTests
                                      Oferecidas = CType(f, Frm_Filtro).Lvw_Table.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
                                      f.Close()
                                  End Sub
-        Dim Filtro As New Frm_Filtro_Dinamico("tipo_projeto")
+        Dim Filtro As New Frm_Filtro_Dinamico("un_transformador")
         Filtro.Show(P)
         Filtro.Tsp_Barra_Filtro_Tsb_Filtro_Novo.PerformClick()
-        Assert.Equal({"Nome do Tipo"}, Oferecidas)
-        Clas_MySQL.Execute_Param("DELETE FROM `cnf_search_setting` WHERE `tabela` = 'tipo_projeto'")
+        Clas_MySQL.Execute_Param("DELETE FROM `cnf_search_setting` WHERE `tabela` = 'vw_un_transformador'")
+        Assert.Equal({"Instalação do Trafo", "texto", "id_situacao_un_transformador"}, Oferecidas)
     End Sub
 
     <Fact>

@@ -28,6 +28,10 @@ Namespace Global.Falcon_Sup
                 For Each lstr_Tabela As String In Falcon_Sys.Bd_Get_Tables_Schema()
                     Cbx_Tabela.Items.Add(lstr_Tabela)
                 Next
+                ' E as views vw_, onde o Localizar (Frm_Filtro_Dinamico) pesquisa quando existem
+                For Each Linha As DataRow In Falcon_Sys.Bd_Get_Table("SELECT `table_name` AS `tabela` FROM `information_schema`.`views` WHERE `table_schema` = ? AND `table_name` LIKE 'vw\_%' ORDER BY `table_name`", Clas_Main.Integracao.BD_Falcon).Rows
+                    Cbx_Tabela.Items.Add(CStr(Linha("tabela")))
+                Next
                 Cbx_Tabela.SelectedIndex = Math.Max(Cbx_Tabela.Items.IndexOf(Table_Name.Replace("`", "").Trim), IIf(Cbx_Tabela.Items.Count > 0, 0, -1))
             Catch ex As Exception
                 Set_Status(ex.Message, True)
