@@ -194,14 +194,14 @@ Namespace Global.Falcon_Cad
             istr_Key = String.Empty
             With lrst_Colunas
                 While Not .EOF
-                    Dim lstr_Coluna As String = CStr(!coluna)
-                    Dim ltyp_Tipo As Type = Get_Type_Column(CStr(!tipo))
+                    Dim lstr_Coluna As String = CStr(!coluna.Value)
+                    Dim ltyp_Tipo As Type = Get_Type_Column(CStr(!tipo.Value))
                     If ltyp_Tipo IsNot Nothing Then
                         idtb_Dados.Columns.Add(lstr_Coluna, ltyp_Tipo)
                         lstr_Colunas.Add("`" & lstr_Coluna & "`")
-                        If istr_Key.Length = 0 AndAlso CStr(!chave) = "PRI" Then
+                        If istr_Key.Length = 0 AndAlso CStr(!chave.Value) = "PRI" Then
                             istr_Key = lstr_Coluna
-                            ibln_Key_Auto = CStr(!extra).Contains("auto_increment")
+                            ibln_Key_Auto = CStr(!extra.Value).Contains("auto_increment")
                         End If
                     End If
                     .MoveNext()

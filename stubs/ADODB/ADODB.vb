@@ -111,7 +111,9 @@ Namespace ADODB
         End Function
     End Class
 
+    ''' <summary>A column of the current row. Used as a value (the `rs!name` form), it converts as its Value, as ADO's default member does.</summary>
     Public Class Field
+        Implements IConvertible
         Private ReadOnly Owner As Recordset
         Private ReadOnly Column As Integer
 
@@ -132,6 +134,58 @@ Namespace ADODB
                 Return Owner.Table.Rows(Owner.Position)(Column)
             End Get
         End Property
+
+        Public Function GetTypeCode() As TypeCode Implements IConvertible.GetTypeCode
+            Return Convert.GetTypeCode(Value)
+        End Function
+        Public Function ToBoolean(ByVal Provider As IFormatProvider) As Boolean Implements IConvertible.ToBoolean
+            Return Convert.ToBoolean(Value, Provider)
+        End Function
+        Public Function ToByte(ByVal Provider As IFormatProvider) As Byte Implements IConvertible.ToByte
+            Return Convert.ToByte(Value, Provider)
+        End Function
+        Public Function ToChar(ByVal Provider As IFormatProvider) As Char Implements IConvertible.ToChar
+            Return Convert.ToChar(Value, Provider)
+        End Function
+        Public Function ToDateTime(ByVal Provider As IFormatProvider) As DateTime Implements IConvertible.ToDateTime
+            Return Convert.ToDateTime(Value, Provider)
+        End Function
+        Public Function ToDecimal(ByVal Provider As IFormatProvider) As Decimal Implements IConvertible.ToDecimal
+            Return Convert.ToDecimal(Value, Provider)
+        End Function
+        Public Function ToDouble(ByVal Provider As IFormatProvider) As Double Implements IConvertible.ToDouble
+            Return Convert.ToDouble(Value, Provider)
+        End Function
+        Public Function ToInt16(ByVal Provider As IFormatProvider) As Short Implements IConvertible.ToInt16
+            Return Convert.ToInt16(Value, Provider)
+        End Function
+        Public Function ToInt32(ByVal Provider As IFormatProvider) As Integer Implements IConvertible.ToInt32
+            Return Convert.ToInt32(Value, Provider)
+        End Function
+        Public Function ToInt64(ByVal Provider As IFormatProvider) As Long Implements IConvertible.ToInt64
+            Return Convert.ToInt64(Value, Provider)
+        End Function
+        Public Function ToSByte(ByVal Provider As IFormatProvider) As SByte Implements IConvertible.ToSByte
+            Return Convert.ToSByte(Value, Provider)
+        End Function
+        Public Function ToSingle(ByVal Provider As IFormatProvider) As Single Implements IConvertible.ToSingle
+            Return Convert.ToSingle(Value, Provider)
+        End Function
+        Public Function ToString(ByVal Provider As IFormatProvider) As String Implements IConvertible.ToString
+            Return Convert.ToString(Value, Provider)
+        End Function
+        Public Function ToUInt16(ByVal Provider As IFormatProvider) As UShort Implements IConvertible.ToUInt16
+            Return Convert.ToUInt16(Value, Provider)
+        End Function
+        Public Function ToUInt32(ByVal Provider As IFormatProvider) As UInteger Implements IConvertible.ToUInt32
+            Return Convert.ToUInt32(Value, Provider)
+        End Function
+        Public Function ToUInt64(ByVal Provider As IFormatProvider) As ULong Implements IConvertible.ToUInt64
+            Return Convert.ToUInt64(Value, Provider)
+        End Function
+        Public Function ToType(ByVal ConversionType As Type, ByVal Provider As IFormatProvider) As Object Implements IConvertible.ToType
+            Return Convert.ChangeType(Value, ConversionType, Provider)
+        End Function
     End Class
 
     Public Class Fields
@@ -220,10 +274,10 @@ Namespace ADODB
             End Get
         End Property
 
-        ''' <summary>The value of a column of the current row (the `rs!name` form).</summary>
-        Default Public ReadOnly Property Item(ByVal Index As Object) As Object
+        ''' <summary>A column of the current row (the `rs!name` form).</summary>
+        Default Public ReadOnly Property Item(ByVal Index As Object) As Field
             Get
-                Return Fields(Index).Value
+                Return Fields(Index)
             End Get
         End Property
     End Class
