@@ -25,28 +25,12 @@ Public Class FerramentasMapaTests
         Clas_MySQL.Execute_Param("DELETE FROM `un_transformador` WHERE `id` = 90")
     End Sub
 
-    ''' <summary>Entra como administrador e abre Mapa › Mapa; devolve o mapa e o seu visualizador.</summary>
+    ''' <summary>Abre o mapa (Suporte.Abrir_Mapa) na área da rede semeada (outros dados do banco podem alargar a extensão total).</summary>
     Private Shared Function Abrir_Mapa(ByRef V As TGIS_ViewerWnd) As Frm_Plotagem
-        Dim Login As FrmLogin = MyProject.Forms.FrmLogin
-        Login.Show()
-        Dialogos("Frm_Seleciona_Regional") = Sub(f) f.AcceptButton.PerformClick()
-        Login.Txt_Usuario.Text = "admin"
-        Login.Txt_Senha.Text = Clas_Main.Password_Admin
-        Login.Btn_Entrar.PerformClick()
-        Esperar(Function() MyProject.Forms.FrmPrincipal.Visible)
-        MyProject.Forms.FrmPrincipal.MenuMapa_Mapa.PerformClick()
-        Dim M As Frm_Plotagem = MyProject.Forms.Frm_Plotagem
-        Esperar(Function() M.Visible)
-        V = M.Tgna_Rose.GIS_Viewer
-        ' A área da rede semeada (outros dados do banco podem alargar a extensão total)
+        Dim M As Frm_Plotagem = Suporte.Abrir_Mapa(V)
         V.VisibleExtent = TGIS_Utils.GisExtent(595985, 8272985, 596215, 8273115)
         Return M
     End Function
-
-    ''' <summary>Chama um evento protegido do controle (OnMouseDown, OnKeyDown, OnDoubleClick ...).</summary>
-    Private Shared Sub Evento(ByVal C As Control, ByVal Nome As String, ByVal Args As EventArgs)
-        C.GetType.GetMethod(Nome, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {Args.GetType}, Nothing).Invoke(C, {Args})
-    End Sub
 
     ''' <summary>Clique do mouse (down, up, click) no ponto (X, Y) do mapa.</summary>
     Private Shared Sub Clicar(ByVal V As TGIS_ViewerWnd, ByVal Botao As MouseButtons, ByVal X As Double, ByVal Y As Double)

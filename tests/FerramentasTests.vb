@@ -92,8 +92,11 @@ Public Class FerramentasTests
         Frm.Btn_Salvar.PerformClick()
         Assert.Equal("B", Clas_MySQL.Get_Config("teste.chave", "", Clas_Main.Integracao.BD_Falcon, "configuracoes"))
 
-        Tabela = Frm.Dgv_Dados.DataSource
-        Tabela.Select().First(Function(l) l("chave") = "teste.chave").Delete()
+        ' Excluir apaga a linha destacada, não a atual
+        Frm.Dgv_Dados.CurrentCell = Frm.Dgv_Dados.Rows(0).Cells(0)
+        Frm.Dgv_Dados.ClearSelection()
+        Frm.Dgv_Dados.Rows.Cast(Of DataGridViewRow).First(Function(r) Equals(r.Cells("chave").Value, "teste.chave")).Selected = True
+        Frm.Btn_Excluir.PerformClick()
         Frm.Btn_Salvar.PerformClick()
         Assert.Equal("-", Clas_MySQL.Get_Config("teste.chave", "-", Clas_Main.Integracao.BD_Falcon, "configuracoes"))
     End Sub

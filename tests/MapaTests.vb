@@ -26,18 +26,9 @@ Public Class MapaTests
     End Sub
 
 
-    ''' <summary>Entra e abre Mapa › Mapa; devolve o mapa e o seu visualizador.</summary>
-    Private Shared Function Abrir_Mapa(ByRef V As TGIS_ViewerWnd) As Frm_Plotagem
-        Entrar().MenuMapa_Mapa.PerformClick()
-        Dim M As Frm_Plotagem = MyProject.Forms.Frm_Plotagem
-        Esperar(Function() M.Visible)
-        V = M.Tgna_Rose.GIS_Viewer
-        Return M
-    End Function
-
     ''' <summary>Evento de mouse no visualizador (OnMouseDown, OnMouseUp, OnMouseMove, OnMouseWheel), sem esperar outros eventos.</summary>
     Private Shared Sub Mouse(ByVal V As TGIS_ViewerWnd, ByVal Evento As String, ByVal Botao As MouseButtons, ByVal X As Integer, ByVal Y As Integer, Optional ByVal Delta As Integer = 0)
-        GetType(Control).GetMethod(Evento, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(V, {New MouseEventArgs(Botao, 1, X, Y, Delta)})
+        Suporte.Evento(V, Evento, New MouseEventArgs(Botao, 1, X, Y, Delta))
     End Sub
 
     Private Shared Function Ids(ByVal V As TGIS_ViewerWnd, ByVal Camada As String) As Double()

@@ -118,6 +118,20 @@ Public Module Suporte
         Return MyProject.Forms.FrmPrincipal
     End Function
 
+    ''' <summary>Entra e abre Mapa › Mapa; devolve o mapa e o seu visualizador.</summary>
+    Public Function Abrir_Mapa(ByRef V As TatukGIS.NDK.WinForms.TGIS_ViewerWnd) As Frm_Plotagem
+        Entrar().MenuMapa_Mapa.PerformClick()
+        Dim M As Frm_Plotagem = MyProject.Forms.Frm_Plotagem
+        Esperar(Function() M.Visible)
+        V = M.Tgna_Rose.GIS_Viewer
+        Return M
+    End Function
+
+    ''' <summary>Chama um evento protegido do controle (OnMouseDown, OnKeyDown, OnDoubleClick ...).</summary>
+    Public Sub Evento(ByVal C As Control, ByVal Nome As String, ByVal Args As EventArgs)
+        C.GetType.GetMethod(Nome, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, {Args.GetType}, Nothing).Invoke(C, {Args})
+    End Sub
+
     ''' <summary>
     ''' Clica no item de menu e devolve o último formulário aberto do tipo T.
     ''' </summary>

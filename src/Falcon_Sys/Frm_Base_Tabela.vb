@@ -71,9 +71,11 @@ Namespace Global.Falcon_Sys
         End Sub
 
         Private Sub Btn_Excluir_Click(sender As Object, e As EventArgs) Handles Btn_Excluir.Click
-            If Dgv_Dados.CurrentRow Is Nothing Then Exit Sub
+            ' A linha destacada (no Mono o clique no cabeçalho não move a linha atual), senão a atual
+            Dim ldgr_Linha As DataGridViewRow = If(Dgv_Dados.SelectedRows.Count > 0, Dgv_Dados.SelectedRows(0), Dgv_Dados.CurrentRow)
+            If ldgr_Linha Is Nothing OrElse ldgr_Linha.DataBoundItem Is Nothing Then Exit Sub
             Dgv_Dados.EndEdit()
-            CType(Dgv_Dados.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
+            CType(ldgr_Linha.DataBoundItem, DataRowView).Row.Delete()
         End Sub
 
         Private Sub Btn_Salvar_Click(sender As Object, e As EventArgs) Handles Btn_Salvar.Click

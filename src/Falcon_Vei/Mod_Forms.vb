@@ -8,13 +8,8 @@ Namespace Global.Falcon_Vei
 
         Public Sub Call_Form(ByVal Owner As Form, ByVal Sender As Object, ByVal Id As Double, ByVal Criterion_Owner As String,
                              ByVal Method_Exclude_Form_List As String, ByVal Method_Add_Form_List As String)
-            Dim lcfm_Call_Form As Falcon_Dic.Clas_Forms.Call_Forms = Nothing
-
-            lcfm_Call_Form.Id = Id
-            lcfm_Call_Form.Criterion_Owner = Criterion_Owner
-            lcfm_Call_Form.Method_Exclude_Form_List = Method_Exclude_Form_List
-            lcfm_Call_Form.Method_Add_Form_List = Method_Add_Form_List
-            Call Falcon_Cad.Mod_Forms.Open_Form(Owner, Sender, lcfm_Call_Form, "menuveiculos_")
+            Call Falcon_Cad.Mod_Forms.Open_Form(Owner, Sender, New Falcon_Dic.Clas_Forms.Call_Forms With {.Id = Id, .Criterion_Owner = Criterion_Owner,
+                                                .Method_Exclude_Form_List = Method_Exclude_Form_List, .Method_Add_Form_List = Method_Add_Form_List}, "menuveiculos_")
         End Sub
     End Module
 

@@ -399,12 +399,13 @@ Public Class TGIS_Shape
   End Function
 End Class
 
-Public Class TGIS_ShapeList
-  Private ReadOnly _list As List(Of TGIS_Shape)
-  Friend Sub New(list As List(Of TGIS_Shape))
+' The shapes of a layer and the layers of a viewer, as their Items lists.
+Public Class TGIS_List(Of T)
+  Private ReadOnly _list As IReadOnlyList(Of T)
+  Friend Sub New(list As IReadOnlyList(Of T))
     _list = list
   End Sub
-  Default Public ReadOnly Property Items(index As Integer) As TGIS_Shape
+  Default Public ReadOnly Property Items(index As Integer) As T
     Get
       Return _list(index)
     End Get
@@ -412,18 +413,6 @@ Public Class TGIS_ShapeList
   Public ReadOnly Property Count As Integer
     Get
       Return _list.Count
-    End Get
-  End Property
-End Class
-
-Public Class TGIS_LayerAbstractList
-  Private ReadOnly _list As List(Of TGIS_LayerVector)
-  Friend Sub New(list As List(Of TGIS_LayerVector))
-    _list = list
-  End Sub
-  Default Public ReadOnly Property Items(index As Integer) As TGIS_Layer
-    Get
-      Return _list(index)
     End Get
   End Property
 End Class
@@ -442,9 +431,9 @@ Public Class TGIS_LayerVector
     End Get
   End Property
 
-  Public ReadOnly Property Items As TGIS_ShapeList
+  Public ReadOnly Property Items As TGIS_List(Of TGIS_Shape)
     Get
-      Return New TGIS_ShapeList(Shapes)
+      Return New TGIS_List(Of TGIS_Shape)(Shapes)
     End Get
   End Property
 

@@ -199,9 +199,9 @@ Public Class TGIS_ViewerWnd
     BackColor = Color.White
   End Sub
 
-  Public ReadOnly Property Items As TGIS_LayerAbstractList
+  Public ReadOnly Property Items As TGIS_List(Of TGIS_Layer)
     Get
-      Return New TGIS_LayerAbstractList(Layers)
+      Return New TGIS_List(Of TGIS_Layer)(Layers)
     End Get
   End Property
 
@@ -515,55 +515,25 @@ Public Class TGIS_ViewerBmp
   End Sub
 End Class
 
-' Shared by the scale bar and the north arrow, which follow their viewer and, when transparent,
+' Base of the scale bar and the north arrow, which follow their viewer and, when transparent,
 ' show the map under them.
-Friend Module Overlay
-  Friend Const Styles As ControlStyles = ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or
-    ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw
-
-  Friend Sub PaintBack(c As Control, transparent As Boolean, g As Graphics)
-    Dim v = TryCast(c.Parent, TGIS_ViewerWnd)
-    If Not transparent AndAlso c.BackColor.A = 255 Then
-      g.Clear(c.BackColor)
-    ElseIf v IsNot Nothing Then
-      v.PaintBehind(g, c)
-    Else
-      g.Clear(If(c.Parent Is Nothing, SystemColors.Control, c.Parent.BackColor))
-    End If
-  End Sub
-
-  Friend Sub Listen(old As TGIS_ViewerWnd, viewer As TGIS_ViewerWnd, h As EventHandler)
-    If old IsNot Nothing Then RemoveHandler old.ZoomChangeEvent, h
-    If viewer IsNot Nothing Then AddHandler viewer.ZoomChangeEvent, h
-  End Sub
-End Module
-
-' A scale bar: a round distance in four blocks of DividerColor1/2, labelled in Units.
-Public Class TGIS_ControlScale
+Public MustInherit Class GisOverlay
   Inherits Control
-  Private _viewer As TGIS_ViewerWnd
-  Public BorderStyle As BorderStyle, DividerColor1 As Color = Color.Black, DividerColor2 As Color = Color.White
-  Public PrepareEvent As EventHandler, Units As New TGIS_CSUnits, Transparent As Boolean
+  Protected _viewer As TGIS_ViewerWnd
+  Public Transparent As Boolean
 
   Public Sub New()
-    SetStyle(Overlay.Styles, True)
+    SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or
+      ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw, True)
   End Sub
-
-  Public Property UnitsEPSG As Integer
-    Get
-      Return If(Units Is Nothing, 0, Units.Code)
-    End Get
-    Set(value As Integer)
-      If value > 0 Then Units = TGIS_Utils.CSUnitsList.ByEPSG(value)
-    End Set
-  End Property
 
   Public Property GIS_Viewer As TGIS_ViewerWnd
     Get
       Return _viewer
     End Get
     Set(value As TGIS_ViewerWnd)
-      Overlay.Listen(_viewer, value, AddressOf ViewerChanged)
+      If _viewer IsNot Nothing Then RemoveHandler _viewer.ZoomChangeEvent, AddressOf ViewerChanged
+      If value IsNot Nothing Then AddHandler value.ZoomChangeEvent, AddressOf ViewerChanged
       _viewer = value
       Invalidate()
     End Set
@@ -574,8 +544,31 @@ Public Class TGIS_ControlScale
   End Sub
 
   Protected Overrides Sub OnPaintBackground(e As PaintEventArgs)
-    Overlay.PaintBack(Me, Transparent, e.Graphics)
+    Dim v = TryCast(Parent, TGIS_ViewerWnd)
+    If Not Transparent AndAlso BackColor.A = 255 Then
+      e.Graphics.Clear(BackColor)
+    ElseIf v IsNot Nothing Then
+      v.PaintBehind(e.Graphics, Me)
+    Else
+      e.Graphics.Clear(If(Parent Is Nothing, SystemColors.Control, Parent.BackColor))
+    End If
   End Sub
+End Class
+
+' A scale bar: a round distance in four blocks of DividerColor1/2, labelled in Units.
+Public Class TGIS_ControlScale
+  Inherits GisOverlay
+  Public BorderStyle As BorderStyle, DividerColor1 As Color = Color.Black, DividerColor2 As Color = Color.White
+  Public PrepareEvent As EventHandler, Units As New TGIS_CSUnits
+
+  Public Property UnitsEPSG As Integer
+    Get
+      Return If(Units Is Nothing, 0, Units.Code)
+    End Get
+    Set(value As Integer)
+      If value > 0 Then Units = TGIS_Utils.CSUnitsList.ByEPSG(value)
+    End Set
+  End Property
 
   Protected Overrides Sub OnPaint(e As PaintEventArgs)
     If PrepareEvent IsNot Nothing Then PrepareEvent.Invoke(Me, EventArgs.Empty)
@@ -601,32 +594,8 @@ End Class
 
 ' A north arrow turned with the map (Path, a custom symbol file, is kept but not drawn).
 Public Class TGIS_ControlNorthArrow
-  Inherits Control
-  Private _viewer As TGIS_ViewerWnd
-  Public Color1 As Color = Color.Black, Color2 As Color = Color.White, Path As String, Style As TGIS_ControlNorthArrowStyle, Transparent As Boolean
-
-  Public Sub New()
-    SetStyle(Overlay.Styles, True)
-  End Sub
-
-  Public Property GIS_Viewer As TGIS_ViewerWnd
-    Get
-      Return _viewer
-    End Get
-    Set(value As TGIS_ViewerWnd)
-      Overlay.Listen(_viewer, value, AddressOf ViewerChanged)
-      _viewer = value
-      Invalidate()
-    End Set
-  End Property
-
-  Private Sub ViewerChanged(sender As Object, e As EventArgs)
-    Invalidate()
-  End Sub
-
-  Protected Overrides Sub OnPaintBackground(e As PaintEventArgs)
-    Overlay.PaintBack(Me, Transparent, e.Graphics)
-  End Sub
+  Inherits GisOverlay
+  Public Color1 As Color = Color.Black, Color2 As Color = Color.White, Path As String, Style As TGIS_ControlNorthArrowStyle
 
   ' Each style is a star of n rays of half-width wid (Arrow3: a short tail; Rose2: short diagonals),
   ' each ray's left half in Color1, its right half in Color2, edged in Color2.
