@@ -324,7 +324,7 @@ Public Class FrmLogin
 
         Dim Ok_Login As Boolean = False
 
-        If Microsoft.VisualBasic.Left(Str_Command, 3) = "/u:" Then
+        If Microsoft.VisualBasic.Left(Str_Command, 3) = "/u:" AndAlso Str_Command.IndexOf("/s:") > 0 Then
             Lg = Str_Command.IndexOf("/u:")
             Lp = Str_Command.IndexOf("/s:")
 
@@ -368,21 +368,24 @@ Public Class FrmLogin
             If App_Version > Txt_Version Then
                 IO.File.WriteAllText(My.Application.Info.DirectoryPath & "\version.dat", Application.ProductVersion)
 
-                Historico = IO.File.ReadAllLines(My.Application.Info.DirectoryPath & "\historico.txt", System.Text.Encoding.UTF8)
-                If CDbl(Historico(0).Substring(0, 7).Replace(".", "").Trim) = App_Version Then
-                    Mensagem += vbCrLf & vbCrLf & "____________________________________________________________" & vbCrLf & "Histórico de Alterações" & vbCrLf
-                    For Each Item As String In Historico
-                        If Item.Trim.Length > 0 Then
-                            If Item.Substring(0, 3) = " - " Then
-                                Mensagem += vbCrLf & Item
+                Try
+                    Historico = IO.File.ReadAllLines(My.Application.Info.DirectoryPath & "\historico.txt", System.Text.Encoding.UTF8)
+                    If CDbl(Historico(0).Substring(0, 7).Replace(".", "").Trim) = App_Version Then
+                        Mensagem += vbCrLf & vbCrLf & "____________________________________________________________" & vbCrLf & "Histórico de Alterações" & vbCrLf
+                        For Each Item As String In Historico
+                            If Item.Trim.Length > 0 Then
+                                If Item.Substring(0, 3) = " - " Then
+                                    Mensagem += vbCrLf & Item
+                                Else
+                                    Mensagem += Item
+                                End If
                             Else
-                                Mensagem += Item
+                                Exit For
                             End If
-                        Else
-                            Exit For
-                        End If
-                    Next
-                End If
+                        Next
+                    End If
+                Catch ex As Exception ' Histórico ausente ou inválido
+                End Try
                 MessageBox.Show(Mensagem, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
             Out = True

@@ -134,6 +134,15 @@ Public Class LoginTests
             Clicar(Esperar_Janela("^Falcon - Login$"), 421, 311)
             Assert.True(Programa.WaitForExit(15000))
         End Using
+        ' Versão nova sem historico.txt e /u: sem /s:: o aviso da versão e depois a janela de login
+        Dim Pasta As String = MyProject.Application.Info.DirectoryPath
+        IO.File.WriteAllText(IO.Path.Combine(Pasta, "version.dat"), "0.9.0")
+        IO.File.Delete(IO.Path.Combine(Pasta, "historico.txt"))
+        Using Programa As Process = Iniciar_Programa("/u:operador")
+            Process.Start(New ProcessStartInfo("xdotool", "key --window " & Esperar_Janela("^Falcon.NET$") & " Return") With {.UseShellExecute = False}).WaitForExit()
+            Esperar_Janela("^Falcon - Login$")
+            Programa.Kill()
+        End Using
     End Sub
 
 End Class
