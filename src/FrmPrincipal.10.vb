@@ -40,11 +40,11 @@ Partial Public Class FrmPrincipal
                     ' Only the first company row is read. With no rows, the title, logo and status
                     ' label keep their designer values.
                     If .RecordCount > 0 Then
-                        Dim binaryData As Byte() = .Fields("logotipo").Value
+                        Dim binaryData As Byte() = If(IsDBNull(.Fields("logotipo").Value), Nothing, .Fields("logotipo").Value)
                         ' Image.FromStream needs its stream open for as long as the image lives,
                         ' so ms is left open while the logo is shared through Empresa and
                         ' pbx_Esquerda.
-                        Dim ms As New IO.MemoryStream(binaryData)
+                        Dim ms As IO.MemoryStream = If(binaryData Is Nothing, Nothing, New IO.MemoryStream(binaryData))
                         ' Null columns become 0 or an empty string, so the Empresa fields never
                         ' hold DBNull.
                         Empresa.Id_Empresa = IIf(IsDBNull(.Fields("id_empresa").Value), 0, .Fields("id_empresa").Value)
@@ -52,9 +52,11 @@ Partial Public Class FrmPrincipal
                         Empresa.Nome_Abreviado = IIf(IsDBNull(.Fields("nome_abreviado").Value), "", .Fields("nome_abreviado").Value).ToString
                         Empresa.Sigla = IIf(IsDBNull(.Fields("sigla").Value), "", .Fields("sigla").Value).ToString
                         Me.Text = "WELDAVIK falcon - " & Empresa.Razao_Social
-                        lImage = Image.FromStream(ms)
-                        Empresa.Logotipo = lImage
-                        pbx_Esquerda.Image = lImage
+                        If ms IsNot Nothing Then
+                            lImage = Image.FromStream(ms)
+                            Empresa.Logotipo = lImage
+                            pbx_Esquerda.Image = lImage
+                        End If
                         labelNomeEmpresa.Text = Empresa.Razao_Social
                     End If
                     .Close()

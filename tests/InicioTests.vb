@@ -76,6 +76,8 @@ Public Class InicioTests
     <Fact>
     Public Sub F12_Troca_A_Regional_E_Recarrega_A_Empresa()
         Dim P As FrmPrincipal = Entrar("admin", Clas_Main.Password_Admin)
+        ' A empresa da outra regional sem logotipo
+        Clas_MySQL.Execute_Param("UPDATE `falcon_sul`.`empresa` SET `logotipo` = NULL")
         Dialogos("Frm_Seleciona_Regional") = Sub(f)
                                                  CType(f, Falcon_Sys.Frm_Seleciona_Regional).Lbx_Regionais.SelectedIndex = 1
                                                  f.AcceptButton.PerformClick()
