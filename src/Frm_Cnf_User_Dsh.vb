@@ -388,6 +388,8 @@ Public Class Frm_Cnf_User_Dsh
 
         End If
 
+        Call Frm_Dialog.Dispose()
+
         ' Also runs after Cancel, which simply reapplies the unchanged swatches. The swatch
         ' BackColor is the only place the chosen colour is kept, and both the preview and
         ' User_Table read it from there.
@@ -437,6 +439,8 @@ Public Class Frm_Cnf_User_Dsh
 
         End If
 
+        Call Frm_Dialog.Dispose()
+
         Call Atualiza_Diversos_Rose()
 
     End Sub
@@ -480,6 +484,8 @@ Public Class Frm_Cnf_User_Dsh
 
         End If
 
+        Call Frm_Dialog.Dispose()
+
         Call Atualiza_Diversos_Escala()
 
     End Sub
@@ -511,6 +517,8 @@ Public Class Frm_Cnf_User_Dsh
 
         End If
 
+        Call Frm_Dialog.Dispose()
+
         ' One handler serves both fore colour buttons, so both previews are refreshed whichever
         ' was used.
         Call Atualiza_Diversos_Rose()
@@ -533,10 +541,16 @@ Public Class Frm_Cnf_User_Dsh
         ' read back from it.
         Call Initialize_TatukGis_ViewerWnd(Tgvw_Plotagem, Tgna_Rose, Tgsc_Escala)
 
-        ' ibln_Control_Search is already False here. Each value assigned in
-        ' Initialize_Values_Controls raises its change handler, which reapplies it to the preview
-        ' and to User_Table right away.
+        ' ibln_Control_Search is raised while the controls are read back, so their change handlers
+        ' do not push half-set values into the preview. The preview and User_Table are then
+        ' refreshed once from the complete set of controls.
+        ibln_Control_Search = True
+
         Call Initialize_Values_Controls()
+
+        ibln_Control_Search = False
+
+        Call Atualiza_Plotagem()
 
     End Sub
 
