@@ -28,7 +28,7 @@ Public Class Frm_Cnf_User_Layer
         ' Without an owner, the form stays at its manual start position.
         If Me.Owner IsNot Nothing Then
             Me.Top = Me.Owner.Top + 100
-            Me.Left = Me.Owner.Right - Me.Height
+            Me.Left = Me.Owner.Right - Me.Width
         End If
 
         Layers_Names()
