@@ -227,7 +227,7 @@ Partial Class Frm_Filtro
         '
         'Dtp_Value
         '
-        Me.Dtp_Value.CustomFormat = "dd/MM/yyyy hh:mm:ss"
+        Me.Dtp_Value.CustomFormat = "dd/MM/yyyy HH:mm:ss"
         Me.Dtp_Value.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.Dtp_Value.Location = New System.Drawing.Point(52, 3)
         Me.Dtp_Value.Name = "Dtp_Value"
