@@ -231,10 +231,10 @@ Partial Class Frm_Plotagem
             ' return to the same zoom.
             If (e.Delta < 0) Then
                 'Zoom positivo -(Aproxima).
-                .ZoomBy(1.25, e.X, e.Y - Tgvw_Plotagem.Top)
+                .ZoomBy(1.25, e.X, e.Y)
             Else
                 'Zoom Negativo -(Distancia).
-                .ZoomBy(0.8, e.X, e.Y - Tgvw_Plotagem.Top)
+                .ZoomBy(0.8, e.X, e.Y)
             End If
 
         End With
