@@ -57,7 +57,7 @@ Partial Public Class Frm_Plotagem
             iu_Point = Tgvw_Plotagem.ScreenToMap(New Point(e.X, e.Y))
             ' Dividing by Zoom turns a 5-pixel pick radius into map units. Example: at Zoom 0.5
             ' the radius is 10 map units.
-            iu_Shape_Select = Tgvw_Plotagem.Locate(iu_Point, 5 / Tgvw_Plotagem.Zoom, True)
+            iu_Shape_Select = iu_Gis_Layer.Locate(iu_Point, 5 / Tgvw_Plotagem.Zoom, True)
 
             If iu_Shape_Select Is Nothing Then
 
@@ -144,9 +144,9 @@ Partial Public Class Frm_Plotagem
                 If IsNumeric(Tsp_Ferramentas_Tst_Rotation_Angle.Text) Then
                     ' The value is clamped into [iint_Angulo_Min, iint_Angulo_Max] and written
                     ' back, so the box shows the angle actually applied.
-                    If CInt(Tsp_Ferramentas_Tst_Rotation_Angle.Text) > iint_Angulo_Max Then
+                    If CDbl(Tsp_Ferramentas_Tst_Rotation_Angle.Text) > iint_Angulo_Max Then
                         Tsp_Ferramentas_Tst_Rotation_Angle.Text = iint_Angulo_Max
-                    ElseIf CInt(Tsp_Ferramentas_Tst_Rotation_Angle.Text) < iint_Angulo_Min Then
+                    ElseIf CDbl(Tsp_Ferramentas_Tst_Rotation_Angle.Text) < iint_Angulo_Min Then
                         Tsp_Ferramentas_Tst_Rotation_Angle.Text = iint_Angulo_Min
                     End If
 
@@ -279,7 +279,7 @@ Partial Public Class Frm_Plotagem
 
                 ' The marker goes into the viewer layer at position Captura_Camada, addressed by
                 ' index. The search above addressed the layer by name.
-                iu_Shape_New = CType(Tgvw_Plotagem.Items.Items(Clas_Objetos.Captura_Camada), TGIS_LayerVector).CreateShape(TGIS_ShapeType.Polygon)
+                iu_Shape_New = CType(Tgvw_Plotagem.Items.Items(Clas_Objetos.Captura_Camada), TGIS_LayerVector).CreateShape(TGIS_ShapeType.Point)
 
                 With iu_Shape_New
                     .Params.Marker.Symbol = TGIS_Utils.SymbolList.Prepare(My.Application.Info.DirectoryPath & "\Svg\Seccionamento.svg")
@@ -474,11 +474,12 @@ Partial Public Class Frm_Plotagem
             ' Load the content to the image
             _export = New TGIS_PixelExportManager(_targetLayer)
 
-            Dim v As New TatukGIS.NDK.WinForms.TGIS_ViewerBmp
-            ' The extra paint handler runs on the bitmap viewer too, so overlays drawn there
-            ' appear in the saved image.
-            AddHandler v.PaintExtraEvent, AddressOf GIS_PaintExtraEvent
-            _export.ExportFrom(Tgvw_Plotagem, v, ext, 0)
+            Using v As New TatukGIS.NDK.WinForms.TGIS_ViewerBmp
+                ' The extra paint handler runs on the bitmap viewer too, so overlays drawn there
+                ' appear in the saved image.
+                AddHandler v.PaintExtraEvent, AddressOf GIS_PaintExtraEvent
+                _export.ExportFrom(Tgvw_Plotagem, v, ext, 0)
+            End Using
 
             ' Save it to disk and end
             _targetLayer.SaveData()

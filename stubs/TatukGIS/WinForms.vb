@@ -509,7 +509,11 @@ Public Class TGIS_ViewerWnd
 End Class
 
 Public Class TGIS_ViewerBmp
+  Implements IDisposable
   Public Event PaintExtraEvent As EventHandler(Of TGIS_RendererEventArgs)
+  ' Holds no bitmap of its own here: the export paints into the pixel layer's bitmap.
+  Public Sub Dispose() Implements IDisposable.Dispose
+  End Sub
   Friend Sub RaisePaintExtra()
     RaiseEvent PaintExtraEvent(Me, New TGIS_RendererEventArgs())
   End Sub
