@@ -128,7 +128,7 @@ Partial Public Class Frm_Plotagem
             End If
 
             ' Adds a yellow marker at each geocoded point, alongside the copied network shapes.
-            shp = ltglv_result.CreateShape(TGIS_ShapeType.Polygon)
+            shp = ltglv_result.CreateShape(TGIS_ShapeType.Point)
             With shp
                 .Lock(TGIS_Lock.Extent)
                 .AddPart()
