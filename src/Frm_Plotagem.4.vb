@@ -528,6 +528,7 @@ Partial Public Class Frm_Plotagem
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             'Destruindo o objeto
             rsConsult = Nothing
