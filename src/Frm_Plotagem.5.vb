@@ -104,7 +104,7 @@ Partial Public Class Frm_Plotagem
                                     X1 = IIf(IsDBNull(.Fields("f_nox").Value), 0, .Fields("f_nox").Value)
                                     X2 = IIf(IsDBNull(.Fields("f_noy").Value), 0, .Fields("f_noy").Value)
 
-                                    TEXTO = ""
+                                    TEXTO = IIf(IsDBNull(.Fields("texto").Value), "", .Fields("texto").Value)
 
                                     ' Point_1 is built from the notable point's coordinates
                                     ' (`f_nox`, `f_noy`), and Point_2 from the row's own `d_nox`,
@@ -130,6 +130,8 @@ Partial Public Class Frm_Plotagem
                 End If
 
             Catch ex As Exception
+
+                MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             Finally
 
@@ -239,6 +241,8 @@ Partial Public Class Frm_Plotagem
                 End If
 
             Catch ex As Exception
+
+                MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             Finally
 
