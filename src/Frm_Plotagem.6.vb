@@ -146,7 +146,7 @@ IIf(Not IsNothing(Criterion), IIf(Criterion.Trim.Length > 0, " WHERE " + Criteri
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             ' This runs on every path, including a failed query or a caught exception. It only
             ' drops the local reference, and Close runs above only when the recordset was open.
@@ -285,7 +285,7 @@ IIf(Not IsNothing(Criterion), IIf(Criterion.Trim.Length > 0, " WHERE " + Criteri
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             ' This runs on every path and only drops the local reference. Close runs above only
             ' when the recordset was open.
