@@ -77,8 +77,8 @@ Partial Public Class Frm_Plotagem
                                 Id = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
                                 ' Coordinates come from the joined notable-point row (t2), not
                                 ' from the substation table itself.
-                                cx = IIf(IsDBNull(Rst.Fields("d_nox").Value), 0, Rst.Fields("d_nox").Value) + 1
-                                cy = IIf(IsDBNull(Rst.Fields("d_noy").Value), 0, Rst.Fields("d_noy").Value) + 1
+                                cx = IIf(IsDBNull(Rst.Fields("d_nox").Value), 0, Rst.Fields("d_nox").Value)
+                                cy = IIf(IsDBNull(Rst.Fields("d_noy").Value), 0, Rst.Fields("d_noy").Value)
                                 Arquivo_Simbologia = IIf(IsDBNull(.Fields("arquivo_simbologia").Value), "", .Fields("arquivo_simbologia").Value)
                                 ' The label is taken from sigla. The query returns texto only as a
                                 ' constant empty string.
@@ -109,8 +109,9 @@ Partial Public Class Frm_Plotagem
             AddPoints(Layer_Index, lista_pts, Point_Color, False)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If Rst IsNot Nothing AndAlso Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
             Rst = Nothing
         End Try
 
@@ -217,8 +218,9 @@ Partial Public Class Frm_Plotagem
             AddPoints(Layer_Index, lista_pts, Point_Color, False)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If Rst IsNot Nothing AndAlso Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
             Rst = Nothing
         End Try
 
@@ -310,8 +312,9 @@ Partial Public Class Frm_Plotagem
             AddPoints(Layer_Index, lista_pts, Point_Color, False)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If Rst IsNot Nothing AndAlso Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
             Rst = Nothing
         End Try
 

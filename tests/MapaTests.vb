@@ -46,7 +46,7 @@ Public Class MapaTests
         Abrir_Mapa(V)
 
         ' Camada, id, x e y (mínimos da extensão) de cada objeto
-        Dim Casos = {("Subestação", 1, 596001.0, 8273001.0), ("Ponto Notável", 5, 596150.0, 8273050.0), ("Fly-Tap", 8, 596050.0, 8273040.0),
+        Dim Casos = {("Subestação", 1, 596000.0, 8273000.0), ("Ponto Notável", 5, 596150.0, 8273050.0), ("Fly-Tap", 8, 596050.0, 8273040.0),
                      ("Ponto Iluminação", 1, 596145.0, 8273045.0), ("Segmento Média Tensão", 1, 596000.0, 8273000.0),
                      ("Instalação Seccionadora", 1, 596050.0, 8273006.0), ("Instalação Transformadora", 1, 596100.0, 8273050.0),
                      ("Segmento Baixa Tensão", 2, 596150.0, 8273050.0), ("Unidade Consumidora", 1, 596165.0, 8273065.0),
