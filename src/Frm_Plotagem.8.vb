@@ -111,13 +111,13 @@ Partial Public Class Frm_Plotagem
                 End With
             End If
 
-            ' Any exception above is swallowed by the empty catch, so this call is skipped and no
-            ' message is shown.
+            ' Any exception above is reported by the catch, and this call is skipped.
             Call AddPoints(Layer_Index, Points, Point_Color, False)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If Reg IsNot Nothing AndAlso Reg.State = 1 Then Reg.Close()
             Reg = Nothing
         End Try
 
@@ -178,8 +178,9 @@ Partial Public Class Frm_Plotagem
             Call AddPoints(Layer_Index, Points, Point_Color, False)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If Reg IsNot Nothing AndAlso Reg.State = 1 Then Reg.Close()
             Reg = Nothing
         End Try
 
@@ -264,8 +265,9 @@ Partial Public Class Frm_Plotagem
             Call AddPoints(Layer_Index, Points, False)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If Reg IsNot Nothing AndAlso Reg.State = 1 Then Reg.Close()
             Reg = Nothing
         End Try
 
