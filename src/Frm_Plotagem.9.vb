@@ -126,8 +126,9 @@ Partial Public Class Frm_Plotagem
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             rs = Nothing
         End Try
 
@@ -312,7 +313,7 @@ Partial Public Class Frm_Plotagem
             ' The symbol file is looked up in the Svg folder beside the executable. An empty
             ' arq_simbologia leaves only the folder path.
             .Params.Marker.Symbol = TGIS_Utils.SymbolList.Prepare(My.Application.Info.DirectoryPath & "\" & "Svg\" & Gis_Points.arq_simbologia)
-            .Params.Marker.SymbolRotate = (Gis_Points.angle * PI) / IIf(Gis_Points.angle < 90, 90, IIf(Gis_Points.angle < 180, 180, IIf(Gis_Points.angle < 270, 270, 360)))
+            .Params.Marker.SymbolRotate = (Gis_Points.angle * PI) / 180
             .Params.Labels.FontColor = Gis_Points.point_color
             .Params.Labels.Color = Gis_Points.point_color
             .Params.Labels.OutlineColor = Gis_Points.point_color
@@ -375,7 +376,7 @@ Partial Public Class Frm_Plotagem
             .Params.Marker.Color = Gis_Points.point_color
             .Params.Marker.OutlineColor = Gis_Points.point_color
             .Params.Marker.Symbol = TGIS_Utils.SymbolList.Prepare(My.Application.Info.DirectoryPath & "\" & "Svg\" & Gis_Points.arq_simbologia)
-            .Params.Marker.SymbolRotate = (Gis_Points.angle * PI) / IIf(Gis_Points.angle < 90, 90, IIf(Gis_Points.angle < 180, 180, IIf(Gis_Points.angle < 270, 270, 360)))
+            .Params.Marker.SymbolRotate = (Gis_Points.angle * PI) / 180
             .Params.Labels.FontColor = Gis_Points.point_color
             .Params.Labels.Color = Gis_Points.point_color
             .Params.Labels.OutlineColor = Gis_Points.point_color
@@ -487,19 +488,23 @@ Partial Public Class Frm_Plotagem
 
     Private Sub Tsp_Ferramentas_Tsdb_Navegar_Click(sender As Object, e As EventArgs) Handles Tsp_Ferramentas_Tsdb_Navegar.Click
 
+        ' Each item that was checked fires its CheckStateChanged handler when unchecked here. That
+        ' handler sets Mode to Bkp_ViewrMode and sets istr_button_action to its own dropdown's
+        ' name, so both are set after these calls.
+        Call UnCheck_Select(Me.Tsp_Ferramentas_Tsdb_Selecionar)
+        Call UnCheck_Select(Me.Tsp_Ferramentas_Tsdb_Medir)
+
         'Modo
         Me.istr_button_action = sender.Name.ToString
 
         Me.Tgvw_Plotagem.Mode = TGIS_ViewerMode.Drag
-        ' Each item that was checked fires its CheckStateChanged handler when unchecked here. That
-        ' handler runs after Mode was set to Drag: it sets Mode to Bkp_ViewrMode and sets
-        ' istr_button_action to its own dropdown's name.
-        Call UnCheck_Select(Me.Tsp_Ferramentas_Tsdb_Selecionar)
-        Call UnCheck_Select(Me.Tsp_Ferramentas_Tsdb_Medir)
 
     End Sub
 
     Private Sub Tsp_Ferramentas_Tsdb_Afinete_Click(sender As Object, e As EventArgs) Handles Tsp_Ferramentas_Tsdb_Afinete.Click
+
+        Call UnCheck_Select(Me.Tsp_Ferramentas_Tsdb_Selecionar)
+        Call UnCheck_Select(Me.Tsp_Ferramentas_Tsdb_Medir)
 
         'Modo
         Me.istr_button_action = sender.Name.ToString
@@ -508,8 +513,6 @@ Partial Public Class Frm_Plotagem
         ' cursor.
         Me.Tgvw_Plotagem.CursorForUserDefined = icur_mouse_hand
         Me.Tgvw_Plotagem.Mode = TGIS_ViewerMode.UserDefined
-        Call UnCheck_Select(Me.Tsp_Ferramentas_Tsdb_Selecionar)
-        Call UnCheck_Select(Me.Tsp_Ferramentas_Tsdb_Medir)
 
     End Sub
 
