@@ -264,8 +264,8 @@ Partial Public Class frm_Teste
                                 ' still advance the recordset.
                                 .MoveNext()
                             End While
-                            ' The recordset is closed only on the normal path. After an exception,
-                            ' the Finally block only drops the reference.
+                            ' The recordset is closed here on the normal path. Otherwise the
+                            ' Finally block closes it if it is still open.
                             .Close()
                         End If
                     End If
@@ -281,6 +281,7 @@ Partial Public Class frm_Teste
                 MessageBox.Show("Erro: " & erro.Message, Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Finally
+            If R_D IsNot Nothing AndAlso R_D.State = 1 Then R_D.Close()
             R_D = Nothing
         End Try
     End Sub
