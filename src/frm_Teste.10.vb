@@ -255,6 +255,11 @@ Partial Public Class frm_Teste
                 End If
             End With
 
+        Finally
+
+            'Fecha a consulta
+            If Wrs.State = 1 Then Wrs.Close()
+
         End Try
 
     End Sub
