@@ -173,11 +173,12 @@ Partial Public Class frm_Teste
 
         D8 = (5 - 2 * C2 + 28 * T2 - 3 * C2 * C2 + 8 * e1 + 24 * T2 * T2) * (System.Math.Pow(D, 5) / 120)
 
-        ' Latitude is in radians here. The series terms alternate in sign, D² / 2 - D⁴ / 24 + D⁶ /
-        ' 720, with D2 and D4 already carrying their factorial divisors.
-        latitude = D6 - (R2 * Math.Tan(D6) / M2) * ((D * D / 2) - D2 + D4)
+        ' The series gives the latitude in radians, shown in degrees like the longitude. Its terms
+        ' alternate in sign, D² / 2 - D⁴ / 24 + D⁶ / 720, with D2 and D4 already carrying their
+        ' factorial divisors.
+        latitude = (D6 - (R2 * Math.Tan(D6) / M2) * ((D * D / 2) - D2 + D4)) * 180 / pi
 
-        longitude = meridiano_central + ((D7 + D8) / System.Math.Cos(D6))
+        longitude = -meridiano_central + ((D7 + D8) / System.Math.Cos(D6)) * 180 / pi
         txt_Lat.Text = latitude
         txt_Lon.Text = longitude
 
