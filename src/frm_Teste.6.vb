@@ -154,10 +154,10 @@ Partial Public Class frm_Teste
 
                                                 If Not .EOF Then
 
-                                                    ' This counter is 0 whenever the previous copy
-                                                    ' succeeded, so the unit read before MoveNext is
-                                                    ' logged with new id 0. For the earliest unit, that
-                                                    ' row records that it keeps the original drop.
+                                                    ' This counter is 0 only before the first copy or
+                                                    ' after a failed copy, so the unit read before
+                                                    ' MoveNext is logged with new id 0. For the earliest
+                                                    ' unit, that row records that it keeps the original drop.
                                                     If Id_New_Ramal_Ligacao = 0 Then
                                                         Insert_De_Para_Ramal_UC(Id_Ramal_Ligacao, Id_Ponto_Notavel, Id_New_Un_Consumidor, Id_New_Ramal_Ligacao)
                                                     End If
@@ -177,9 +177,8 @@ Partial Public Class frm_Teste
 
                                                         Insert_De_Para_Ramal_UC(Id_Ramal_Ligacao, Id_Ponto_Notavel, Id_New_Un_Consumidor, Id_New_Ramal_Ligacao)
 
-                                                        ' The reset makes the next pass log the current unit
-                                                        ' before it makes another copy.
-                                                        Id_New_Ramal_Ligacao = 0
+                                                        ' The counter keeps the new id, so the next pass does
+                                                        ' not log this unit again with 0.
 
                                                     End If
 
@@ -248,11 +247,13 @@ Partial Public Class frm_Teste
 
                             ' Audit drop rows are renamed only after their units have been moved,
                             ' so they end up under the same id as the new drop.
-                            SQL = "UPDATE `falcon_audit`.`ramal_ligacao` SET `id` = " & Id_New_Ramal_Ligacao & " WHERE `id` = " & Id_Ramal_Ligacao
-                            Clas_MySQL.Adodb_Connection().Execute(SQL)
+                            If Id_New_Ramal_Ligacao > 0 Then
+                                SQL = "UPDATE `falcon_audit`.`ramal_ligacao` SET `id` = " & Id_New_Ramal_Ligacao & " WHERE `id` = " & Id_Ramal_Ligacao
+                                Clas_MySQL.Adodb_Connection().Execute(SQL)
 
-                            SQL = "UPDATE `falcon_audit`.`ramal_ligacao_dlo` SET `id` = " & Id_New_Ramal_Ligacao & " WHERE `id` = " & Id_Ramal_Ligacao
-                            Clas_MySQL.Adodb_Connection().Execute(SQL)
+                                SQL = "UPDATE `falcon_audit`.`ramal_ligacao_dlo` SET `id` = " & Id_New_Ramal_Ligacao & " WHERE `id` = " & Id_Ramal_Ligacao
+                                Clas_MySQL.Adodb_Connection().Execute(SQL)
+                            End If
 
                             .MoveNext()
                         Loop

@@ -114,13 +114,16 @@ Public Class TestesTests
             Auditoria.Clb_Tabelas.SetItemChecked(Auditoria.Clb_Tabelas.Items.IndexOf(Tabela), True)
         Next
         Auditoria.Btn_Criar.PerformClick()
+        ' Uma terceira unidade no ramal 17700: cada unidade do meio é registrada uma vez só
+        Clas_MySQL.Execute_Param("INSERT INTO `un_consumidor` (`id`, `zona`, `livro`, `conta`, `id_ponto_notavel`, `id_ramal_ligacao`, `id_situacao_un_consumidor`, `dt_conexao`) VALUES (17805, '1', '12', '17805', 1, 17700, 2, '2020-01-01')")
+        Clas_MySQL.Execute_Param("INSERT INTO `un_consumidor_dlo` (`id`, `id_ramal_ligacao`) VALUES (17805, 17700)")
         Abrir(Of frm_Teste)(P.MenuManutencao_Testes).Btn_Adiciona_Ramais.PerformClick()
-        ' 17801 (conexão mais antiga) fica no 17700; 17802 ganha a cópia 17701; 17803 sai do 17720 para 17702
-        Assert.Equal("17700|1|17801|0;17700|1|17802|17701;117720|2|17803|17702", Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `id_ramal_ligacao`, `id_ponto_notavel`, `id_uc`, `id_ramal_ligacao_new`) ORDER BY `id` SEPARATOR ';') FROM `de_para_ramal_uc`"))
-        Assert.Equal("17700,17701,17702", Valor("SELECT GROUP_CONCAT(`id_ramal_ligacao` ORDER BY `id`) FROM `un_consumidor_dlo` WHERE `id` IN (17801, 17802, 17803)"))
-        Assert.Equal("RL-17700,RL-17720", Valor("SELECT GROUP_CONCAT(`sigla` ORDER BY `id`) FROM `ramal_ligacao` WHERE `id` IN (17701, 17702, 17720, 117720)"))
-        Assert.Equal("ODI-17720", Valor("SELECT `odi` FROM `ramal_ligacao_pat` WHERE `id` = 17702"))
-        Assert.Equal(17702, CInt(Valor("SELECT `id_ramal_ligacao` FROM `falcon_audit`.`un_consumidor_dlo` WHERE `id` = 17803 ORDER BY `audit_id` DESC LIMIT 1")))
+        ' 17801 (conexão mais antiga) fica no 17700; 17802 e 17805 ganham as cópias 17701 e 17702; 17803 sai do 17720 para 17703
+        Assert.Equal("17700|1|17801|0;17700|1|17802|17701;17700|1|17805|17702;117720|2|17803|17703", Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `id_ramal_ligacao`, `id_ponto_notavel`, `id_uc`, `id_ramal_ligacao_new`) ORDER BY `id` SEPARATOR ';') FROM `de_para_ramal_uc`"))
+        Assert.Equal("17700,17701,17703,17702", Valor("SELECT GROUP_CONCAT(`id_ramal_ligacao` ORDER BY `id`) FROM `un_consumidor_dlo` WHERE `id` IN (17801, 17802, 17803, 17805)"))
+        Assert.Equal("RL-17700,RL-17700,RL-17720", Valor("SELECT GROUP_CONCAT(`sigla` ORDER BY `id`) FROM `ramal_ligacao` WHERE `id` IN (17701, 17702, 17703, 17720, 117720)"))
+        Assert.Equal("ODI-17720", Valor("SELECT `odi` FROM `ramal_ligacao_pat` WHERE `id` = 17703"))
+        Assert.Equal(17703, CInt(Valor("SELECT `id_ramal_ligacao` FROM `falcon_audit`.`un_consumidor_dlo` WHERE `id` = 17803 ORDER BY `audit_id` DESC LIMIT 1")))
     End Sub
 
     <Fact>
