@@ -168,10 +168,13 @@ Partial Public Class frm_Teste
                 End With
             End If
 
-            ' Reached only when no exception was thrown. The Catch shows nothing, so a failure
-            ' ends without any message.
+            ' Reached only when no exception was thrown. The Catch shows the error message when
+            ' a failure ends the run.
             MessageBox.Show("OK")
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If Rst IsNot Nothing AndAlso Rst.State = 1 Then Rst.Close()
         End Try
     End Sub
 End Class
