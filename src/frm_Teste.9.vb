@@ -204,6 +204,7 @@ Partial Public Class frm_Teste
 #Enable Warning BC42016 ' Conversão de "Object?" para "String".
         Finally
             'Desaloca memória
+            If Rst_Eq_Medidor_Dmv IsNot Nothing AndAlso Rst_Eq_Medidor_Dmv.State = 1 Then Rst_Eq_Medidor_Dmv.Close()
             Rst_Eq_Medidor_Dmv = Nothing
         End Try
 
