@@ -33,62 +33,34 @@ Module modPrincipal
 
             End If
 
-            Dim Response As System.Net.HttpWebResponse = Request.GetResponse()
-            Dim sr As Stream = Response.GetResponseStream()
+            Using Response As System.Net.HttpWebResponse = Request.GetResponse()
+                Dim sr As Stream = Response.GetResponseStream()
 
-            ' 10 seconds timeout
-            sr.ReadTimeout = 10000
+                ' 10 seconds timeout
+                sr.ReadTimeout = 10000
 
-            ' New Byte(n) has n + 1 elements, so a ContentLength of 1000 gives a 1001-byte buffer.
-            ' When the server sends no length, ContentLength is -1, the buffer is empty, the loop
-            ' is skipped and an empty file is written.
-            Dim Buffer As Byte() = New Byte(CInt(Response.ContentLength)) {}
-            Dim bytesToRead As Integer = Buffer.Length
-            Dim bytesRead As Integer = 0
-
-            If pProgressBar IsNot Nothing Then
-
-                '  Prepara ProgressBar                           
-                pProgressBar.Minimum = bytesRead
-                ' With ContentLength 1000 the bar runs from 0 to 1000, matching the largest Value
-                ' the loop can set.
-                pProgressBar.Maximum = bytesToRead - 1
-
-            End If
-
-
-            If pLabelArquivo IsNot Nothing Then
-
-                '  Mostra download do arquivo
-                pLabelArquivo.Text = "Baixando arquivo '" & pArquivoOrigem & "'..."
-
-            End If
-
-            If pLabelProgresso IsNot Nothing Then
-
-                '  Progresso
-                pLabelProgresso.Text = "Progresso: " & Format(bytesRead, "###,###,###,###") & " de " &
-                Format(bytesRead + bytesToRead - 1, "###,###,###,###") & " bytes."
-
-            End If
-
-            ' The loop stops at end of stream or when the buffer is full. Only bytesRead bytes are
-            ' written afterwards, so a short body still produces a file of the right size.
-            While (bytesToRead > 0)
-                Dim n As Integer = sr.Read(Buffer, bytesRead, bytesToRead)
-
-                ' Reached EOF, we are done
-                If n = 0 Then
-                    Exit While
+                ' New Byte(n) has n + 1 elements, so a ContentLength of 1000 gives a 1001-byte buffer.
+                ' When the server sends no length, ContentLength is -1, so the body is first read
+                ' into memory and the buffer is sized from it.
+                Dim Buffer As Byte() = New Byte(CInt(Response.ContentLength)) {}
+                Dim bytesToRead As Integer = Buffer.Length
+                Dim bytesRead As Integer = 0
+                If Response.ContentLength < 0 Then
+                    Dim ms As New MemoryStream()
+                    sr.CopyTo(ms)
+                    ms.Position = 0
+                    sr = ms
+                    Buffer = New Byte(CInt(ms.Length)) {}
+                    bytesToRead = Buffer.Length
                 End If
 
-                bytesRead += n
-                bytesToRead -= n
-
-                ' Report progress
                 If pProgressBar IsNot Nothing Then
 
-                    pProgressBar.Value = bytesRead
+                    '  Prepara ProgressBar                           
+                    pProgressBar.Minimum = bytesRead
+                    ' With ContentLength 1000 the bar runs from 0 to 1000, matching the largest Value
+                    ' the loop can set.
+                    pProgressBar.Maximum = bytesToRead - 1
 
                 End If
 
@@ -100,29 +72,67 @@ Module modPrincipal
 
                 End If
 
-
                 If pLabelProgresso IsNot Nothing Then
 
-                    ' Progresso
+                    '  Progresso
                     pLabelProgresso.Text = "Progresso: " & Format(bytesRead, "###,###,###,###") & " de " &
                     Format(bytesRead + bytesToRead - 1, "###,###,###,###") & " bytes."
 
                 End If
 
-                ' The download runs on the calling thread, so this lets the bar and labels repaint
-                ' between reads.
-                Application.DoEvents()
+                ' The loop stops at end of stream or when the buffer is full. Only bytesRead bytes are
+                ' written afterwards, so a short body still produces a file of the right size.
+                While (bytesToRead > 0)
+                    Dim n As Integer = sr.Read(Buffer, bytesRead, bytesToRead)
 
-            End While
+                    ' Reached EOF, we are done
+                    If n = 0 Then
+                        Exit While
+                    End If
 
-            ' The destination is created or overwritten only after the whole body is in memory. A
-            ' failure before this point leaves any existing file untouched.
-            Dim str As New FileStream(pArquivoDestino, FileMode.Create, FileAccess.Write)
-            str.Write(Buffer, 0, bytesRead)
-            sr.Close()
-            str.Close()
+                    bytesRead += n
+                    bytesToRead -= n
 
-            Return ""
+                    ' Report progress
+                    If pProgressBar IsNot Nothing Then
+
+                        pProgressBar.Value = bytesRead
+
+                    End If
+
+
+                    If pLabelArquivo IsNot Nothing Then
+
+                        '  Mostra download do arquivo
+                        pLabelArquivo.Text = "Baixando arquivo '" & pArquivoOrigem & "'..."
+
+                    End If
+
+
+                    If pLabelProgresso IsNot Nothing Then
+
+                        ' Progresso
+                        pLabelProgresso.Text = "Progresso: " & Format(bytesRead, "###,###,###,###") & " de " &
+                        Format(bytesRead + bytesToRead - 1, "###,###,###,###") & " bytes."
+
+                    End If
+
+                    ' The download runs on the calling thread, so this lets the bar and labels repaint
+                    ' between reads.
+                    Application.DoEvents()
+
+                End While
+
+                ' The destination is created or overwritten only after the whole body is in memory. A
+                ' failure before this point leaves any existing file untouched.
+                Using str As New FileStream(pArquivoDestino, FileMode.Create, FileAccess.Write)
+                    str.Write(Buffer, 0, bytesRead)
+                    sr.Close()
+                    str.Close()
+                End Using
+
+                Return ""
+            End Using
 
         Catch ex As Exception
             ' An empty string means success. Any other value is the error text for the caller to
@@ -199,6 +209,7 @@ Module modPrincipal
                     Else
                         BuscarDadosEmpresa = ""
                     End If
+                    If .State = 1 Then .Close()
                 End With
             Else
                 BuscarDadosEmpresa = ""

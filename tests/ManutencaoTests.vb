@@ -10,6 +10,7 @@ Public Class ManutencaoTests
 
     Private ReadOnly Pasta_Repositorio As String = IO.Path.Combine(IO.Path.GetTempPath, "falcon_repo_" & Now.Ticks)
     Private Servidor As Net.HttpListener
+    Private Sem_Tamanho As Boolean ' o servidor responde sem Content-Length (chunked)
 
     Public Sub New()
         Conectar()
@@ -55,7 +56,7 @@ Public Class ManutencaoTests
                                               Dim Arquivo As String = IO.Path.Combine(Pasta, C.Request.Url.AbsolutePath.TrimStart("/"c))
                                               If IO.File.Exists(Arquivo) Then
                                                   Dim Bytes As Byte() = IO.File.ReadAllBytes(Arquivo)
-                                                  C.Response.ContentLength64 = Bytes.Length
+                                                  If Sem_Tamanho Then C.Response.SendChunked = True Else C.Response.ContentLength64 = Bytes.Length
                                                   C.Response.OutputStream.Write(Bytes, 0, Bytes.Length)
                                               Else
                                                   C.Response.StatusCode = 404
@@ -93,6 +94,12 @@ Public Class ManutencaoTests
         ' Arquivo diferente do manifesto: a atualização é recusada
         IO.File.WriteAllText(IO.Path.Combine(Pasta_Repositorio, "leiame.txt"), "123")
         Assert.Contains("não confere", Frm.Baixa_Arquivos())
+
+        ' Resposta sem Content-Length: o arquivo chega inteiro
+        IO.File.WriteAllText(IO.Path.Combine(Pasta_Repositorio, "leiame.txt"), "12345")
+        Sem_Tamanho = True
+        Assert.Equal("", Frm.Baixa_Arquivos())
+        Assert.Equal("12345", IO.File.ReadAllText(IO.Path.Combine(Pasta, "UPDATE", "leiame.txt")))
     End Sub
 
     <Fact>
