@@ -107,7 +107,7 @@ Public Class FrmLogin
         Catch ex As Exception
         End Try
 
-        If IsValid_Info_DataBase() Then
+        If IsMissing_Info_DataBase() Then
             If Wait.Visible Then
                 Wait.Close()
             End If
@@ -319,17 +319,17 @@ Public Class FrmLogin
         'Verifica se existe algum comando inicial
         Dim Str_Command As String = Command() '"/u:admin /s:senha"
 
-        Dim Lg As Integer = 0
-        Dim Lp As Integer = 0
+        Dim Pos_Login As Integer = 0
+        Dim Pos_Password As Integer = 0
 
         Dim Ok_Login As Boolean = False
 
         If Microsoft.VisualBasic.Left(Str_Command, 3) = "/u:" AndAlso Str_Command.IndexOf("/s:") > 0 Then
-            Lg = Str_Command.IndexOf("/u:")
-            Lp = Str_Command.IndexOf("/s:")
+            Pos_Login = Str_Command.IndexOf("/u:")
+            Pos_Password = Str_Command.IndexOf("/s:")
 
-            Str_Login = Mid(Str_Command, Lg + 4, Lp - (Lg + 4))
-            Str_Password = Mid(Str_Command, Lp + 4)
+            Str_Login = Mid(Str_Command, Pos_Login + 4, Pos_Password - (Pos_Login + 4))
+            Str_Password = Mid(Str_Command, Pos_Password + 4)
 
             If Not IsValid_User_Admin(Str_Login, Str_Password) Then
                 Out = IsValid_User_System(Str_Login, Str_Password)
@@ -341,7 +341,7 @@ Public Class FrmLogin
         Return Out
     End Function
 
-    Private Function IsValid_Info_DataBase() As Boolean
+    Private Function IsMissing_Info_DataBase() As Boolean
         Return Clas_MySQL.MySql_Host_Name = Nothing Or Clas_MySQL.MySql_User_Name = Nothing Or Clas_MySQL.MySql_PassWord = Nothing Or Clas_MySQL.MySql_Port_Number = Nothing
     End Function
 

@@ -327,10 +327,10 @@ Partial Public Class FrmPrincipal
         'Segurança de acesso a forms
         If Clas_Main.IsValid_Version_Executable = True Then
 
-            Dim Form_Plotagem As New Falcon_Pat.frm_Cadastro_TUC(Clas_Objetos.CO_Method_Exclude_Form_List)
+            Dim Form_Cadastro_TUC As New Falcon_Pat.frm_Cadastro_TUC(Clas_Objetos.CO_Method_Exclude_Form_List)
 
-            Form_Plotagem.Show(Me)
-            Adiciona_Form_Lista(Form_Plotagem)
+            Form_Cadastro_TUC.Show(Me)
+            Adiciona_Form_Lista(Form_Cadastro_TUC)
         Else
             MessageBox.Show(Clas_Main.Message_Finish_Application, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
             MenuCadastros_Sair.PerformClick()
@@ -346,10 +346,10 @@ Partial Public Class FrmPrincipal
         'Segurança de acesso a forms
         If Clas_Main.IsValid_Version_Executable = True Then
 
-            Dim Form_Plotagem As New Falcon_Pat.frm_Cadastro_Tipo_Bem(Clas_Objetos.CO_Method_Exclude_Form_List)
+            Dim Form_Cadastro_Tipo_Bem As New Falcon_Pat.frm_Cadastro_Tipo_Bem(Clas_Objetos.CO_Method_Exclude_Form_List)
 
-            Form_Plotagem.Show(Me)
-            Adiciona_Form_Lista(Form_Plotagem)
+            Form_Cadastro_Tipo_Bem.Show(Me)
+            Adiciona_Form_Lista(Form_Cadastro_Tipo_Bem)
         Else
             MessageBox.Show(Clas_Main.Message_Finish_Application, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
             MenuCadastros_Sair.PerformClick()
@@ -382,10 +382,10 @@ Partial Public Class FrmPrincipal
         'Segurança de acesso a forms
         If Clas_Main.IsValid_Version_Executable = True Then
 
-            Dim Form_Plotagem As New Falcon_Pat.frm_Cadastro_Tabela_MCPSE(Clas_Objetos.CO_Method_Exclude_Form_List)
+            Dim Form_Cadastro_Tabela_MCPSE As New Falcon_Pat.frm_Cadastro_Tabela_MCPSE(Clas_Objetos.CO_Method_Exclude_Form_List)
 
-            Form_Plotagem.Show(Me)
-            Adiciona_Form_Lista(Form_Plotagem)
+            Form_Cadastro_Tabela_MCPSE.Show(Me)
+            Adiciona_Form_Lista(Form_Cadastro_Tabela_MCPSE)
         Else
             MessageBox.Show(Clas_Main.Message_Finish_Application, Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
             MenuCadastros_Sair.PerformClick()
@@ -442,8 +442,8 @@ Partial Public Class FrmPrincipal
 #Region "Teste controle"
     Private Sub TesteSynevexToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TesteSynevexToolStripMenuItem.Click
 
-        Dim frm_tst As New Falcon_Rel.Frm_Rel_Saldo_Equipamento("", 0, "")
-        frm_tst.Show(Me)
+        Dim Form_Relatorio_Saldo As New Falcon_Rel.Frm_Rel_Saldo_Equipamento("", 0, "")
+        Form_Relatorio_Saldo.Show(Me)
 
     End Sub
 #End Region

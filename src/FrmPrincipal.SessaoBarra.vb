@@ -150,8 +150,8 @@ Partial Public Class FrmPrincipal
         ' The sender's Name, lowercased and stripped of the toolbar prefix, has to equal the table
         ' constant lowercased, trimmed and without backticks. Renaming an item or its table
         ' constant so they differ makes the click do nothing, because there is no Case Else.
-        Dim Str_Arg_Scdr As String = CType(sender, Object).Name.ToString.ToLower.Replace("tsp_barraprincipal_tsddb_unc_tsmi_", "")
-        Select Case Str_Arg_Scdr
+        Dim Var_Name_Menu_Local As String = sender.Name.ToLower.Replace("tsp_barraprincipal_tsddb_unc_tsmi_", "")
+        Select Case Var_Name_Menu_Local
             Case Clas_Objetos.CO_Table_Un_Consumidor.Trim.ToLower.Replace("`", "")
                 ' The menu item's Enabled state is the permission gate, so this depends on the
                 ' profile permissions already applied during Load.
@@ -191,8 +191,8 @@ Partial Public Class FrmPrincipal
     ''' The same name-matching rule applies to the transformer items, with the "unt" prefix removed.
     ''' </summary>
     Private Sub Tsp_BarraPrincipal_Tsddb_Unt_Tsmi_Click(sender As System.Object, e As System.EventArgs) Handles Tsp_BarraPrincipal_Tsddb_Unt_Tsmi_Un_Transformador.Click, Tsp_BarraPrincipal_Tsddb_Unt_Tsmi_Eq_Transformador.Click
-        Dim Str_Arg_Scdr As String = CType(sender, Object).Name.ToString.ToLower.Replace("tsp_barraprincipal_tsddb_unt_tsmi_", "")
-        Select Case Str_Arg_Scdr
+        Dim Var_Name_Menu_Local As String = sender.Name.ToLower.Replace("tsp_barraprincipal_tsddb_unt_tsmi_", "")
+        Select Case Var_Name_Menu_Local
             Case Clas_Objetos.CO_Table_Un_Transformador.Trim.ToLower.Replace("`", "")
                 If MenuCadastros_Un_Transformador.Enabled = True Then
                     MenuCadastros_Un_Transformador.PerformClick()
@@ -212,8 +212,8 @@ Partial Public Class FrmPrincipal
     ''' The same name-matching rule applies to the switch items, with the "uns" prefix removed.
     ''' </summary>
     Private Sub Tsp_BarraPrincipal_Tsddb_Uns_Tsmi_Click(sender As System.Object, e As System.EventArgs) Handles Tsp_BarraPrincipal_Tsddb_Uns_Tsmi_Un_Seccionador.Click, Tsp_BarraPrincipal_Tsddb_Uns_Tsmi_Eq_Seccionador.Click
-        Dim Str_Arg_Scdr As String = CType(sender, Object).Name.ToString.ToLower.Replace("tsp_barraprincipal_tsddb_uns_tsmi_", "")
-        Select Case Str_Arg_Scdr
+        Dim Var_Name_Menu_Local As String = sender.Name.ToLower.Replace("tsp_barraprincipal_tsddb_uns_tsmi_", "")
+        Select Case Var_Name_Menu_Local
             Case Clas_Objetos.CO_Table_Un_Seccionador.Trim.ToLower.Replace("`", "")
                 If MenuCadastros_Un_Seccionador.Enabled = True Then
                     MenuCadastros_Un_Seccionador.PerformClick()

@@ -25,7 +25,7 @@ Public Class Frm_Cnf_User_Dsh
     ''' Stays True until Load has filled every control. The change handlers raised by that filling
     ''' then neither rewrite the preview nor copy half-set values into User_Table.
     ''' </summary>
-    Private ibln_Control_Search As Boolean = True
+    Private ibln_Preenchendo_Controles As Boolean = True
 
     Private itglv_Meassure As TGIS_LayerVector
 
@@ -88,7 +88,7 @@ Public Class Frm_Cnf_User_Dsh
         Call Initialize_Values_Controls()
 
         ' From here on every control change is applied to the preview and copied into User_Table.
-        ibln_Control_Search = False
+        ibln_Preenchendo_Controles = False
 
     End Sub
 
@@ -218,7 +218,7 @@ Public Class Frm_Cnf_User_Dsh
     '''</sumary>
     Private Sub Cbx_vd_font_name_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_vd_font_name.SelectedIndexChanged
 
-        If Not ibln_Control_Search Then
+        If Not ibln_Preenchendo_Controles Then
 
             ' The map font is always size 9 and regular, and only its family is chosen. The sample
             ' text below mirrors it.
@@ -263,7 +263,7 @@ Public Class Frm_Cnf_User_Dsh
 
         ' The list index is cast straight to the enum value. This holds only while the enum values
         ' run 0, 1, 2… with no gaps, because GetNames lists the names ordered by value. This
-        ' handler has no ibln_Control_Search check, so it also runs while Load fills the combo.
+        ' handler has no ibln_Preenchendo_Controles check, so it also runs while Load fills the combo.
         Tgna_Rose.Style = CType(CInt(sender.SelectedIndex), TGIS_ControlNorthArrowStyle)
 
         Call Atualiza_Plotagem()
@@ -541,14 +541,14 @@ Public Class Frm_Cnf_User_Dsh
         ' read back from it.
         Call Initialize_TatukGis_ViewerWnd(Tgvw_Plotagem, Tgna_Rose, Tgsc_Escala)
 
-        ' ibln_Control_Search is raised while the controls are read back, so their change handlers
+        ' ibln_Preenchendo_Controles is raised while the controls are read back, so their change handlers
         ' do not push half-set values into the preview. The preview and User_Table are then
         ' refreshed once from the complete set of controls.
-        ibln_Control_Search = True
+        ibln_Preenchendo_Controles = True
 
         Call Initialize_Values_Controls()
 
-        ibln_Control_Search = False
+        ibln_Preenchendo_Controles = False
 
         Call Atualiza_Plotagem()
 
@@ -720,7 +720,7 @@ Public Class Frm_Cnf_User_Dsh
     '''</sumary>
     Private Sub Atualiza_Plotagem()
 
-        If Not ibln_Control_Search Then
+        If Not ibln_Preenchendo_Controles Then
 
             ' Update repaints pending invalid areas at once. InvalidateWholeMap then has the
             ' viewer redraw all of its content.
@@ -746,7 +746,7 @@ Public Class Frm_Cnf_User_Dsh
 
         ' The size box and all four style buttons end here. The whole font is rebuilt from every
         ' control, not just the one that changed.
-        If Not ibln_Control_Search Then
+        If Not ibln_Preenchendo_Controles Then
 
             Tgna_Rose.Font = _
               Get_Font(Cbx_na_font_name.SelectedItem,
@@ -767,7 +767,7 @@ Public Class Frm_Cnf_User_Dsh
     '''</sumary>
     Private Sub Atualiza_Font_Escala()
 
-        If Not ibln_Control_Search Then
+        If Not ibln_Preenchendo_Controles Then
 
             Tgsc_Escala.Font = _
               Get_Font(Cbx_sc_font_name.SelectedItem,
@@ -788,7 +788,7 @@ Public Class Frm_Cnf_User_Dsh
     '''</sumary>
     Private Sub Atualiza_Diversos_Plotagem()
 
-        If Not ibln_Control_Search Then
+        If Not ibln_Preenchendo_Controles Then
 
             With Tgvw_Plotagem
 
@@ -815,7 +815,7 @@ Public Class Frm_Cnf_User_Dsh
     '''</sumary>
     Private Sub Atualiza_Diversos_Rose()
 
-        If Not ibln_Control_Search Then
+        If Not ibln_Preenchendo_Controles Then
             With Tgna_Rose
 
                 .BackColor = Pbx_na_backcolor.BackColor
@@ -838,7 +838,7 @@ Public Class Frm_Cnf_User_Dsh
     '''</sumary>
     Private Sub Atualiza_Diversos_Escala()
 
-        If Not ibln_Control_Search Then
+        If Not ibln_Preenchendo_Controles Then
 
             With Tgsc_Escala
 
@@ -864,7 +864,7 @@ Public Class Frm_Cnf_User_Dsh
     '''</sumary>
     Private Sub Atualiza_User_Table()
 
-        If Not ibln_Control_Search Then
+        If Not ibln_Preenchendo_Controles Then
 
             ' Check boxes are stored as 1 or 0, and the rose style as its combo index.
             With User_Table

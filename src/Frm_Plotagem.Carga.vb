@@ -442,11 +442,9 @@ Partial Public Class Frm_Plotagem
         Dim Id_Point As Double = 0
         Dim Point_X As Double = 0
         Dim Point_Y As Double = 0
-        ' Coordinate_X1 keeps the first vertex for the whole loop, Coordinate_Y1 is the
-        ' previous vertex, and Coordinate_Y2 is the current one.
-        Dim Coordinate_X1 As TatukGIS.NDK.TGIS_Point = Nothing
-        Dim Coordinate_Y1 As TatukGIS.NDK.TGIS_Point = Nothing
-        Dim Coordinate_Y2 As TatukGIS.NDK.TGIS_Point = Nothing
+        Dim Primeiro_Vertice As TatukGIS.NDK.TGIS_Point = Nothing
+        Dim Vertice_Anterior As TatukGIS.NDK.TGIS_Point = Nothing
+        Dim Vertice_Atual As TatukGIS.NDK.TGIS_Point = Nothing
 
         Try
 
@@ -486,30 +484,28 @@ Partial Public Class Frm_Plotagem
                                 ' of the polygon. It only seeds the first vertex, so a polygon
                                 ' with a single coordinate row draws nothing.
                                 If .AbsolutePosition = 1 Then
-                                    Coordinate_X1 = New TatukGIS.NDK.TGIS_Point(Point_X, Point_Y)
-                                    Coordinate_Y1 = Coordinate_X1
+                                    Primeiro_Vertice = New TatukGIS.NDK.TGIS_Point(Point_X, Point_Y)
+                                    Vertice_Anterior = Primeiro_Vertice
 
                                 ' This branch does not add the current row's point as a
                                 ' vertex. It joins the previous vertex back to the first one.
                                 ElseIf .AbsolutePosition = .RecordCount Then
 
-                                    Coordinate_Y2 = New TatukGIS.NDK.TGIS_Point(Point_X, Point_Y)
-
                                     'Adicionando a linha 
-                                    AddLine(Layer_Index, Coordinate_Y1, Coordinate_X1, Line_Color, True, Id_Point, Nothing, Nothing)
+                                    AddLine(Layer_Index, Vertice_Anterior, Primeiro_Vertice, Line_Color, True, Id_Point, Nothing, Nothing)
                                 Else
                                     ' Each middle row adds a segment from the previous vertex
                                     ' to this one, tagged with this row's id. For rows A, B, C
                                     ' the segments are A–B, then B–C.
-                                    Coordinate_Y2 = New TatukGIS.NDK.TGIS_Point(Point_X, Point_Y)
+                                    Vertice_Atual = New TatukGIS.NDK.TGIS_Point(Point_X, Point_Y)
 
                                     'Adicionando a linha 
-                                    AddLine(Layer_Index, Coordinate_Y1, Coordinate_Y2, Line_Color, True, Id_Point, Nothing, Nothing)
+                                    AddLine(Layer_Index, Vertice_Anterior, Vertice_Atual, Line_Color, True, Id_Point, Nothing, Nothing)
 
                                     ' The current vertex becomes the start of the next
                                     ' segment. Without this, every segment would start from
                                     ' the first vertex.
-                                    Coordinate_Y1 = Coordinate_Y2
+                                    Vertice_Anterior = Vertice_Atual
                                 End If
 
                                 'Passando para o próximo ponto da poligonal 

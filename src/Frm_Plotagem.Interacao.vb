@@ -57,12 +57,12 @@ Partial Class Frm_Plotagem
 #Region "Imprimir"
 
     Private Sub Tsp_Ferramentas_Tsdb_Imprimir_Click(sender As Object, e As EventArgs) Handles Tsp_Ferramentas_Tsdb_Imprimir.Click
-        Dim pass As New PrintDocument
-        pass.DefaultPageSettings.Landscape = True
+        Dim Doc_Impressao As New PrintDocument
+        Doc_Impressao.DefaultPageSettings.Landscape = True
 
         With TgiS_ControlPrintPreviewSimple1
             .GIS_Viewer.BackColor = Color.White
-            .Preview(pass, New TatukGIS.NDK.WinForms.TGIS_PrintManager())
+            .Preview(Doc_Impressao, New TatukGIS.NDK.WinForms.TGIS_PrintManager())
         End With
     End Sub
 
@@ -243,9 +243,9 @@ Partial Class Frm_Plotagem
     Private Sub Tgvw_Plotagem_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Tgvw_Plotagem.MouseClick
         Dim forms As New Clas_Forms.Call_Forms
         Dim ltgp_point As TatukGIS.NDK.TGIS_Point = Tgvw_Plotagem.ScreenToMap(New Point(e.X, e.Y))
-        ' The search radius is int_distance divided by the current Zoom, so it changes in map
+        ' The search radius is dbl_distance divided by the current Zoom, so it changes in map
         ' units as the map is zoomed.
-        Dim int_distance As Double = 2
+        Dim dbl_distance As Double = 2
 
         If Not ibln_ctrl_pressed Then
             '===============VIEW===============
@@ -318,24 +318,24 @@ Partial Class Frm_Plotagem
                         ' then left and right. The first hit wins. For example, a click at
                         ' (1234.7, 567.2) probes (1234,567), (1233,566), (1235,568), (1233,568),
                         ' (1235,566), (1234,566), (1234,568), (1233,567) and (1235,567).
-                        ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x, point_filter_y), int_distance / Tgvw_Plotagem.Zoom, True)
+                        ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x, point_filter_y), dbl_distance / Tgvw_Plotagem.Zoom, True)
 
                         If ltgs_shape Is Nothing Then
-                            ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x - 1, point_filter_y - 1), int_distance / Tgvw_Plotagem.Zoom, True)
+                            ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x - 1, point_filter_y - 1), dbl_distance / Tgvw_Plotagem.Zoom, True)
                             If ltgs_shape Is Nothing Then
-                                ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x + 1, point_filter_y + 1), int_distance / Tgvw_Plotagem.Zoom, True)
+                                ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x + 1, point_filter_y + 1), dbl_distance / Tgvw_Plotagem.Zoom, True)
                                 If ltgs_shape Is Nothing Then
-                                    ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x - 1, point_filter_y + 1), int_distance / Tgvw_Plotagem.Zoom, True)
+                                    ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x - 1, point_filter_y + 1), dbl_distance / Tgvw_Plotagem.Zoom, True)
                                     If ltgs_shape Is Nothing Then
-                                        ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x + 1, point_filter_y - 1), int_distance / Tgvw_Plotagem.Zoom, True)
+                                        ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x + 1, point_filter_y - 1), dbl_distance / Tgvw_Plotagem.Zoom, True)
                                         If ltgs_shape Is Nothing Then
-                                            ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x, point_filter_y - 1), int_distance / Tgvw_Plotagem.Zoom, True)
+                                            ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x, point_filter_y - 1), dbl_distance / Tgvw_Plotagem.Zoom, True)
                                             If ltgs_shape Is Nothing Then
-                                                ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x, point_filter_y + 1), int_distance / Tgvw_Plotagem.Zoom, True)
+                                                ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x, point_filter_y + 1), dbl_distance / Tgvw_Plotagem.Zoom, True)
                                                 If ltgs_shape Is Nothing Then
-                                                    ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x - 1, point_filter_y), int_distance / Tgvw_Plotagem.Zoom, True)
+                                                    ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x - 1, point_filter_y), dbl_distance / Tgvw_Plotagem.Zoom, True)
                                                     If ltgs_shape Is Nothing Then
-                                                        ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x + 1, point_filter_y), int_distance / Tgvw_Plotagem.Zoom, True)
+                                                        ltgs_shape = ltglv_Search.Locate(New TatukGIS.NDK.TGIS_Point(point_filter_x + 1, point_filter_y), dbl_distance / Tgvw_Plotagem.Zoom, True)
                                                     End If
                                                 End If
                                             End If

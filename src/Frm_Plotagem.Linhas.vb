@@ -39,10 +39,10 @@ Partial Public Class Frm_Plotagem
 
             Dim ID_Line As Double = 0
 
-            Dim X1 As Double = 0
-            Dim X2 As Double = 0
-            Dim Y1 As Double = 0
-            Dim Y2 As Double = 0
+            Dim F_Nox As Double = 0
+            Dim F_Noy As Double = 0
+            Dim D_Nox As Double = 0
+            Dim D_Noy As Double = 0
 
             Dim TEXTO As String = String.Empty
 
@@ -98,18 +98,18 @@ Partial Public Class Frm_Plotagem
                                     ' is missing still arrives, with null `f_nox`/`f_noy`. Every
                                     ' null coordinate becomes 0, so that line gets an end at (0,
                                     ' 0).
-                                    Y1 = IIf(IsDBNull(.Fields("d_nox").Value), 0, .Fields("d_nox").Value)
-                                    Y2 = IIf(IsDBNull(.Fields("d_noy").Value), 0, .Fields("d_noy").Value)
+                                    D_Nox = IIf(IsDBNull(.Fields("d_nox").Value), 0, .Fields("d_nox").Value)
+                                    D_Noy = IIf(IsDBNull(.Fields("d_noy").Value), 0, .Fields("d_noy").Value)
 
-                                    X1 = IIf(IsDBNull(.Fields("f_nox").Value), 0, .Fields("f_nox").Value)
-                                    X2 = IIf(IsDBNull(.Fields("f_noy").Value), 0, .Fields("f_noy").Value)
+                                    F_Nox = IIf(IsDBNull(.Fields("f_nox").Value), 0, .Fields("f_nox").Value)
+                                    F_Noy = IIf(IsDBNull(.Fields("f_noy").Value), 0, .Fields("f_noy").Value)
 
                                     TEXTO = IIf(IsDBNull(.Fields("texto").Value), "", .Fields("texto").Value)
 
                                     ' Point_1 is built from the notable point's coordinates
                                     ' (`f_nox`, `f_noy`), and Point_2 from the row's own `d_nox`,
                                     ' `d_noy`.
-                                    DataList.Add(New Falcon_Dic.Clas_Gis_Point With {.ID = ID_Line, .Table = Table_Name, .Point_1 = New TGIS_Point(X1, X2), .Point_2 = New TGIS_Point(Y1, Y2), .Texto = TEXTO, .Point_Color = Line_Color, .Style = TGIS_PenStyle.Dot, .OutlinePattern = TGIS_BrushStyle.Solid, .OutlineStyle = TGIS_PenStyle.Dot, .Pattern = TGIS_BrushStyle.Solid})
+                                    DataList.Add(New Falcon_Dic.Clas_Gis_Point With {.ID = ID_Line, .Table = Table_Name, .Point_1 = New TGIS_Point(F_Nox, F_Noy), .Point_2 = New TGIS_Point(D_Nox, D_Noy), .Texto = TEXTO, .Point_Color = Line_Color, .Style = TGIS_PenStyle.Dot, .OutlinePattern = TGIS_BrushStyle.Solid, .OutlineStyle = TGIS_PenStyle.Dot, .Pattern = TGIS_BrushStyle.Solid})
 
                                     .MoveNext()
 

@@ -31,13 +31,13 @@ Partial Public Class Frm_Plotagem
         Dim y1 As Double = 0
         Dim x2 As Double = 0
         Dim y2 As Double = 0
-        Dim UC_Number As Integer
+        Dim Id_Ramal_Ligacao As Integer
         Dim Text As String = String.Empty
         Dim Angle As Double = 0
         Dim TextAngle As Double = 0
         Dim Symbol_File As String = String.Empty
         Dim PointColor As TatukGIS.NDK.TGIS_Color = Point_Color
-        Dim Text_Id_Type_Vip As Double = 0
+        Dim Id_Type_Vip As Double = 0
 
         Dim Points As New List(Of Falcon_Dic.Clas_Gis_Point)
 
@@ -78,7 +78,7 @@ Partial Public Class Frm_Plotagem
                                 ' Value twice, with a NULL column falling back to 0 or an empty
                                 ' string.
                                 feature_id = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
-                                Text_Id_Type_Vip = IIf(IsDBNull(.Fields("id_tipo_vip").Value), 0, .Fields("id_tipo_vip").Value)
+                                Id_Type_Vip = IIf(IsDBNull(.Fields("id_tipo_vip").Value), 0, .Fields("id_tipo_vip").Value)
                                 x2 = IIf(IsDBNull(.Fields("d_nox").Value), 0, .Fields("d_nox").Value)
                                 y2 = IIf(IsDBNull(.Fields("d_noy").Value), 0, .Fields("d_noy").Value)
                                 x1 = IIf(IsDBNull(.Fields("f_nox").Value), 0, .Fields("f_nox").Value)
@@ -86,7 +86,7 @@ Partial Public Class Frm_Plotagem
                                 ' The column is looked up through CO_Column_Id_Ramal_Ligacao, so
                                 ' that constant must name a column in the SELECT list. Otherwise
                                 ' the lookup throws, and the catch leaves this table unplotted.
-                                UC_Number = IIf(IsDBNull(.Fields(Falcon_Dic.Clas_Objetos.CO_Column_Id_Ramal_Ligacao).Value), 0, .Fields(Falcon_Dic.Clas_Objetos.CO_Column_Id_Ramal_Ligacao).Value)
+                                Id_Ramal_Ligacao = IIf(IsDBNull(.Fields(Falcon_Dic.Clas_Objetos.CO_Column_Id_Ramal_Ligacao).Value), 0, .Fields(Falcon_Dic.Clas_Objetos.CO_Column_Id_Ramal_Ligacao).Value)
                                 ' The label joins zona, livro and conta with dots, for example
                                 ' "3.12.456". A NULL part leaves an empty slot, as in "3..456".
                                 Text = IIf(IsDBNull(.Fields("zona").Value), "", .Fields("zona").Value) & "." _
@@ -100,7 +100,7 @@ Partial Public Class Frm_Plotagem
                                 If TextAngle = 0 Then TextAngle = Angle
 
                                 ' The point is placed at the d_nox/d_noy coordinates.
-                                Points.Add(New Falcon_Dic.Clas_Gis_Point With {.id = feature_id, .table = Table_Name, .point = New TatukGIS.NDK.TGIS_Point(x2, y2), .texto = Text, .angle = Angle, .texto_angle = TextAngle, .arq_simbologia = Symbol_File, .point_color = IIf(Text_Id_Type_Vip = Clas_Enumeradores.Tipo_vip.Poste, TatukGIS.NDK.TGIS_Color.Red, IIf(Text_Id_Type_Vip = Clas_Enumeradores.Tipo_vip.Ponto_Fixo, TatukGIS.NDK.TGIS_Color.Lime, Point_Color))})
+                                Points.Add(New Falcon_Dic.Clas_Gis_Point With {.id = feature_id, .table = Table_Name, .point = New TatukGIS.NDK.TGIS_Point(x2, y2), .texto = Text, .angle = Angle, .texto_angle = TextAngle, .arq_simbologia = Symbol_File, .point_color = IIf(Id_Type_Vip = Clas_Enumeradores.Tipo_vip.Poste, TatukGIS.NDK.TGIS_Color.Red, IIf(Id_Type_Vip = Clas_Enumeradores.Tipo_vip.Ponto_Fixo, TatukGIS.NDK.TGIS_Color.Lime, Point_Color))})
 
                                 .MoveNext()
 

@@ -19,9 +19,9 @@ Partial Public Class Frm_Plotagem
         Dim SQL As String = String.Empty 'Variável que armazenará a string de busca SQL
         Dim rst As New ADODB.Recordset 'Variável que receberá um resultado de uma tabela proveniente de uma instrução SQL "SELECT" realizada em uma procedure externa pelo objeto: "Clas_MySQL"
 
-        Dim gid As Integer = 0
-        Dim idSe As Double = 0.0
-        Dim idSr As Double = 0.0
+        Dim id_Segmento As Integer = 0
+        Dim id_Subestacao As Double = 0.0
+        Dim id_Alimentador As Double = 0.0
         Dim idUnSec As Double = 0.0
         Dim inUnSec As String = String.Empty
         Dim s_nox As Double = 0.0
@@ -86,13 +86,13 @@ IIf(Not IsNothing(Criterion), IIf(Criterion.Trim.Length > 0, " WHERE " + Criteri
                             Do Until .EOF = True 'Faz uma varredura no MySQL
 
                                 'Obtem o ID do registro ou atribui ZERO
-                                gid = IIf(IsDBNull(.Fields.Item("id").Value), 0, .Fields.Item("id").Value)
+                                id_Segmento = IIf(IsDBNull(.Fields.Item("id").Value), 0, .Fields.Item("id").Value)
 
                                 ' IIf returns an Object that is converted to Double on assignment.
                                 ' A value that cannot be converted throws, and the catch then
                                 ' leaves before AddLines, so no segment of this batch is drawn.
-                                idSe = IIf(IsDBNull(.Fields.Item("id_subestacao").Value), 0, .Fields.Item("id_subestacao").Value)
-                                idSr = IIf(IsDBNull(.Fields.Item("id_alimentador").Value), 0, .Fields.Item("id_alimentador").Value)
+                                id_Subestacao = IIf(IsDBNull(.Fields.Item("id_subestacao").Value), 0, .Fields.Item("id_subestacao").Value)
+                                id_Alimentador = IIf(IsDBNull(.Fields.Item("id_alimentador").Value), 0, .Fields.Item("id_alimentador").Value)
                                 idUnSec = IIf(IsDBNull(.Fields.Item("id_un_seccionador").Value), 0, .Fields.Item("id_un_seccionador").Value)
                                 inUnSec = IIf(IsDBNull(.Fields.Item("in_un_seccionador").Value), "", .Fields.Item("in_un_seccionador").Value)
                                 ' A NULL coordinate becomes 0, so a segment with a missing node is
@@ -114,13 +114,13 @@ IIf(Not IsNothing(Criterion), IIf(Criterion.Trim.Length > 0, " WHERE " + Criteri
                                 ' traced back to its source.
                                 With points
                                     'Adiciona os poligonos do Record Set à lista de poligonos
-                                    .Add(New Clas_Gis_Point With {.id = gid,
+                                    .Add(New Clas_Gis_Point With {.id = id_Segmento,
                                                                   .table = Clas_Objetos.CO_View_Segmento_Media_Tensao,
                                                                   .point_1 = New TGIS_Point(s_nox, s_noy),
                                                                   .point_2 = New TGIS_Point(f_nox, f_noy),
                                                                   .texto = text_value,
-                                                                  .id_feeder = idSr,
-                                                                  .id_substation = idSe,
+                                                                  .id_feeder = id_Alimentador,
+                                                                  .id_substation = id_Subestacao,
                                                                   .id_unity_disconnector = idUnSec,
                                                                   .in_unity_disconnector = inUnSec,
                                                                   .id_unity_transformer = 0.0,
@@ -167,9 +167,9 @@ IIf(Not IsNothing(Criterion), IIf(Criterion.Trim.Length > 0, " WHERE " + Criteri
         Dim SQL As String = String.Empty 'Variável que armazenará a string de busca SQL
         Dim rst As New ADODB.Recordset 'Variável que receberá um resultado de uma tabela proveniente de uma instrução SQL "SELECT" realizada em uma procedure externa pelo objeto: "Clas_MySQL"
 
-        Dim gid As Integer = 0
-        Dim idSe As Double = 0.0
-        Dim idSr As Double = 0.0
+        Dim id_Segmento As Integer = 0
+        Dim id_Subestacao As Double = 0.0
+        Dim id_Alimentador As Double = 0.0
         Dim idUnSec As Double = 0.0
         Dim inUnSec As String = String.Empty
         Dim idUnTr As Double = 0.0
@@ -226,12 +226,12 @@ IIf(Not IsNothing(Criterion), IIf(Criterion.Trim.Length > 0, " WHERE " + Criteri
                             Do Until .EOF = True 'Faz uma varredura no MySQL
 
                                 'Obtem o ID do registro ou atribui ZERO
-                                gid = IIf(IsDBNull(.Fields.Item("id").Value), 0, .Fields.Item("id").Value)
+                                id_Segmento = IIf(IsDBNull(.Fields.Item("id").Value), 0, .Fields.Item("id").Value)
 
                                 ' A value that cannot be converted to Double throws. The catch
                                 ' then skips AddLines, and no segment of the batch is drawn.
-                                idSe = IIf(IsDBNull(.Fields.Item("id_subestacao").Value), 0, .Fields.Item("id_subestacao").Value)
-                                idSr = IIf(IsDBNull(.Fields.Item("id_alimentador").Value), 0, .Fields.Item("id_alimentador").Value)
+                                id_Subestacao = IIf(IsDBNull(.Fields.Item("id_subestacao").Value), 0, .Fields.Item("id_subestacao").Value)
+                                id_Alimentador = IIf(IsDBNull(.Fields.Item("id_alimentador").Value), 0, .Fields.Item("id_alimentador").Value)
                                 idUnSec = IIf(IsDBNull(.Fields.Item("id_un_seccionador").Value), 0, .Fields.Item("id_un_seccionador").Value)
                                 inUnSec = IIf(IsDBNull(.Fields.Item("in_un_seccionador").Value), "", .Fields.Item("in_un_seccionador").Value)
                                 idUnTr = IIf(IsDBNull(.Fields.Item("id_un_transformador").Value), 0, .Fields.Item("id_un_transformador").Value)
@@ -253,13 +253,13 @@ IIf(Not IsNothing(Criterion), IIf(Criterion.Trim.Length > 0, " WHERE " + Criteri
                                 ' and number come from the row, with NULL read as 0 and "".
                                 With points
                                     'Adiciona os poligonos do Record Set à lista de poligonos
-                                    .Add(New Clas_Gis_Point With {.id = gid,
+                                    .Add(New Clas_Gis_Point With {.id = id_Segmento,
                                                                   .table = Clas_Objetos.CO_View_Segmento_Baixa_Tensao,
                                                                   .point_1 = New TGIS_Point(s_nox, s_noy),
                                                                   .point_2 = New TGIS_Point(f_nox, f_noy),
                                                                   .texto = text_value,
-                                                                  .id_feeder = idSr,
-                                                                  .id_substation = idSe,
+                                                                  .id_feeder = id_Alimentador,
+                                                                  .id_substation = id_Subestacao,
                                                                   .id_unity_disconnector = idUnSec,
                                                                   .in_unity_disconnector = inUnSec,
                                                                   .id_unity_transformer = idUnTr,

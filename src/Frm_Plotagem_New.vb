@@ -106,9 +106,9 @@ Public Class Frm_Plotagem_New
         ' with the same name to the viewer.
         Call Me.Delete_Layers()
 
-        For Each Class_Mgm As Falcon_Dic.Clas_Layer In Falcon_Dic.Clas_Objetos.Layer
+        For Each Camada As Falcon_Dic.Clas_Layer In Falcon_Dic.Clas_Objetos.Layer
 
-            li_Index = Falcon_Dic.Clas_Layer.Get_Layer_Index(Class_Mgm.Id)
+            li_Index = Falcon_Dic.Clas_Layer.Get_Layer_Index(Camada.Id)
             With Me.itglv_Layers(li_Index)
 
                 .UseConfig = False
@@ -124,7 +124,7 @@ Public Class Frm_Plotagem_New
             End With
             Call Me.Tgvw_Plotagem.Add(Me.itglv_Layers(li_Index))
 
-            Select Case Class_Mgm.Geometry
+            Select Case Camada.Geometry
 
                 Case Falcon_Dic.Clas_Objetos.Geo_Polygon
                     ' The viewer item at li_Index is taken to be the layer just added, which holds
@@ -152,9 +152,9 @@ Public Class Frm_Plotagem_New
 
         Dim li_Index As Integer = 0
 
-        For Each Class_Mgm As Falcon_Dic.Clas_Layer In Clas_Objetos.Layer
+        For Each Camada As Falcon_Dic.Clas_Layer In Clas_Objetos.Layer
 
-            li_Index = Falcon_Dic.Clas_Layer.Get_Layer_Index(Class_Mgm.Id)
+            li_Index = Falcon_Dic.Clas_Layer.Get_Layer_Index(Camada.Id)
 
             If Me.itglv_Layers(li_Index) IsNot Nothing Then
 
@@ -200,15 +200,15 @@ Public Class Frm_Plotagem_New
         Dim li_Layer As Integer = 0
         Dim li_Dsh_Rules As Integer = 0
 
-        For Each Class_Mgm As Falcon_Dic.Clas_Layer In Falcon_Dic.Clas_Objetos.Layer
+        For Each Camada As Falcon_Dic.Clas_Layer In Falcon_Dic.Clas_Objetos.Layer
 
             'Aponta qual é o Layer.
-            li_Index = Falcon_Dic.Clas_Layer.Get_Layer_Index(Class_Mgm.Id)
+            li_Index = Falcon_Dic.Clas_Layer.Get_Layer_Index(Camada.Id)
             'Pega qual é o id do Layer.
             li_Layer = Falcon_Dic.Clas_Layer.Get_Layer_Id(li_Index)
             'Pega o nome da Tabela, a Geometria, o nome da tabela do Layer.
-            stl_Table_Layer = Class_Mgm.Table_Layer
-            stl_Geometry = Class_Mgm.Geometry
+            stl_Table_Layer = Camada.Table_Layer
+            stl_Geometry = Camada.Geometry
             '
             'Monta o nome da View para poder ler o Banco de Dados.
             stl_Table_Name = "`vw_" & stl_Table_Layer.Replace("`", "") & "`"

@@ -42,8 +42,8 @@ Public Class Frm_Tools_Conductor
         ' Joining needs at least two conductors. An empty or single-entry list only shows a
         ' warning.
         If Me.icls_id_table.Count > 1 Then
-            Dim li_add As New Frm_Join_Segment_Notable_Point(Me.icls_id_table)
-            li_add.ShowDialog(Me)
+            Dim Frm_Juntar As New Frm_Join_Segment_Notable_Point(Me.icls_id_table)
+            Frm_Juntar.ShowDialog(Me)
         Else
             MessageBox.Show("Você precisa selecionar mais de um condutor!", Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If

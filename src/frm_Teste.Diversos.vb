@@ -115,8 +115,8 @@ Partial Public Class frm_Teste
     End Sub
 
     Private Sub Btn_De_Para_Un_Transformador_Click(sender As Object, e As EventArgs) Handles Btn_De_Para_Un_Transformador.Click
-        Dim x As New Frm_DePara_Un_Transformador("")
-        x.Show()
+        Dim frm_De_Para As New Frm_DePara_Un_Transformador("")
+        frm_De_Para.Show()
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click

@@ -9,7 +9,7 @@ Partial Public Class frm_Teste
     Inherits System.Windows.Forms.Form
 
     Private Sub Btn_Ajusta_Total_Comprimento_Segmento_Media_Tensao_Click(sender As Object, e As EventArgs) Handles Btn_Ajusta_Total_Comprimento_Segmento_Media_Tensao.Click
-        Dim Celula As Long = 0
+        Dim Id_Segmento As Long = 0
         Dim Id_Segmento_Condutor As Long = 0
         Dim Qt_Fios As Integer = 0
         Dim Qt_Fases As Integer = 0
@@ -38,7 +38,7 @@ Partial Public Class frm_Teste
                             Do While Not .EOF
                                 ' Null columns become 0, so a row with missing data is still
                                 ' processed and saved, not skipped.
-                                Celula = IIf(IsDBNull(Tb.Fields("id").Value), 0, Tb.Fields("id").Value)
+                                Id_Segmento = IIf(IsDBNull(Tb.Fields("id").Value), 0, Tb.Fields("id").Value)
                                 Id_Segmento_Condutor = IIf(IsDBNull(Tb.Fields("id_segmento_condutor").Value), 0, Tb.Fields("id_segmento_condutor").Value)
                                 Qt_Fios = IIf(IsDBNull(Tb.Fields("qt_fios").Value), 0, Tb.Fields("qt_fios").Value)
                                 Qt_Fases = IIf(IsDBNull(Tb.Fields("qt_fases").Value), 0, Tb.Fields("qt_fases").Value)
@@ -56,7 +56,7 @@ Partial Public Class frm_Teste
                                         "`vl_total_comprimento` = " & Set_Double_MySql(Vl_Total_Comprimento) & ", " &
                                         "`vl_total_kg_fase` = " & Set_Double_MySql(Vl_Total_Kg_Fase) & ", " &
                                         "`vl_total_kg_neutro` = " & Set_Double_MySql(Vl_Total_Kg_Neutro) &
-                                    " WHERE `id` = " & Celula
+                                    " WHERE `id` = " & Id_Segmento
                                 ' Totals are written with ctrl_upd set to 1. The next statement
                                 ' puts it back to 0, so every processed row ends with the flag
                                 ' cleared.
@@ -64,7 +64,7 @@ Partial Public Class frm_Teste
 
                                 ' Only clears the flag if it is still 1 for this id. Rows whose
                                 ' flag is already 0 are left alone.
-                                Sql = "UPDATE `segmento_media_tensao` SET `ctrl_upd` = 0 WHERE `ctrl_upd` = 1 AND `id` = " & Celula
+                                Sql = "UPDATE `segmento_media_tensao` SET `ctrl_upd` = 0 WHERE `ctrl_upd` = 1 AND `id` = " & Id_Segmento
                                 Adodb_Connection.Execute(Sql)
 
                                 ' If the box holds text that is not a number, the count starts

@@ -145,7 +145,7 @@ Module modPrincipal
     Public Sub CarregaTabelaComboBox(ByRef ObjComboBox As ComboBox, ByVal Sql_Tabela As String, Optional ByVal Sql_Coluna_Id As String = "id", Optional ByVal Sql_Coluna_Texto As String = "descricao", Optional ByVal Sql_Condicao As String = "", Optional ByVal Sql_Campo_Ordenacao As String = "descricao", Optional ByVal Sql_TipoOrdenacao As String = "ASC")
 
         Dim Sql As String = ""
-        Dim TDBAux As ADODB.Recordset = New ADODB.Recordset
+        Dim Rst_Combo As ADODB.Recordset = New ADODB.Recordset
 
         ObjComboBox.Items.Clear()
 
@@ -160,8 +160,8 @@ Module modPrincipal
 
         Sql = Sql & " ORDER BY " & "`" & Sql_Campo_Ordenacao & "` " & Sql_TipoOrdenacao & " "
 
-            If Falcon_Sup.Clas_MySQL.Query_Consult(Sql, TDBAux, True, True) Then
-                With TDBAux
+            If Falcon_Sup.Clas_MySQL.Query_Consult(Sql, Rst_Combo, True, True) Then
+                With Rst_Combo
                     ' 1 is the ADODB open state.
                     If .State = 1 Then
                         If .RecordCount > 0 Then
@@ -179,7 +179,7 @@ Module modPrincipal
                 End With
             End If
 
-        TDBAux = Nothing
+        Rst_Combo = Nothing
 
     End Sub
 
@@ -196,14 +196,14 @@ Module modPrincipal
 #Region "DECLARAÇÕES DADOS EMPRESA"
 
     Public Function BuscarDadosEmpresa(ByVal astrParametro As String) As String
-        Dim tTDB3 As Recordset = New Recordset
+        Dim Rst_Empresa As Recordset = New Recordset
         Dim instrSql As String = ""
 
         BuscarDadosEmpresa = ""
         ' astrParametro is used as a column expression. Only the first row of empresa is read.
         instrSql = "SELECT " & Trim(astrParametro) & " AS valor FROM empresa "
-            If Falcon_Sup.Clas_MySQL.Query_Consult(instrSql, tTDB3, True, True) Then
-                With tTDB3
+            If Falcon_Sup.Clas_MySQL.Query_Consult(instrSql, Rst_Empresa, True, True) Then
+                With Rst_Empresa
                     If .RecordCount > 0 Then
                         BuscarDadosEmpresa = IIf(String.IsNullOrEmpty(.Fields("valor").Value.ToString()), "", .Fields("valor").Value.ToString())
                     Else
