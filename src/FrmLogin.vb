@@ -248,7 +248,7 @@ Public Class FrmLogin
             Sql = "SELECT `id`, `login`, `nome`, `administrador`, `perfil_menu`, `senha` FROM `" & Clas_Main.Integracao.BD_Dominio.Replace("`", "") & "`.`usuarios` WHERE `login` = '" & Clas_Main.Set_String_MySql(User_Name, True) & "' "
             If Clas_MySQL.Query_Consult(Sql, Rst, True, True) Then
                 With Rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             User_Db_Id = CDbl(IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value))
                             User_Db_LogId = CStr(IIf(IsDBNull(.Fields("login").Value), "", .Fields("login").Value))

@@ -12,10 +12,10 @@ Partial Public Class FrmPrincipal
     End Sub
 
     Private Sub FrmPrincipal_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' A State of 1 is ADODB's open state. Finish_Operations runs before Close, while the
+        ' Finish_Operations runs before Close, while the
         ' connection is still open. After Trocar Usuário the login window has already opened the
         ' connection again for the next login, so it is left open.
-        If Clas_MySQL.Adodb_Connection.State = 1 AndAlso Not Application.OpenForms.OfType(Of FrmLogin).Any Then
+        If Clas_MySQL.Adodb_Connection.State = ADODB.ObjectStateEnum.adStateOpen AndAlso Not Application.OpenForms.OfType(Of FrmLogin).Any Then
             Clas_MySQL.Finish_Operations()
             Clas_MySQL.Adodb_Connection.Close()
         End If

@@ -83,8 +83,8 @@ Partial Public Class Frm_Plotagem
 
                     With R_A
 
-                        ' 1 is the ADODB open state; Close is only called on an open recordset.
-                        If .State = 1 Then
+                        ' Close is only called on an open recordset.
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                             If .RecordCount > 0 Then
 
@@ -200,7 +200,7 @@ Partial Public Class Frm_Plotagem
 
                     With R_A
 
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                             If .RecordCount > 0 Then
 

@@ -69,9 +69,9 @@ Partial Public Class Frm_Plotagem
 
             If Falcon_Sup.Clas_MySQL.Query_Consult(SQL, Reg, True, True) Then
                 With Reg
-                    ' State 1 is the ADODB open state. With zero rows the loop is skipped, and an
+                    ' With zero rows the loop is skipped, and an
                     ' empty list still goes to AddPoints.
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 ' IIf always evaluates both branches. Here that only means reading
@@ -117,7 +117,7 @@ Partial Public Class Frm_Plotagem
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
-            If Reg IsNot Nothing AndAlso Reg.State = 1 Then Reg.Close()
+            If Reg IsNot Nothing AndAlso Reg.State = ADODB.ObjectStateEnum.adStateOpen Then Reg.Close()
             Reg = Nothing
         End Try
 
@@ -157,7 +157,7 @@ Partial Public Class Frm_Plotagem
             ' list to AddPoints.
             If Falcon_Sup.Clas_MySQL.Query_Consult(SQL, Reg, True, True) Then
                 With Reg
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 feature_id = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
@@ -180,7 +180,7 @@ Partial Public Class Frm_Plotagem
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
-            If Reg IsNot Nothing AndAlso Reg.State = 1 Then Reg.Close()
+            If Reg IsNot Nothing AndAlso Reg.State = ADODB.ObjectStateEnum.adStateOpen Then Reg.Close()
             Reg = Nothing
         End Try
 
@@ -233,7 +233,7 @@ Partial Public Class Frm_Plotagem
 
             If Falcon_Sup.Clas_MySQL.Query_Consult(SQL, Reg, True, True) Then
                 With Reg
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 feature_id = .Fields("id").Value
@@ -267,7 +267,7 @@ Partial Public Class Frm_Plotagem
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
-            If Reg IsNot Nothing AndAlso Reg.State = 1 Then Reg.Close()
+            If Reg IsNot Nothing AndAlso Reg.State = ADODB.ObjectStateEnum.adStateOpen Then Reg.Close()
             Reg = Nothing
         End Try
 

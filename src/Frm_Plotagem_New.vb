@@ -276,7 +276,7 @@ Public Class Frm_Plotagem_New
 
                         ' State 1 is the ADO open state. Close is called only when the recordset
                         ' was opened.
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                             ' RecordCount can be -1 when the cursor cannot count rows; in that
                             ' case no rows are read.
@@ -386,7 +386,7 @@ Public Class Frm_Plotagem_New
 
                 With rsr_Recordset
 
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                         If .RecordCount > 0 Then
 
@@ -509,7 +509,7 @@ Public Class Frm_Plotagem_New
 
                 With rsr_Recordset
 
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                         If .RecordCount > 0 Then
 

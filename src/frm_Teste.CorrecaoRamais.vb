@@ -121,7 +121,7 @@ Partial Public Class frm_Teste
         SQL = "SELECT DISTINCT `id_ponto_notavel`, `id_ramal_ligacao` FROM `de_para_ramal` ORDER BY `id_ramal_ligacao` ASC, `id_ponto_notavel` ASC"
         If Clas_MySQL.Query_Consult(SQL, rst, True, True) Then
             With rst
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Do While Not .EOF
                             ' A NULL key is read as 0.
@@ -141,7 +141,7 @@ Partial Public Class frm_Teste
                                   " ORDER BY `dt_conexao` ASC, `id` ASC"
                             If Clas_MySQL.Query_Consult(SQL, rst_2, True, True) Then
                                 With rst_2
-                                    If .State = 1 Then
+                                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                         If .RecordCount > 0 Then
                                             Do While Not .EOF
                                                 Id_New_Un_Consumidor = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
@@ -204,7 +204,7 @@ Partial Public Class frm_Teste
         SQL = "SELECT * FROM `vw_ramal_ligacao` WHERE `id` BETWEEN 117720 AND 117784 ORDER BY `id` ASC"
         If Clas_MySQL.Query_Consult(SQL, rst, True, True) Then
             With rst
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Do While Not .EOF
                             Id_Ramal_Ligacao = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
@@ -219,7 +219,7 @@ Partial Public Class frm_Teste
                                   " ORDER BY `dt_conexao` ASC, `id` ASC"
                             If Clas_MySQL.Query_Consult(SQL, rst_2, True, True) Then
                                 With rst_2
-                                    If .State = 1 Then
+                                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                         If .RecordCount > 0 Then
                                             Do While Not .EOF
                                                 Id_New_Un_Consumidor = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)

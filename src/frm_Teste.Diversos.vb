@@ -98,8 +98,8 @@ Partial Public Class frm_Teste
         Dim Idx As Long = 0
         If Query_Consult("CALL sql_swap_meterage_commercial('2023-06-01','2023-06-30')", Rst, True, True) Then
             With Rst
-                ' State 1 is the ADODB open state. Close is only called on an open recordset.
-                If .State = 1 Then
+                ' Close is only called on an open recordset.
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         While Not .EOF
                             ' Idx keeps only the last row's id_uc, with null mapped to 0.
@@ -152,7 +152,7 @@ Partial Public Class frm_Teste
 
             If Query_Consult(I_SQL, Rst, True, True) Then
                 With Rst
-                    If .State = 1 AndAlso .RecordCount > 0 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen AndAlso .RecordCount > 0 Then
                         Do While Not .EOF
                             ' A null sequence becomes 0, and reports are then generated for id 0.
                             Idx = IIf(IsDBNull(.Fields("id_seq_fatd").Value), 0, .Fields("id_seq_fatd").Value)
@@ -174,7 +174,7 @@ Partial Public Class frm_Teste
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-            If Rst IsNot Nothing AndAlso Rst.State = 1 Then Rst.Close()
+            If Rst IsNot Nothing AndAlso Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
         End Try
     End Sub
 End Class

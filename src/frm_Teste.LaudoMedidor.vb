@@ -83,9 +83,9 @@ Partial Public Class frm_Teste
             ' saved in the order the movements were recorded.
             If Clas_MySQL.Query_Consult(Str_Sql, Rst_Eq_Medidor_Dmv, True, True) = True Then
                 With Rst_Eq_Medidor_Dmv
-                    ' A State of 1 is the open state in ADODB. The loop runs only for an open
+                    ' The loop runs only for an open
                     ' recordset that returned rows.
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             While Not .EOF
                                 'Atribuindo os valores retornados da consulta
@@ -204,7 +204,7 @@ Partial Public Class frm_Teste
 #Enable Warning BC42016 ' Conversão de "Object?" para "String".
         Finally
             'Desaloca memória
-            If Rst_Eq_Medidor_Dmv IsNot Nothing AndAlso Rst_Eq_Medidor_Dmv.State = 1 Then Rst_Eq_Medidor_Dmv.Close()
+            If Rst_Eq_Medidor_Dmv IsNot Nothing AndAlso Rst_Eq_Medidor_Dmv.State = ADODB.ObjectStateEnum.adStateOpen Then Rst_Eq_Medidor_Dmv.Close()
             Rst_Eq_Medidor_Dmv = Nothing
         End Try
 

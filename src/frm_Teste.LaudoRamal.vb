@@ -106,7 +106,7 @@ Partial Public Class frm_Teste
             ' nothing is written.
             If Query_Consult(SQL, R_D, True, True) Then
                 With R_D
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             While Not .EOF
                                 '
@@ -281,7 +281,7 @@ Partial Public Class frm_Teste
                 MessageBox.Show("Erro: " & erro.Message, Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Finally
-            If R_D IsNot Nothing AndAlso R_D.State = 1 Then R_D.Close()
+            If R_D IsNot Nothing AndAlso R_D.State = ADODB.ObjectStateEnum.adStateOpen Then R_D.Close()
             R_D = Nothing
         End Try
     End Sub

@@ -120,7 +120,7 @@ Partial Public Class frm_Teste
                 With Wrs
 
                     'Caso positivo
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         ' Rows are processed only when the recordset is open (State 1) and not
                         ' empty. Otherwise nothing is inserted and no message is shown.
                         If .RecordCount > 0 Then
@@ -258,7 +258,7 @@ Partial Public Class frm_Teste
         Finally
 
             'Fecha a consulta
-            If Wrs.State = 1 Then Wrs.Close()
+            If Wrs.State = ADODB.ObjectStateEnum.adStateOpen Then Wrs.Close()
 
         End Try
 

@@ -31,9 +31,9 @@ Partial Public Class frm_Teste
 
                 With Tb
 
-                    ' A State of 1 is adStateOpen. The recordset is closed only when it was
+                    ' The recordset is closed only when it was
                     ' opened.
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 ' Null columns become 0, so a row with missing data is still

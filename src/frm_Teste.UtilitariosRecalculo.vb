@@ -216,7 +216,7 @@ Partial Public Class frm_Teste
             If Clas_MySQL.Query_Consult(str_Sql, rst_Gen, True, True) Then
                 With rst_Gen
 
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 lng_rl = IIf(IsDBNull(rst_Gen.Fields("id").Value), 0,
@@ -329,7 +329,7 @@ Partial Public Class frm_Teste
             If Clas_MySQL.Query_Consult(str_Sql, rst_Gen, True, True) Then
                 With rst_Gen
 
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 lng_rl = IIf(IsDBNull(rst_Gen.Fields("id").Value), 0,

@@ -162,8 +162,7 @@ Module modPrincipal
 
             If Falcon_Sup.Clas_MySQL.Query_Consult(Sql, Rst_Combo, True, True) Then
                 With Rst_Combo
-                    ' 1 is the ADODB open state.
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 ' A null id becomes 0 and a null text becomes an empty string.
@@ -209,7 +208,7 @@ Module modPrincipal
                     Else
                         BuscarDadosEmpresa = ""
                     End If
-                    If .State = 1 Then .Close()
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                 End With
             Else
                 BuscarDadosEmpresa = ""
@@ -235,7 +234,7 @@ Module modPrincipal
 
                 If Falcon_Sup.Clas_MySQL.Query_Consult(strSql, tTDB1, True, True) Then
                     With tTDB1
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 licence = IIf(IsDBNull(.Fields("licence").Value), "", .Fields("licence").Value)
                             End If

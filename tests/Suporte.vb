@@ -105,7 +105,7 @@ Public Module Suporte
     ''' </summary>
     Public Function Entrar(Optional ByVal Usuario As String = "admin", Optional ByVal Senha As String = Nothing) As FrmPrincipal
         ' Uma sessão anterior fechada pode ter fechado a conexão que o login já aberto não refaz
-        If Clas_MySQL.Adodb_Connection.State <> 1 Then
+        If Clas_MySQL.Adodb_Connection.State <> ADODB.ObjectStateEnum.adStateOpen Then
             Clas_MySQL.Connect(Clas_MySQL.MySql_Host_Name, Clas_MySQL.MySql_Port_Number, "", Clas_MySQL.MySql_User_Name, Clas_MySQL.MySql_PassWord)
         End If
         Dim Frm As FrmLogin = MyProject.Forms.FrmLogin
