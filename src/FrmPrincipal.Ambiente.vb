@@ -70,7 +70,7 @@ Partial Public Class FrmPrincipal
         lfrm_MsgAguarde.Upd_Message("Atualizações")
         ' The result is not acted on here. TimerCheckUpdate_Tick reads Exists_Update_BD and ends
         ' the application when it is set.
-        Exists_Update_BD = Update_Version_Database("db_update.txt", Integracao.BD_Falcon)
+        Exists_Update_BD = Update_Version_Database(Falcon_Sys.Frm_DB_Update.CO_Arquivo, Integracao.BD_Falcon)
 
         lfrm_MsgAguarde.Upd_Message("Interface Oracle")
         Clas_Oracle.Initialize_Conection_Oracle()

@@ -95,7 +95,7 @@ Partial Public Class FrmPrincipal
             End
         End If
 
-        'Carrega o Licenciamento do TadatukGis
+        'Carrega o Licenciamento do TatukGIS
         Falcon_Ttk.ModPrincipal.SetLicenseTatukGIS()
 
         'Inicializa o Tool de Atualização -> Apenas quando o System não estiver em DEBUG

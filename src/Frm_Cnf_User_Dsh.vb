@@ -597,7 +597,7 @@ Public Class Frm_Cnf_User_Dsh
             ' Rotation is taken around the centre of the current extent. With an angle of 0 the
             ' map is not turned.
             .RotationPoint = TGIS_Utils.GisCenterPoint(.Extent)
-            .RotationAngle = (CDbl(CDec(0)) * (Math.PI / 100))
+            .RotationAngle = 0
             .InvalidateWholeMap()
             .Unlock()
 

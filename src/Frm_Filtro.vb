@@ -148,7 +148,7 @@ Public Class Frm_Filtro
 
                 If lstr_name.Trim.Length > 0 Then
                     'Salvar filtros
-                    If Mod_Query.Save_Cnf_User_Filter(lint_id, lstr_name, Me.istr_table_name, Txt_Filter_User.Text.ToString, Txt_Filter_System.Text.ToString) Then
+                    If Mod_Query.Save_Cnf_User_Filter(lint_id, lstr_name, Me.istr_table_name, Txt_Filter_User.Text, Txt_Filter_System.Text) Then
                         'Carregar filtros salvos
                         Mod_Query.Load_Cnf_User_Filter(Me.istr_table_name, Cbx_Filter)
                     End If
@@ -336,7 +336,7 @@ Public Class Frm_Filtro
             If Not String.IsNullOrEmpty(Me.istr_method_execute_query_owner) Then
                 ' CallByName is late bound. The owner must expose a public method with this name
                 ' that takes one string, or the call fails at run time.
-                CallByName(Me.Owner, Me.istr_method_execute_query_owner, CallType.Method, Me.Txt_Filter_System.Text.ToString)
+                CallByName(Me.Owner, Me.istr_method_execute_query_owner, CallType.Method, Me.Txt_Filter_System.Text)
             Else
                 MessageBox.Show("A tela anterior não possuí suporte para executar o filtro!", Clas_Main.Default_MessageBox_System, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If

@@ -159,8 +159,8 @@ Public Class Frm_Filtro_Dinamico
 
 
     ''' <summary>
-    ''' This method is public and its name is also passed as a string at 435, so keep the two
-    ''' matching when renaming.
+    ''' This method is public and its name is also passed as a string to Frm_Filtro, so keep the
+    ''' two matching when renaming.
     ''' </summary>
     Public Sub Execute_Filter(ByVal Value As String)
         ' The given value replaces any combo selection until the combo changes again. The search
@@ -183,7 +183,7 @@ Public Class Frm_Filtro_Dinamico
         Call Mod_DataGrid.Load_Sub_Tables_DataGridView(istr_table_name, {Me.Dwg_Resultado},
                                                             IIf(String.IsNullOrEmpty(istr_filter_user), Me.Tsp_Barra_Opcoes_Tst_Criterio.Text, istr_filter_user),
                                                             Nothing,
-                                                            IIf(istr_view_name.Trim.Length > 0, True, False),
+                                                            istr_view_name.Trim.Length > 0,
                                                            Me.Sts_Barra_Progresso, "", Exato, -1, False)
 
 

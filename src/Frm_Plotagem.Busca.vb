@@ -100,7 +100,7 @@ Partial Public Class Frm_Plotagem
                     f = 0
                     While f < FieldNames.Count
                         Value = CStr(shp.GetField(FieldNames.Item(f)))
-                        qry = qry & CStr(FieldNames.Item(f) & "=" & Value)
+                        qry = qry & FieldNames.Item(f) & "=" & Value
                         f += 1
                     End While
                 End If
@@ -119,7 +119,7 @@ Partial Public Class Frm_Plotagem
                         f = 0
                         While f < FieldNames.Count
                             Value = CStr(shp.GetField(FieldNames.Item(f)))
-                            qry = qry & CStr(FieldNames.Item(f) & "=" & Value)
+                            qry = qry & FieldNames.Item(f) & "=" & Value
                             f += 1
                         End While
                     End If

@@ -633,8 +633,7 @@ Partial Public Class Frm_Plotagem
 
     Private Sub Teste_DataSet()
 
-        Dim llvc_Camada As New TGIS_LayerVector
-        llvc_Camada = Tgvw_Plotagem.Items.Items(Clas_Objetos.Layer_Index.Layer_Segmento_Media_Tensao)
+        Dim llvc_Camada As TGIS_LayerVector = Tgvw_Plotagem.Items.Items(Clas_Objetos.Layer_Index.Layer_Segmento_Media_Tensao)
 
         llvc_Camada.Params.Labels.Field = "id_un_seccionador"
 

@@ -217,7 +217,7 @@ Partial Class Frm_Plotagem
 
         ElseIf (istr_button_action = Tsp_Ferramentas_Tsdb_Medir.Name.ToString) Then
             If Not Tgvw_Plotagem.Editor.CurrentShape Is Nothing Then
-                Tsp_Ferramentas_Tsdb_Medir_Tst_Distancia.Text = Unidade_Medida.AsLinear(CType(Tgvw_Plotagem.Editor.CurrentShape, TGIS_Shape).Length(), True)
+                Tsp_Ferramentas_Tsdb_Medir_Tst_Distancia.Text = Unidade_Medida.AsLinear(Tgvw_Plotagem.Editor.CurrentShape.Length(), True)
             End If
         End If
     End Sub

@@ -25,9 +25,7 @@ Partial Public Class frm_Teste
         Me.TextBox1.Refresh()
         Try
 
-            Dim Result As Boolean = Query_Consult(Sql, Tb, True, True)
-
-            If Result Then
+            If Query_Consult(Sql, Tb, True, True) Then
 
                 With Tb
 

@@ -27,8 +27,7 @@ Partial Public Class frm_Teste
         Dim str_xml = System.IO.File.ReadAllText(
             My.Application.Info.DirectoryPath +
             "\Svg\Aço Circular.svg")
-        Dim aux = str_xml
-        aux = Replace(Replace(str_xml, "width=""600""", "width=""100"""), "height=""600""",
+        Dim aux = Replace(Replace(str_xml, "width=""600""", "width=""100"""), "height=""600""",
                       "height=""100""")
         WebBrowser1.DocumentText = aux
 

@@ -204,7 +204,7 @@ Module modPrincipal
             If Falcon_Sup.Clas_MySQL.Query_Consult(instrSql, Rst_Empresa, True, True) Then
                 With Rst_Empresa
                     If .RecordCount > 0 Then
-                        BuscarDadosEmpresa = IIf(String.IsNullOrEmpty(.Fields("valor").Value.ToString()), "", .Fields("valor").Value.ToString())
+                        BuscarDadosEmpresa = .Fields("valor").Value.ToString()
                     Else
                         BuscarDadosEmpresa = ""
                     End If

@@ -84,7 +84,7 @@ Namespace Global.AutoUpdate
                 Next
 
                 lstb_Bat.Append("start """" ""%~dp0" & IO.Path.GetFileName(Reflection.Assembly.GetEntryAssembly.Location) & """" & vbCrLf)
-                IO.File.WriteAllText(IO.Path.Combine(Pasta_Sistema, "update.dat"), lstb_Manifesto.ToString)
+                IO.File.WriteAllText(IO.Path.Combine(Pasta_Sistema, modUpdate.CO_Arquivo_Manifesto), lstb_Manifesto.ToString)
                 IO.File.WriteAllText(IO.Path.Combine(Pasta_Sistema, "update.bat"), lstb_Bat.ToString)
                 Lbl_Arquivo.Text = "Atualização baixada: " & modUpdate.lstArquivosAtualizacao.Count & " arquivo(s)."
                 Return ""

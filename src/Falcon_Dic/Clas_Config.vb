@@ -68,7 +68,7 @@ Namespace Global.Falcon_Dic
         End Sub
 
         Public Sub Initialize_Criterions_Group_Unity(ByVal Table As String)
-            Criterions_Group_Unity = Load_Config_Group(Table, "criterio.")
+            Criterions_Group_Unity = Load_Config_Group(Table, Falcon_Plg.Mod_Forms.CO_Prefix_Criterion)
         End Sub
 
         ''' <summary>
