@@ -493,10 +493,10 @@ Partial Public Class Frm_Plotagem
     Private Sub Export_Kml(p_layer As TGIS_LayerVector, p_extent As TGIS_Extent, p_type As TGIS_ShapeType, p_scope As String)
 
         Dim lay_Kml As New TGIS_LayerKML
-        Dim SoImage As New SaveFileDialog
-        If SoImage.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+        Dim dlgSaveKml As New SaveFileDialog
+        If dlgSaveKml.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             With lay_Kml
-                .Path = SoImage.FileName
+                .Path = dlgSaveKml.FileName
 
                 .ExportLayer(p_layer, p_extent, p_type, p_scope, False)
                 .SetCSByEPSG(p_layer.CS.EPSG)
