@@ -541,9 +541,9 @@ Public Class Frm_Cnf_User_Dsh
         ' read back from it.
         Call Initialize_TatukGis_ViewerWnd(Tgvw_Plotagem, Tgna_Rose, Tgsc_Escala)
 
-        ' ibln_Preenchendo_Controles is raised while the controls are read back, so their change handlers
-        ' do not push half-set values into the preview. The preview and User_Table are then
-        ' refreshed once from the complete set of controls.
+        ' ibln_Preenchendo_Controles is raised while the controls are read back, so their change
+        ' handlers do not push half-set values into the preview. The preview and User_Table are
+        ' then refreshed once from the complete set of controls.
         ibln_Preenchendo_Controles = True
 
         Call Initialize_Values_Controls()
