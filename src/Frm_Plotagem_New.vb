@@ -66,6 +66,8 @@ Public Class Frm_Plotagem_New
     Private Sub Define_Layer_Names()
 
         istr_Name_Layer = Falcon_Dic.Clas_Layer.Set_Layer_Names_String_Array()
+        ReDim itglv_Layers(istr_Name_Layer.Length - 1)
+        ReDim itgsp_Shapes(istr_Name_Layer.Length - 1)
 
     End Sub
 
@@ -109,6 +111,7 @@ Public Class Frm_Plotagem_New
         For Each Camada As Falcon_Dic.Clas_Layer In Falcon_Dic.Clas_Objetos.Layer
 
             li_Index = Falcon_Dic.Clas_Layer.Get_Layer_Index(Camada.Id)
+            Me.itglv_Layers(li_Index) = New TatukGIS.NDK.TGIS_LayerVector
             With Me.itglv_Layers(li_Index)
 
                 .UseConfig = False
@@ -178,10 +181,12 @@ Public Class Frm_Plotagem_New
 
         If Me.Owner IsNot Nothing Then Me.Icon = Me.Owner.Icon
         Me.Define_Layer_Names()
+        Me.Initalize_ViewerWnd()
         Me.Create_Layers()
 
         With Me.Tgvw_Plotagem
             ' The map is redrawn only after all layers have been added.
+            .Unlock()
             .Update()
             .ControlUpdateWholeMap()
         End With
@@ -236,12 +241,13 @@ Public Class Frm_Plotagem_New
     End Sub
 
     ''' <summary>
-    ''' Reads polygon vertices and turns each pair of consecutive rows into a segment for the layer
-    ''' at Index.
+    ''' Reads polygon vertices and turns each pair of consecutive rows of the same polygon into a
+    ''' segment for the layer at Index.
     ''' </summary>
     Private Sub Load_Polygons(ByVal Index As Integer, ByVal Id_Cnf_Layer As Integer)
 
         Dim ldb_Id_Polygon As Double = 0
+        Dim ldb_Id_Poligonal As Double = 0
         Dim ldb_Nox As Double = 0
         Dim ldb_Noy As Double = 0
         Dim tgs_PA As New TatukGIS.NDK.TGIS_Point
@@ -263,7 +269,7 @@ Public Class Frm_Plotagem_New
                 ' arrive one after another in drawing order. Backticks are removed from the schema
                 ' and table names before they are quoted, so a name that already carries them is
                 ' not quoted twice.
-                stl_Sql = "SELECT `t2`.`id`, `t2`.`nox`, `t2`.`noy`" & vbNewLine & _
+                stl_Sql = "SELECT `t2`.`id`, `t2`.`id_poligonal`, `t2`.`nox`, `t2`.`noy`" & vbNewLine & _
                                 " FROM `" & Falcon_Sup.Clas_Main.Integracao.BD_Falcon.Replace("`", "") & "`.`" & Falcon_Dic.Clas_Objetos.CO_Table_Poligonal.Replace("`", "") & "` `t1`," & vbNewLine & _
                                 "`" & Falcon_Sup.Clas_Main.Integracao.BD_Falcon.Replace("`", "") & "`.`" & Falcon_Dic.Clas_Objetos.CO_Table_Poligonal_Coo.Replace("`", "") & "` `t2`" & vbNewLine & _
                                 " WHERE `t1`.`id_tipo_grupo_pol` = 2" & vbNewLine & _
@@ -291,12 +297,12 @@ Public Class Frm_Plotagem_New
                                     ldb_Noy = CDbl(IIf(IsDBNull(.Fields("noy").Value), 0, .Fields("noy").Value))
 
                                     ' Pega o ponto
-                                    If .AbsolutePosition = 1 Then
+                                    If .AbsolutePosition = 1 OrElse CDbl(.Fields("id_poligonal").Value) <> ldb_Id_Poligonal Then
 
                                         tgs_PA = New TatukGIS.NDK.TGIS_Point(ldb_Nox, ldb_Noy)
-                                        ' The first vertex is kept in tgs_PA so the last row can
-                                        ' close the ring back to it. tgs_CP tracks the previous
-                                        ' vertex.
+                                        ' The first vertex of each polygon is kept in tgs_PA so the
+                                        ' last row can close the ring back to it. tgs_CP tracks the
+                                        ' previous vertex.
                                         tgs_CP = tgs_PA
 
                                         'Monta o Grid para ser plotado.
@@ -327,6 +333,7 @@ Public Class Frm_Plotagem_New
                                         tgs_CP = tgs_CA
 
                                     End If
+                                    ldb_Id_Poligonal = CDbl(.Fields("id_poligonal").Value)
 
                                     .MoveNext()
 
@@ -380,7 +387,7 @@ Public Class Frm_Plotagem_New
             ' The column list is split on commas. Each entry is compared with the optional column
             ' names below, ignoring case.
             stl_Columns = Falcon_Dic.Mod_Structure_Table.Get_Columns_Name(Table_Name, Integracao.BD_Falcon).Split(","c)
-            stl_Sql = "SELECT *  FROM `" & Falcon_Sup.Clas_Main.Integracao.BD_Falcon.Replace("`", "") & "`.`" & Table_Name.Replace("`", "") & "` WHERE "
+            stl_Sql = "SELECT *  FROM `" & Falcon_Sup.Clas_Main.Integracao.BD_Falcon.Replace("`", "") & "`.`" & Table_Name.Replace("`", "") & "`"
 
             If Falcon_Sup.Clas_MySQL.Query_Consult(stl_Sql, rsr_Recordset, True, True) Then
 
@@ -503,7 +510,7 @@ Public Class Frm_Plotagem_New
         Try
 
             stl_Columns = Falcon_Dic.Mod_Structure_Table.Get_Columns_Name(Table_Name, Falcon_Sup.Clas_Main.Integracao.BD_Falcon).Split(","c)
-            stl_Sql = "SELECT *  FROM `" & Falcon_Sup.Clas_Main.Integracao.BD_Falcon.Replace("`", "") & "`.`" & Table_Name.Replace("`", "") & "` WHERE "
+            stl_Sql = "SELECT *  FROM `" & Falcon_Sup.Clas_Main.Integracao.BD_Falcon.Replace("`", "") & "`.`" & Table_Name.Replace("`", "") & "`"
 
             If Falcon_Sup.Clas_MySQL.Query_Consult(stl_Sql, rsr_Recordset, True, True) Then
 

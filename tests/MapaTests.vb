@@ -41,6 +41,15 @@ Public Class MapaTests
     End Function
 
     <Fact>
+    Public Sub Mapa_Novo_Abre_Com_Uma_Camada_Por_Cnf_Layer_No_Sistema_Do_Mapa()
+        Dim Frm As New Frm_Plotagem_New
+        Frm.Show(Entrar())
+        Dim V = Frm.Tgna_Rose.GIS_Viewer
+        Assert.Equal(Clas_Objetos.Layer.Select(Function(l) l.Name), Enumerable.Range(0, V.Items.Count).Select(Function(i) V.Items(i).Name))
+        Assert.All(Enumerable.Range(0, V.Items.Count), Sub(i) Assert.Equal(6618, CType(V.Items(i), TGIS_LayerVector).CS.EPSG))
+    End Sub
+
+    <Fact>
     Public Sub Mapa_Abre_Com_A_Rede_Semeada_Nas_Suas_Coordenadas()
         Dim V As TGIS_ViewerWnd = Nothing
         Abrir_Mapa(V)
