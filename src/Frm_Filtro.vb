@@ -247,8 +247,11 @@ Public Class Frm_Filtro
                 Me.Txt_Filter_System.Text = CType(.SelectedItem, Clas_ComboBox_DDS).Filter_System
                 .DropDownStyle = ComboBoxStyle.DropDownList
                 ' A loaded filter is treated as a complete formula so it can be saved or executed
-                ' again. DropDownList keeps its name from being edited while it is selected.
+                ' again, or continued with AND/OR. DropDownList keeps its name from being edited while
+                ' it is selected.
                 Me.iint_cycle = 4
+                Me.iint_step = 4
+                Me.Rules_Steps()
             Else
                 .DropDownStyle = ComboBoxStyle.DropDown
             End If
@@ -265,8 +268,9 @@ Public Class Frm_Filtro
             Me.Add_Filter_User(" " & .SubItems(Me.Lvw_Table_Chr_Column_Fried.Index).Text)
             Me.Add_Filter_System(" " & .SubItems(Me.Lvw_Table_Chr_Column_Name.Index).Text)
             Me.istr_type = .SubItems(Me.Lvw_Table_Chr_Column_Type.Index).Text
-            ' Length, precision or scale that is not numeric is stored as -1.
-            Me.iint_lenght = CType(IIf(IsNumeric(.SubItems(Me.Lvw_Table_Chr_Character_Length.Index).Text), .SubItems(Me.Lvw_Table_Chr_Character_Length.Index).Text, -1), Integer)
+            ' Length, precision or scale that is not numeric is stored as -1. A length past the
+            ' Integer range (longtext) is kept at Integer.MaxValue.
+            Me.iint_lenght = CType(IIf(IsNumeric(.SubItems(Me.Lvw_Table_Chr_Character_Length.Index).Text), Math.Min(Val(.SubItems(Me.Lvw_Table_Chr_Character_Length.Index).Text), Integer.MaxValue), -1), Integer)
             Me.iint_precision = CType(IIf(IsNumeric(.SubItems(Me.Lvw_Table_Chr_Numeric_Precision.Index).Text), .SubItems(Me.Lvw_Table_Chr_Numeric_Precision.Index).Text, -1), Integer)
             Me.iint_scale = CType(IIf(IsNumeric(.SubItems(Me.Lvw_Table_Chr_Numeric_Scale.Index).Text), .SubItems(Me.Lvw_Table_Chr_Numeric_Scale.Index).Text, -1), Integer)
             Me.Sts_Information_Tssl_Description.Text = .SubItems(Me.Lvw_Table_Chr_Column_Comment.Index).Text

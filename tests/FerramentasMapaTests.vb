@@ -156,7 +156,8 @@ Public Class FerramentasMapaTests
         M.Tsp_Ferramentas_Tsdb_Localizar_Tsmi_Un_Transformador.PerformClick()
         Dim D = M.OwnedForms.OfType(Of Frm_Filtro_Dinamico).Single
 
-        ' Novo filtro: instalacao = TR-001, salvo com um nome
+        ' Novo filtro: instalacao = TR-001, salvo com um nome; limpo e escolhido de novo, só E/OU seguem a fórmula
+        Dim Campos_E_Ou As (Boolean, Boolean) = Nothing
         Dialogos("Frm_Filtro") = Sub(f)
                                      Dim F1 = CType(f, Frm_Filtro)
                                      F1.Lvw_Table.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "instalacao").Selected = True
@@ -166,9 +167,13 @@ Public Class FerramentasMapaTests
                                      F1.Btn_Add_Filter.PerformClick()
                                      F1.Cbx_Filter.Text = "Transformador TR-001"
                                      F1.Tsp_Tool_Bars_Tsb_Save.PerformClick()
+                                     F1.Btn_Clear_Filter.PerformClick()
+                                     F1.Cbx_Filter.SelectedIndex = F1.Cbx_Filter.FindStringExact("Transformador TR-001")
+                                     Campos_E_Ou = (F1.Lvw_Table.Enabled, F1.Btn_Operator_And.Enabled)
                                      F1.Tsp_Tool_Bars_Tsb_Close.PerformClick()
                                  End Sub
         D.Tsp_Barra_Filtro_Tsb_Filtro_Novo.PerformClick()
+        Assert.Equal((False, True), Campos_E_Ou)
         Assert.Equal("instalacao = 'TR-001'", Valor("SELECT `filtro_sistema` FROM `cnf_user_filter` WHERE `id_usuario` = 0 AND `tabela` = 'vw_un_transformador' AND `nome` = 'Transformador TR-001'"))
 
         ' O filtro salvo, escolhido e executado, acha só o transformador semeado
@@ -183,6 +188,28 @@ Public Class FerramentasMapaTests
         Assert.InRange(Math.Abs(Centro(V).X - 596100) + Math.Abs(Centro(V).Y - 8273050), 0, 30)
         Dim L As TGIS_LayerVector = V.Get("Instalação Transformadora")
         Assert.Equal({1.0}, Enumerable.Range(0, L.Items.Count).Where(Function(i) L.Items(i).IsSelected).Select(Function(i) CDbl(L.Items(i).GetField("id"))))
+    End Sub
+
+    <Fact>
+    Public Sub Coluna_De_Texto_Longo_Entra_Na_Formula_Do_Filtro()
+        Clas_MySQL.Execute_Param("CREATE TABLE IF NOT EXISTS `nota_longa` (`id` INT PRIMARY KEY, `nota` LONGTEXT)")
+        Dim Passo As String = Nothing
+        Dialogos("Frm_Filtro") = Sub(f)
+                                     Dim F1 = CType(f, Frm_Filtro)
+                                     F1.Lvw_Table.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "nota").Selected = True
+                                     Try
+                                         Evento(F1.Lvw_Table, "OnDoubleClick", EventArgs.Empty)
+                                         Passo = F1.Text
+                                     Catch ex As Exception
+                                         Passo = ex.GetBaseException.Message
+                                     End Try
+                                     F1.Close()
+                                 End Sub
+        Dim Filtro As New Frm_Filtro_Dinamico("nota_longa")
+        Filtro.Show(Entrar())
+        Filtro.Tsp_Barra_Filtro_Tsb_Filtro_Novo.PerformClick()
+        Clas_MySQL.Execute_Param("DROP TABLE `nota_longa`")
+        Assert.Equal(" Passo: 2", Passo)
     End Sub
 
     <Fact>
