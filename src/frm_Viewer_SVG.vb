@@ -15,7 +15,7 @@ Public Class frm_Viewer_SVG
         ''' PreserveSig returns the HRESULT instead of throwing. The other members throw on failure.
         ''' </summary>
         <PreserveSig()>
-        Function Draw(dwDrawAspect As UInteger, lindex As Integer, pvAspect As IntPtr, ptd As IntPtr, hdcTargetDev As IntPtr, hdcDraw As IntPtr, lprcBounds As Rectangle, lprcWBounds As IntPtr,
+        Function Draw(dwDrawAspect As UInteger, lindex As Integer, pvAspect As IntPtr, ptd As IntPtr, hdcTargetDev As IntPtr, hdcDraw As IntPtr, ByRef lprcBounds As Rectangle, lprcWBounds As IntPtr,
                       pfnContinue As IntPtr, dwContinue As Integer) As Integer
 
         Function GetColorSet(dwDrawAspect As UInteger, lindex As Integer, pvAspect As IntPtr, ptd As IntPtr, hicTargetDev As IntPtr, <Out()> ppColorSet As IntPtr) As Integer
